@@ -1,0 +1,14 @@
+Public Class ITERM_CLS
+    <STAThread()>
+    Public Shared Sub Main()
+        Dim p() As Process
+        p = Process.GetProcessesByName(Process.GetCurrentProcess.ProcessName)
+
+        ' The list includes this process, so 0 means no other copy runs.
+        If (UBound(p) = 0) Then
+            Dim frmMain As New LiSPHOST.frmUserView
+            Application.Run(frmMain)
+        End If
+    End Sub
+
+End Class

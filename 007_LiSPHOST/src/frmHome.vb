@@ -1,0 +1,373 @@
+Imports System.IO.Ports
+Imports System.Threading
+Imports VELNELIO.LiSP.USB
+Imports System.IO
+
+Partial Public Class frmHome
+    Inherits System.Windows.Forms.Form
+
+#Region " Windows Form Designer generated code "
+
+    ''' <summary>
+    ''' Being Public, this can be set from outside the form, and it reads False until something sets
+    ''' it.
+    ''' </summary>
+    Public ForceJapanese As Boolean
+
+    ''' <summary>
+    ''' This stays Nothing until the designer code creates it, so any code that walks or disposes it
+    ''' must check for Nothing first.
+    ''' </summary>
+    Private components As System.ComponentModel.IContainer
+#End Region
+
+    ''' <summary>
+    ''' Friend WithEvents is what lets handler methods in this class bind with Handles clauses.
+    ''' Renaming one of these fields, or declaring it with plain Dim, leaves every Handles clause
+    ''' that names it without a target. Assigning a new control to the field moves those handlers to
+    ''' the new instance.
+    ''' </summary>
+    Friend WithEvents cmbSamplingRate As System.Windows.Forms.ComboBox
+    Friend WithEvents Label2 As System.Windows.Forms.Label
+    Friend WithEvents Label14 As System.Windows.Forms.Label
+    Friend WithEvents Label11 As System.Windows.Forms.Label
+    Friend WithEvents Label16 As System.Windows.Forms.Label
+    Friend WithEvents Label23 As System.Windows.Forms.Label
+    Friend WithEvents gpbChannel2 As System.Windows.Forms.GroupBox
+    Friend WithEvents Label25 As System.Windows.Forms.Label
+    Friend WithEvents gpbChannel1 As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbMagnet As System.Windows.Forms.ComboBox
+    Friend WithEvents MainMenu1 As System.Windows.Forms.MainMenu
+    Friend WithEvents MenuItem1 As System.Windows.Forms.MenuItem
+    Friend WithEvents stbMain As System.Windows.Forms.StatusBar
+    Friend WithEvents stbpConnection As System.Windows.Forms.StatusBarPanel
+    Friend WithEvents mnuFileSave As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuFileLoad As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuFileQuit As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuComm As System.Windows.Forms.MenuItem
+    Friend WithEvents Label3 As System.Windows.Forms.Label
+    Friend WithEvents txtSerialNo As System.Windows.Forms.TextBox
+    Friend WithEvents Label26 As System.Windows.Forms.Label
+    Friend WithEvents Label29 As System.Windows.Forms.Label
+    Friend WithEvents Label17 As System.Windows.Forms.Label
+    Friend WithEvents Label8 As System.Windows.Forms.Label
+    Friend WithEvents Label9 As System.Windows.Forms.Label
+    Friend WithEvents OpenFileDialog1 As System.Windows.Forms.OpenFileDialog
+    Friend WithEvents cmbSync As System.Windows.Forms.ComboBox
+    Friend WithEvents SaveFileDialog1 As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents gpbSSI As System.Windows.Forms.GroupBox
+    Friend WithEvents Label13 As System.Windows.Forms.Label
+    Friend WithEvents Label36 As System.Windows.Forms.Label
+    Friend WithEvents Label37 As System.Windows.Forms.Label
+    Friend WithEvents lblLogicPolarity As System.Windows.Forms.Label
+    Friend WithEvents cmbLogicPolarity As System.Windows.Forms.ComboBox
+    Friend WithEvents chkQuadEncoder As System.Windows.Forms.CheckBox
+    Friend WithEvents chkSSI As System.Windows.Forms.CheckBox
+    Friend WithEvents cmbResolution As System.Windows.Forms.ComboBox
+    Friend WithEvents mnuCommReset As System.Windows.Forms.MenuItem
+    Friend WithEvents Label1 As System.Windows.Forms.Label
+    Friend WithEvents Label4 As System.Windows.Forms.Label
+    Friend WithEvents cmbDD_Coding As System.Windows.Forms.ComboBox
+    Friend WithEvents Label12 As System.Windows.Forms.Label
+    Friend WithEvents Label15 As System.Windows.Forms.Label
+    Friend WithEvents Label6 As System.Windows.Forms.Label
+    Friend WithEvents Label7 As System.Windows.Forms.Label
+    Friend WithEvents cmbDD_Func As System.Windows.Forms.ComboBox
+    Friend WithEvents Label19 As System.Windows.Forms.Label
+    Friend WithEvents nudZeroOut As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudFullOut As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label33 As System.Windows.Forms.Label
+    Friend WithEvents Label32 As System.Windows.Forms.Label
+    Friend WithEvents Label24 As System.Windows.Forms.Label
+    Friend WithEvents lblSpl2 As System.Windows.Forms.Label
+    Friend WithEvents lblSpl1 As System.Windows.Forms.Label
+    Friend WithEvents chkErrorChecksum As System.Windows.Forms.CheckBox
+    Friend WithEvents chkErrorWire As System.Windows.Forms.CheckBox
+    Friend WithEvents chkErrorMagnet As System.Windows.Forms.CheckBox
+    Friend WithEvents Label27 As System.Windows.Forms.Label
+    Friend WithEvents lblMoniU1 As System.Windows.Forms.Label
+    Friend WithEvents lblMoni1 As System.Windows.Forms.Label
+    Friend WithEvents Label35 As System.Windows.Forms.Label
+    Friend WithEvents Label34 As System.Windows.Forms.Label
+    Friend WithEvents Label28 As System.Windows.Forms.Label
+    ''' <summary>
+    ''' A Windows Forms Timer raises Tick on the UI thread. Its handler can therefore touch controls
+    ''' without Invoke, but any slow work inside the tick freezes the whole form until it returns.
+    ''' </summary>
+    Friend WithEvents tmSync As System.Windows.Forms.Timer
+    Friend WithEvents chkHasConnection As System.Windows.Forms.CheckBox
+    Friend WithEvents lblSmpRate As System.Windows.Forms.Label
+    Friend WithEvents mnuCommAllUpdate As System.Windows.Forms.MenuItem
+    Friend WithEvents btnSetZero As System.Windows.Forms.Button
+    Friend WithEvents btnSetFull As System.Windows.Forms.Button
+    Friend WithEvents mnuSetting As System.Windows.Forms.MenuItem
+    Friend WithEvents Label5 As System.Windows.Forms.Label
+    Friend WithEvents gpbQuad As System.Windows.Forms.GroupBox
+    Friend WithEvents cmbQuadFreq As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbAnalogAVG1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbAnalogAVG2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label20 As System.Windows.Forms.Label
+    Friend WithEvents Label31 As System.Windows.Forms.Label
+    Friend WithEvents nudStartMASK As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label39 As System.Windows.Forms.Label
+    Friend WithEvents Label40 As System.Windows.Forms.Label
+    Friend WithEvents lblAnalog1 As System.Windows.Forms.Label
+    Friend WithEvents lblAnalog2 As System.Windows.Forms.Label
+    Friend WithEvents GroupBox1 As System.Windows.Forms.GroupBox
+    Friend WithEvents chkOutAnalog As System.Windows.Forms.CheckBox
+    Friend WithEvents chkOutDigital As System.Windows.Forms.CheckBox
+    Friend WithEvents nudFullGY As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudZeroGY As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudaZero1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudaGain1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudaGain2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudaZero2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents msgSamplingLimit As System.Windows.Forms.Label
+    Friend WithEvents msgSlaveNotFound As System.Windows.Forms.Label
+    Friend WithEvents msgLineNotFound As System.Windows.Forms.Label
+    Friend WithEvents msgConnect As System.Windows.Forms.Label
+    Friend WithEvents msgDisconnect As System.Windows.Forms.Label
+    Friend WithEvents msgCommError As System.Windows.Forms.Label
+    Friend WithEvents msgCommComplete As System.Windows.Forms.Label
+    Friend WithEvents mnuTestCommTest As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuTest As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuTestSaveData As System.Windows.Forms.MenuItem
+    Friend WithEvents mnuTestLoadData As System.Windows.Forms.MenuItem
+    Friend WithEvents Label10 As System.Windows.Forms.Label
+    Friend WithEvents Label18 As System.Windows.Forms.Label
+    Friend WithEvents nudVel1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudVel2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cmbFunction1 As System.Windows.Forms.ComboBox
+    Friend WithEvents cmbFunction2 As System.Windows.Forms.ComboBox
+    Friend WithEvents Label22 As System.Windows.Forms.Label
+    Friend WithEvents Label30 As System.Windows.Forms.Label
+    Friend WithEvents Label41 As System.Windows.Forms.Label
+    Friend WithEvents Label42 As System.Windows.Forms.Label
+    Friend WithEvents nudUaFull1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudUaZero1 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudUaZero2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label43 As System.Windows.Forms.Label
+    Friend WithEvents nudUaFull2 As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
+    Friend WithEvents TabControl3 As System.Windows.Forms.TabControl
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents lblULogicPolarity As System.Windows.Forms.Label
+    ''' <summary>
+    ''' Many settings appear twice, once under a plain name and once under a U-prefixed twin (for
+    ''' example cmbLogicPolarity and cmbULogicPolarity, or chkZeroR1check and chkUZeroR1check). A
+    ''' change made to one control of a pair leaves its twin untouched.
+    ''' </summary>
+    Friend WithEvents tbFactory As System.Windows.Forms.TabPage
+    Friend WithEvents tbUser As System.Windows.Forms.TabPage
+    Friend WithEvents tbMonitor As System.Windows.Forms.TabPage
+    Friend WithEvents tbBasic As System.Windows.Forms.TabPage
+    Friend WithEvents tbAnalog As System.Windows.Forms.TabPage
+    Friend WithEvents tbDigital As System.Windows.Forms.TabPage
+    Friend WithEvents cmbULogicPolarity As System.Windows.Forms.ComboBox
+    Friend WithEvents nudUZeroOUT As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudUFullOUT As System.Windows.Forms.NumericUpDown
+    Friend WithEvents cmbUDD_Coding As System.Windows.Forms.ComboBox
+    Friend WithEvents mnuCommAllDownload As System.Windows.Forms.MenuItem
+    Friend WithEvents btnCopyF2U As System.Windows.Forms.Button
+    Friend WithEvents lblCalDZero As System.Windows.Forms.Label
+    Friend WithEvents lblCalDFull As System.Windows.Forms.Label
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents lblLispversion As System.Windows.Forms.Label
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents Label51 As System.Windows.Forms.Label
+    Friend WithEvents cmbUResolution As System.Windows.Forms.ComboBox
+    Friend WithEvents Label52 As System.Windows.Forms.Label
+    Friend WithEvents chkNoiseCancel As System.Windows.Forms.CheckBox
+    Friend WithEvents Label53 As System.Windows.Forms.Label
+    Friend WithEvents chkZeroOnError As System.Windows.Forms.CheckBox
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents chkErrorTDC As System.Windows.Forms.CheckBox
+    Friend WithEvents cmbUSync As System.Windows.Forms.ComboBox
+    Friend WithEvents Label56 As System.Windows.Forms.Label
+    Friend WithEvents cmbUQuadFreq As System.Windows.Forms.ComboBox
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents chkUSSI_Enable As System.Windows.Forms.CheckBox
+    Friend WithEvents chkUQuadEnable As System.Windows.Forms.CheckBox
+    Friend WithEvents chkEnableLinearity As System.Windows.Forms.CheckBox
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents chkIgnoreAC As System.Windows.Forms.CheckBox
+    Friend WithEvents chkFactoryAlarmPol As System.Windows.Forms.CheckBox
+    Friend WithEvents lblFirmware As System.Windows.Forms.Label
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents chkErrorAC As System.Windows.Forms.CheckBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents nudUFullGY As System.Windows.Forms.NumericUpDown
+    Friend WithEvents nudUZeroGY As System.Windows.Forms.NumericUpDown
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents gpbUCommon As System.Windows.Forms.GroupBox
+    Friend WithEvents gpbUDigital As System.Windows.Forms.GroupBox
+    Friend WithEvents gpbUAnalog As System.Windows.Forms.GroupBox
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents chkUEnableLinearity As System.Windows.Forms.CheckBox
+    Friend WithEvents chkUIgnoreAC As System.Windows.Forms.CheckBox
+    Friend WithEvents chkUNoiseCancel As System.Windows.Forms.CheckBox
+    Friend WithEvents Label63 As System.Windows.Forms.Label
+    Friend WithEvents Label65 As System.Windows.Forms.Label
+    Friend WithEvents Label64 As System.Windows.Forms.Label
+    Friend WithEvents Label66 As System.Windows.Forms.Label
+    Friend WithEvents Label67 As System.Windows.Forms.Label
+    Friend WithEvents chkUZeroOnError As System.Windows.Forms.CheckBox
+    Friend WithEvents cmbUSampling As System.Windows.Forms.ComboBox
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label69 As System.Windows.Forms.Label
+    Friend WithEvents Label68 As System.Windows.Forms.Label
+    ''' <summary>
+    ''' This field is a plain System.Data.DataSet. It is not the DataSet1 named as the type of dtSet
+    ''' below, because an As clause resolves only type names.
+    ''' </summary>
+    Friend WithEvents DataSet1 As System.Data.DataSet
+    Friend WithEvents tblSampling As System.Data.DataTable
+    Friend WithEvents ID As System.Data.DataColumn
+    Friend WithEvents Sampling As System.Data.DataColumn
+    Friend WithEvents chkToggleAlarm As System.Windows.Forms.CheckBox
+    Friend WithEvents chkUToggleAlarm As System.Windows.Forms.CheckBox
+    Friend WithEvents txtDD_Coding As System.Windows.Forms.TextBox
+    Friend WithEvents txtLogicPolarity As System.Windows.Forms.TextBox
+    Friend WithEvents txtULogicPolarity As System.Windows.Forms.TextBox
+    Friend WithEvents txtUDD_Coding As System.Windows.Forms.TextBox
+    Friend WithEvents mnuReport As System.Windows.Forms.MenuItem
+    Friend WithEvents chkInitAbsOut As System.Windows.Forms.CheckBox
+    Friend WithEvents chkUInitAbsOut As System.Windows.Forms.CheckBox
+    Friend WithEvents cmbssibit As System.Windows.Forms.ComboBox
+    Friend WithEvents Label38 As System.Windows.Forms.Label
+    Friend WithEvents cmbUssibit As System.Windows.Forms.ComboBox
+    Friend WithEvents Label50 As System.Windows.Forms.Label
+    Friend WithEvents chkVelretiaCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents Label70 As System.Windows.Forms.Label
+    Friend WithEvents chkUVelretiaCheck As System.Windows.Forms.CheckBox
+    Friend WithEvents Label71 As System.Windows.Forms.Label
+    Friend WithEvents chkUserAlarmPol As System.Windows.Forms.CheckBox
+    Friend WithEvents Label21 As System.Windows.Forms.Label
+    Friend WithEvents chkUZeroR1check As System.Windows.Forms.CheckBox
+    Friend WithEvents Label72 As System.Windows.Forms.Label
+    Friend WithEvents chkZeroR1check As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox2 As System.Windows.Forms.CheckBox
+    Friend WithEvents CheckBox1 As System.Windows.Forms.CheckBox
+    Friend WithEvents Label74 As System.Windows.Forms.Label
+    Friend WithEvents chkZeroR5check As System.Windows.Forms.CheckBox
+    Friend WithEvents chkZeroR2check As System.Windows.Forms.CheckBox
+    Friend WithEvents Label76 As System.Windows.Forms.Label
+    Friend WithEvents Label75 As System.Windows.Forms.Label
+    Friend WithEvents chkUZeroR5check As System.Windows.Forms.CheckBox
+    Friend WithEvents chkUZeroR2check As System.Windows.Forms.CheckBox
+    Friend WithEvents Label78 As System.Windows.Forms.Label
+    Friend WithEvents Label77 As System.Windows.Forms.Label
+    Friend WithEvents IC_MCB As System.Windows.Forms.CheckBox
+    Friend WithEvents chkMaxError As System.Windows.Forms.CheckBox
+    Friend WithEvents chkUMaxError As System.Windows.Forms.CheckBox
+    Friend WithEvents Label79 As System.Windows.Forms.Label
+    Friend WithEvents cmbExaParity As System.Windows.Forms.ComboBox
+    Friend WithEvents Label80 As System.Windows.Forms.Label
+    Friend WithEvents cmbUExaParity As System.Windows.Forms.ComboBox
+    Friend WithEvents chkErrorBit As System.Windows.Forms.CheckBox
+    Friend WithEvents chkUErrorBit As System.Windows.Forms.CheckBox
+    Friend WithEvents LinRead As System.Windows.Forms.MenuItem
+    Friend WithEvents LinWrite As System.Windows.Forms.MenuItem
+    Friend WithEvents Label82 As System.Windows.Forms.Label
+    Friend WithEvents Label81 As System.Windows.Forms.Label
+    Friend WithEvents chkFTipMask As System.Windows.Forms.CheckBox
+    Friend WithEvents Label83 As System.Windows.Forms.Label
+    Friend WithEvents chkUTipMask As System.Windows.Forms.CheckBox
+    Friend WithEvents chkOutUART As System.Windows.Forms.CheckBox
+    Friend WithEvents UGYfile As System.Windows.Forms.Button
+    Friend WithEvents Label73 As System.Windows.Forms.Label
+
+    ''' <summary>
+    ''' Being Public lets other code read the connection state. It starts as False.
+    ''' </summary>
+    Public IsConnect As Boolean   'Variable for connected status
+    Private Serial As String      'Serial no of the device connected
+    ''' <summary>
+    ''' This holds Nothing until an instance is assigned, and any call made through it before then
+    ''' throws NullReferenceException.
+    ''' </summary>
+    Private GYcfg As VELNELIO.LiSP.USB 'USB comm. Object instance
+
+    ''' <summary>
+    ''' A class-level Dim is Private, and a Boolean starts as False.
+    ''' </summary>
+    Private UpdateParam As Boolean
+    ''' <summary>
+    ''' An Integer field starts at 0, so this must hold a real rate before it is used as a divisor.
+    ''' Integer division by 0 throws DivideByZeroException.
+    ''' </summary>
+    Dim SmpRate As Integer        'Sampling Rate
+
+    ''' <summary>
+    ''' This starts as Nothing rather than an empty string, so string methods called on it before
+    ''' assignment throw.
+    ''' </summary>
+    Dim OrgFileName As String
+    ''' <summary>
+    ''' An ArrayList is untyped, so each element has to be cast back to its control type when read.
+    ''' Both lists stay Nothing until created with New, and Add on either one before that throws.
+    ''' </summary>
+    Dim VerifyControls As ArrayList
+    Dim UVerifyControls As ArrayList
+
+    Public GUI As Boolean 'True when Comm through USB
+    Public CommCableType As VELNELIO.LiSP.USB.CommHardware
+    ''' <summary>
+    ''' Decimal keeps decimal fractions exact, so comparing a version against a literal such as 1.1
+    ''' does not suffer binary rounding. The value is 0 until assigned.
+    ''' </summary>
+    Public FirmVersion As Decimal
+    Dim Disconnect_Delay As Integer 'Time delay (counter) before Form Disconnect checking
+    Public LispVersion As Long
+    ''' <summary>
+    ''' A StreamWriter buffers its output, so text reaches the file only on Flush, Close or Dispose.
+    ''' An unclosed writer can therefore leave the file short or still locked.
+    ''' </summary>
+    Dim sw As StreamWriter
+
+    ''' <summary>
+    ''' This starts at 0 like every Integer field.
+    ''' </summary>
+    Dim Skip As Integer
+    ''' <summary>
+    ''' Long is 64-bit, so values here are not bound by the 32-bit Integer range.
+    ''' </summary>
+    Public uPitch As Long
+    Public uaddPitch As Long
+    Public uaddsto As Long
+    ''' <summary>
+    ''' Both arrays are Nothing until sized with ReDim or assigned, and reading Length or indexing
+    ''' them before that throws. Being Public, their references can be replaced from outside the
+    ''' form.
+    ''' </summary>
+    Public lin_tab_COMP() As Integer
+    Public lin_tab_BASE() As Integer
+    ''' <summary>
+    ''' DataSet1 here names a type, not the DataSet1 field above, so dtSet and that field are
+    ''' separate objects. dtSet stays Nothing until it is assigned.
+    ''' </summary>
+    Public dtSet As DataSet1
+
+    ''' <summary>
+    ''' All of these flags start as False, so any check that reads one before it has been assigned
+    ''' takes the False branch.
+    ''' </summary>
+    Dim lispResolution As Boolean  'used for checking of LiSP Resolution
+    Dim zeroR1 As Boolean  'used for checking the status of zeroing the reserved bits in TabPage Logic Polarity
+    Dim zeroR2 As Boolean  'used for checking the status of zeroing the reserved bits in TabPage Logic Polarity
+    Dim zeroR5 As Boolean  'used for checking the status of zeroing the reserved bits in TabPage Logic Polarity
+    Dim zeroUresolution As Boolean  'used for checking of LiSP Absolute Resolution
+    Dim zeroU2resolution As Boolean  'used for checking of LiSP Absolute Resolution
+    Dim zeroU5resolution As Boolean  'used for checking of LiSP Absolute Resolution
+
+    ''' <summary>
+    ''' These mirror the zeroU flags above one for one, and they also start as False.
+    ''' </summary>
+    Dim zeroFresolution As Boolean  'used for checking of LiSP Absolute Resolution
+    Dim zeroF2resolution As Boolean  'used for checking of LiSP Absolute Resolution
+    Dim zeroF5resolution As Boolean  'used for checking of LiSP Absolute Resolution
+
+End Class
