@@ -1,0 +1,67 @@
+#!/usr/bin/env bash
+# Builds, tests and starts the programs with the stand-ins they need (see README.md).
+#   bash run.sh test                      build everything, run all tests, print "N passed, N failed"
+#   bash run.sh GYConfig                  the user tool, against the stand-in sensor
+#   bash run.sh LiSPHOST [window [args]]  the factory tool (frmHome) or one of its windows
+set -euo pipefail
+cd "$(dirname "$0")"
+top=$PWD
+export MONO_IOMAP=all
+shim=$top/stubs/ptyshim/bin/ptyshim.so
+xunit=${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
+pids=()
+trap 'for p in "${pids[@]}"; do kill "$p" 2>/dev/null || true; done' EXIT
+
+build() {
+  mkdir -p "$(dirname "$shim")"
+  gcc -shared -fPIC -o "$shim" stubs/ptyshim/ptyshim.c -ldl
+  dotnet build LiSP.slnx -nologo -v q
+}
+
+# A socat pty pair: the program's end /dev/ttyUSB$1, the device's /dev/ttyUSB$(($1+1)),
+# then the stand-in device program $2 (with arguments) on the device's end.
+line() {
+  local n=$1; shift
+  socat pty,raw,echo=0,link=/dev/ttyUSB$n pty,raw,echo=0,link=/dev/ttyUSB$((n+1)) & pids+=($!)
+  for _ in $(seq 50); do [ -e /dev/ttyUSB$((n+1)) ] && break; sleep 0.1; done
+  if [ $# -gt 0 ]; then mono "$top/$1" /dev/ttyUSB$((n+1)) "${@:2}" & pids+=($!); fi
+}
+
+# Windows need a display: without one, an Xvfb of its own on the first free number.
+display() {
+  if [ -z "${DISPLAY:-}" ]; then
+    local n=90
+    while [ -e /tmp/.X$n-lock ]; do n=$((n+1)); done
+    Xvfb :$n -screen 0 1280x1024x24 -nolisten tcp >/dev/null 2>&1 & pids+=($!)
+    for _ in $(seq 100); do [ -S /tmp/.X11-unix/X$n ] && break; sleep 0.1; done
+    export DISPLAY=:$n
+  fi
+}
+
+sensor=stubs/SensorStandIn/bin/Debug/net48/SensorStandIn.exe
+
+case "${1:-test}" in
+  test)
+    build
+    out=$(mktemp)
+    status=0
+    display
+    for dll in tests/*/bin/Debug/net48/*.Tests.dll; do
+      LD_PRELOAD=$shim mono "$xunit" "$dll" 2>&1 | tee -a "$out" || status=1
+    done
+    awk '/Total:/ { gsub(",", ""); for (i = 1; i <= NF; i++) { if ($i == "Total:") t += $(i+1); if ($i == "Errors:" || $i == "Failed:") f += $(i+1) } }
+         END { printf "%d passed, %d failed\n", t - f, f }' "$out"
+    exit $status ;;
+  GYConfig)
+    display
+    line 40 $sensor
+    cd 003_GYConfig/src/bin/Debug/net48 && LD_PRELOAD=$shim mono GYConfig.exe ;;
+  LiSPHOST)
+    display
+    case "${2:-frmHome}" in
+      Test) line 40 $sensor --echo ;;
+      frmHome|frmUserView) line 40 $sensor ;;
+    esac
+    cd 007_LiSPHOST/src/bin/Debug/net48 && LD_PRELOAD=$shim mono LiSPHOST.exe "${@:2}" ;;
+  *) echo "usage: bash run.sh [test | GYConfig | LiSPHOST [window [args]]]" >&2; exit 2 ;;
+esac

@@ -1,0 +1,68 @@
+Imports System.IO
+Imports System.Threading
+
+''' <summary>
+''' Starts a socat pty pair (the program's end at /dev/ttyUSB{n}, the device's at /dev/ttyUSB{n+1})
+''' and, when given, a stand-in device program from stubs/ on the device's end. Dispose ends both.
+''' </summary>
+Public Class PtyLine
+    Implements IDisposable
+
+    Public ReadOnly Port As String
+    Public ReadOnly DevicePort As String
+    Private ReadOnly Procs As New List(Of Process)
+
+    Public Sub New(ByVal n As Integer, Optional ByVal Device As String = Nothing, Optional ByVal DeviceArgs As String = "")
+        Port = "/dev/ttyUSB" & n
+        DevicePort = "/dev/ttyUSB" & (n + 1)
+        RemoveLinks()
+        Procs.Add(Process.Start("socat", String.Format("pty,raw,echo=0,link={0} pty,raw,echo=0,link={1}", Port, DevicePort)))
+        Dim Until As DateTime = DateTime.Now.AddSeconds(10)
+        While Not (File.Exists(Port) AndAlso File.Exists(DevicePort)) AndAlso DateTime.Now < Until
+            Thread.Sleep(50)
+        End While
+        If Device IsNot Nothing Then
+            Procs.Add(Process.Start("mono", String.Format("""{0}"" {1} {2}", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, Device), DevicePort, DeviceArgs)))
+            Thread.Sleep(1500)
+        End If
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        For Each p As Process In Procs
+            If Not p.HasExited Then p.Kill()
+            p.WaitForExit()
+        Next
+        Procs.Clear()
+        RemoveLinks()
+    End Sub
+
+    ''' <summary>A killed socat leaves its links behind.</summary>
+    Private Sub RemoveLinks()
+        File.Delete(Port)
+        File.Delete(DevicePort)
+    End Sub
+End Class
+
+''' <summary>The stand-in sensor on /dev/ttyUSB40 for every test of the sensor collection.</summary>
+Public Class SensorFixture
+    Inherits PtyLine
+    Public Sub New()
+        MyBase.New(40, "SensorStandIn.exe")
+    End Sub
+End Class
+
+<CollectionDefinition("Sensor")>
+Public Class SensorCollection
+    Implements ICollectionFixture(Of SensorFixture)
+End Class
+
+Public Module UI
+    ''' <summary>Lets the form's message loop run for the given time.</summary>
+    Public Sub Pump(ByVal ms As Integer)
+        Dim Until As DateTime = DateTime.Now.AddMilliseconds(ms)
+        Do
+            System.Windows.Forms.Application.DoEvents()
+            Thread.Sleep(10)
+        Loop While DateTime.Now < Until
+    End Sub
+End Module
