@@ -116,8 +116,8 @@ Partial Public Class frmUserView
     'Monitor------------------------------------------------
     Private Sub tmSync_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmSync.Tick
 
-        Dim Config As VELNELIO.LiSP.Common.Std_DO_Config = VELNELIO.LiSP.Common.get_Factory_Standard_DO_Config(GYcfg)
-        Dim General As VELNELIO.LiSP.Common.General_Reg = VELNELIO.LiSP.Common.get_Factory_General_Reg_Config(GYcfg)
+        Dim Config As VELNELIO.LiSP.Common.Std_DO_Config = VELNELIO.LiSP.Common.Factory_Standard_DO_Config(GYcfg)
+        Dim General As VELNELIO.LiSP.Common.General_Reg = VELNELIO.LiSP.Common.Factory_General_Reg_Config(GYcfg)
 
 
         Dim User As String = SystemInformation.UserName
@@ -301,7 +301,7 @@ Partial Public Class frmUserView
     End Sub
 
     Public Function GetGYSample(ByVal ch As Byte) As Long
-        Return VELNELIO.LiSP.Common.Status.get_sample(GYcfg, ch)
+        Return VELNELIO.LiSP.Common.Status.sample(GYcfg, ch)
     End Function
 
     Private Sub UpdateMonitor()
@@ -316,7 +316,7 @@ Partial Public Class frmUserView
         ' Indexed by the user resolution setting, so the index must be 0 to 7. With resolution 2
         ' and DigOut 1234, the display is 1234 * 20 / 1000 = 24.680.
         Dim DOAlertBand As Integer() = New Integer() {100, 50, 20, 10, 6, 5, 2, 1} 'ごとの表示仕様による掛け算。
-        Dim aSFU As VELNELIO.LiSP.Common.Std_DO_Config = VELNELIO.LiSP.Common.get_User_Standard_DO_Config(GYcfg)
+        Dim aSFU As VELNELIO.LiSP.Common.Std_DO_Config = VELNELIO.LiSP.Common.User_Standard_DO_Config(GYcfg)
         ' SysError holds the user resolution index here and selects the DOAlertBand multiplier.
         SysError = aSFU.Resolution
 
@@ -325,12 +325,12 @@ Partial Public Class frmUserView
         ReDim AOFull(1)
 
         For i As Integer = 0 To 1
-            AnOut(i) = VELNELIO.LiSP.Common.Status.get_AnalogOut(GYcfg, i)
-            AOZero(i) = VELNELIO.LiSP.Common.FactoryConfig.get_aZero(GYcfg, i)
-            AOFull(i) = VELNELIO.LiSP.Common.FactoryConfig.get_aFull(GYcfg, i)
+            AnOut(i) = VELNELIO.LiSP.Common.Status.AnalogOut(GYcfg, i)
+            AOZero(i) = VELNELIO.LiSP.Common.FactoryConfig.aZero(GYcfg, i)
+            AOFull(i) = VELNELIO.LiSP.Common.FactoryConfig.aFull(GYcfg, i)
         Next
 
-        DigOut = VELNELIO.LiSP.Common.Status.get_DigitalOut(GYcfg)
+        DigOut = VELNELIO.LiSP.Common.Status.DigitalOut(GYcfg)
 
         If IsNumeric(AnOut(0)) And chkOutAnalog.Checked = True Then
             ' Shows the output as a percentage between factory zero and full. With zero 1000, full
@@ -365,7 +365,7 @@ Partial Public Class frmUserView
             End If
         End If
 
-        last_state = VELNELIO.LiSP.Common.get_SysError2(GYcfg)
+        last_state = VELNELIO.LiSP.Common.SysError2(GYcfg)
         chkErrorChecksum.Checked = last_state.ChecksumError
         chkWireFault.Checked = last_state.WireError
         chkErrorMagnet.Checked = last_state.MagnetError
@@ -571,21 +571,21 @@ Partial Public Class frmUserView
         startup = False
         tmSync.Enabled = False
         UpdateParam = True
-        nudUZeroGY.Value = VELNELIO.LiSP.Common.FactoryConfig.get_ZeroGY(GYcfg)
-        nudUFullGY.Value = VELNELIO.LiSP.Common.FactoryConfig.get_FullGY(GYcfg)
+        nudUZeroGY.Value = VELNELIO.LiSP.Common.FactoryConfig.ZeroGY(GYcfg)
+        nudUFullGY.Value = VELNELIO.LiSP.Common.FactoryConfig.FullGY(GYcfg)
         labZeroGY.Text = CStr(nudUZeroGY.Value)
         labFullGY.Text = CStr(nudUFullGY.Value)
 
-        nudUaZero1.Value = VELNELIO.LiSP.Common.FactoryConfig.get_aZero(GYcfg, 0)
-        nudUaZero2.Value = VELNELIO.LiSP.Common.FactoryConfig.get_aZero(GYcfg, 1)
-        nudUaFull1.Value = VELNELIO.LiSP.Common.FactoryConfig.get_aFull(GYcfg, 0)
-        nudUaFull2.Value = VELNELIO.LiSP.Common.FactoryConfig.get_aFull(GYcfg, 1)
+        nudUaZero1.Value = VELNELIO.LiSP.Common.FactoryConfig.aZero(GYcfg, 0)
+        nudUaZero2.Value = VELNELIO.LiSP.Common.FactoryConfig.aZero(GYcfg, 1)
+        nudUaFull1.Value = VELNELIO.LiSP.Common.FactoryConfig.aFull(GYcfg, 0)
+        nudUaFull2.Value = VELNELIO.LiSP.Common.FactoryConfig.aFull(GYcfg, 1)
 
-        nudUZeroOUT.Value = VELNELIO.LiSP.Common.FactoryConfig.get_ZeroOut(GYcfg)
-        nudUFullOUT.Value = VELNELIO.LiSP.Common.FactoryConfig.get_FullOut(GYcfg)
+        nudUZeroOUT.Value = VELNELIO.LiSP.Common.FactoryConfig.ZeroOut(GYcfg)
+        nudUFullOUT.Value = VELNELIO.LiSP.Common.FactoryConfig.FullOut(GYcfg)
 
-        Dim Config As VELNELIO.LiSP.Common.Std_DO_Config = VELNELIO.LiSP.Common.get_Factory_Standard_DO_Config(GYcfg)
-        Dim General As VELNELIO.LiSP.Common.General_Reg = VELNELIO.LiSP.Common.get_Factory_General_Reg_Config(GYcfg)
+        Dim Config As VELNELIO.LiSP.Common.Std_DO_Config = VELNELIO.LiSP.Common.Factory_Standard_DO_Config(GYcfg)
+        Dim General As VELNELIO.LiSP.Common.General_Reg = VELNELIO.LiSP.Common.Factory_General_Reg_Config(GYcfg)
 
 
         NoiseCancel.Checked = General.NC_Disable
@@ -703,17 +703,17 @@ Partial Public Class frmUserView
         UpdateParam = True
         Dim AOZ As Decimal, AOF As Decimal, NAZ As Decimal, NAF As Decimal, DCZ As Decimal, DCF As Decimal
 
-        AOZ = VELNELIO.LiSP.Common.UserConfig.get_ZeroGY(GYcfg)
-        AOF = VELNELIO.LiSP.Common.UserConfig.get_FullGY(GYcfg)
+        AOZ = VELNELIO.LiSP.Common.UserConfig.ZeroGY(GYcfg)
+        AOF = VELNELIO.LiSP.Common.UserConfig.FullGY(GYcfg)
 
-        DCZ = VELNELIO.LiSP.Common.FactoryConfig.get_aZero(GYcfg, 0)
-        DCF = VELNELIO.LiSP.Common.FactoryConfig.get_aFull(GYcfg, 0)
-        NAZ = VELNELIO.LiSP.Common.UserConfig.get_aZero(GYcfg, 0)
-        NAF = VELNELIO.LiSP.Common.UserConfig.get_aFull(GYcfg, 0)
+        DCZ = VELNELIO.LiSP.Common.FactoryConfig.aZero(GYcfg, 0)
+        DCF = VELNELIO.LiSP.Common.FactoryConfig.aFull(GYcfg, 0)
+        NAZ = VELNELIO.LiSP.Common.UserConfig.aZero(GYcfg, 0)
+        NAF = VELNELIO.LiSP.Common.UserConfig.aFull(GYcfg, 0)
 
-        Dim Denom As Decimal = (VELNELIO.LiSP.Common.UserConfig.get_FullOut(GYcfg) - VELNELIO.LiSP.Common.UserConfig.get_ZeroOut(GYcfg))
+        Dim Denom As Decimal = (VELNELIO.LiSP.Common.UserConfig.FullOut(GYcfg) - VELNELIO.LiSP.Common.UserConfig.ZeroOut(GYcfg))
 
-        Dim PAnOut As Decimal = VELNELIO.LiSP.Common.Status.get_sample(GYcfg, 0) + ((nudZeroOffset1.Value * 1000 / Denom) * (AOF - AOZ))
+        Dim PAnOut As Decimal = VELNELIO.LiSP.Common.Status.sample(GYcfg, 0) + ((nudZeroOffset1.Value * 1000 / Denom) * (AOF - AOZ))
 
         'NFG(New User Full Gage):aFull
 
@@ -728,8 +728,8 @@ Partial Public Class frmUserView
         nudUaZero1.Value = NZG
         nudUaFull1.Value = newNAF
 
-        VELNELIO.LiSP.Common.UserConfig.set_aZero(GYcfg, 0, Convert.ToInt32(nudUaZero1.Value))
-        VELNELIO.LiSP.Common.UserConfig.set_aFull(GYcfg, 0, Convert.ToInt32(nudUaFull1.Value))
+        VELNELIO.LiSP.Common.UserConfig.aZero(GYcfg, 0) = Convert.ToInt32(nudUaZero1.Value)
+        VELNELIO.LiSP.Common.UserConfig.aFull(GYcfg, 0) = Convert.ToInt32(nudUaFull1.Value)
         UpdateParam = False
         tmSync.Enabled = True
     End Sub
@@ -748,15 +748,15 @@ Partial Public Class frmUserView
         UpdateParam = True
         Dim AOZ As Decimal, AOF As Decimal, NAZ As Decimal, NAF As Decimal, DCZ As Decimal, DCF As Decimal
 
-        AOZ = VELNELIO.LiSP.Common.UserConfig.get_ZeroGY(GYcfg)
-        AOF = VELNELIO.LiSP.Common.UserConfig.get_FullGY(GYcfg)
-        DCZ = VELNELIO.LiSP.Common.FactoryConfig.get_aZero(GYcfg, 0)
-        DCF = VELNELIO.LiSP.Common.FactoryConfig.get_aFull(GYcfg, 0)
-        NAZ = VELNELIO.LiSP.Common.UserConfig.get_aZero(GYcfg, 0)
-        NAF = VELNELIO.LiSP.Common.UserConfig.get_aFull(GYcfg, 0)
+        AOZ = VELNELIO.LiSP.Common.UserConfig.ZeroGY(GYcfg)
+        AOF = VELNELIO.LiSP.Common.UserConfig.FullGY(GYcfg)
+        DCZ = VELNELIO.LiSP.Common.FactoryConfig.aZero(GYcfg, 0)
+        DCF = VELNELIO.LiSP.Common.FactoryConfig.aFull(GYcfg, 0)
+        NAZ = VELNELIO.LiSP.Common.UserConfig.aZero(GYcfg, 0)
+        NAF = VELNELIO.LiSP.Common.UserConfig.aFull(GYcfg, 0)
 
-        Dim Denom As Decimal = (VELNELIO.LiSP.Common.UserConfig.get_FullOut(GYcfg) - VELNELIO.LiSP.Common.UserConfig.get_ZeroOut(GYcfg))
-        Dim PAnOut As Decimal = VELNELIO.LiSP.Common.Status.get_sample(GYcfg, 0) + ((nudFullOffset1.Value * 1000 / Denom) * (AOF - AOZ))
+        Dim Denom As Decimal = (VELNELIO.LiSP.Common.UserConfig.FullOut(GYcfg) - VELNELIO.LiSP.Common.UserConfig.ZeroOut(GYcfg))
+        Dim PAnOut As Decimal = VELNELIO.LiSP.Common.Status.sample(GYcfg, 0) + ((nudFullOffset1.Value * 1000 / Denom) * (AOF - AOZ))
 
         Dim NFG As Decimal = ((DCZ - NAZ) / (NAF - NAZ)) * (AOF - AOZ) + AOZ
 
@@ -766,8 +766,8 @@ Partial Public Class frmUserView
         nudUaZero1.Value = NZG
         nudUaFull1.Value = newNAF
 
-        VELNELIO.LiSP.Common.UserConfig.set_aZero(GYcfg, 0, Convert.ToInt32(nudUaZero1.Value))
-        VELNELIO.LiSP.Common.UserConfig.set_aFull(GYcfg, 0, Convert.ToInt32(nudUaFull1.Value))
+        VELNELIO.LiSP.Common.UserConfig.aZero(GYcfg, 0) = Convert.ToInt32(nudUaZero1.Value)
+        VELNELIO.LiSP.Common.UserConfig.aFull(GYcfg, 0) = Convert.ToInt32(nudUaFull1.Value)
         UpdateParam = False
         tmSync.Enabled = True
     End Sub

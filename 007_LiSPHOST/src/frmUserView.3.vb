@@ -18,17 +18,17 @@ Partial Public Class frmUserView
         Dim Y2 As Decimal
         Dim X2 As Decimal
         Dim k As Decimal
-        Y1 = GYcfg.UserConfig.ZeroGY
-        Y2 = GYcfg.UserConfig.FullGY
-        a1 = GYcfg.FactoryConfig.aZero(1)
-        a2 = GYcfg.FactoryConfig.aFull(1)
-        X1 = GYcfg.UserConfig.aZero(1)
-        X2 = GYcfg.UserConfig.aFull(1)
-        k = GYcfg.UserConfig.FullOut - GYcfg.UserConfig.ZeroOut
+        Y1 = UserConfig.ZeroGY(GYcfg)
+        Y2 = UserConfig.FullGY(GYcfg)
+        a1 = FactoryConfig.aZero(GYcfg, 1)
+        a2 = FactoryConfig.aFull(GYcfg, 1)
+        X1 = UserConfig.aZero(GYcfg, 1)
+        X2 = UserConfig.aFull(GYcfg, 1)
+        k = UserConfig.FullOut(GYcfg) - UserConfig.ZeroOut(GYcfg)
         ' The offset box is scaled to position units: offset * 1000 / k * (Y2 - Y1), where k is
         ' the user digital span. With offset 0.5, k 10000, and Y1 0 to Y2 20000, that adds 1000 to
         ' the current sample.
-        b2 = GYcfg.Status.sample(0) + nudZeroOffset2.Value * 1000 / k * (Y2 - Y1)
+        b2 = Status.sample(GYcfg, 0) + nudZeroOffset2.Value * 1000 / k * (Y2 - Y1)
         ' Y is the position at which the current user line for analog 2 outputs the factory full
         ' value a2. This assumes X2 differs from X1, because Decimal division by zero throws.
         Y = (a2 - X1) / (X2 - X1) * (Y2 - Y1) + Y1
@@ -41,8 +41,8 @@ Partial Public Class frmUserView
         a1 = (a2 - a1) / (Y - b2) * (Y2 - b2) + a1
         nudUaZero2.Value = b1
         nudUaFull2.Value = a1
-        GYcfg.UserConfig.aZero(1) = nudUaZero2.Value
-        GYcfg.UserConfig.aFull(1) = nudUaFull2.Value
+        UserConfig.aZero(GYcfg, 1) = nudUaZero2.Value
+        UserConfig.aFull(GYcfg, 1) = nudUaFull2.Value
         UpdateParam = False
         tmSync.Enabled = True
     End Sub
@@ -58,22 +58,22 @@ Partial Public Class frmUserView
         Dim Y2 As Decimal
         Dim X2 As Decimal
         Dim k As Decimal
-        Y1 = GYcfg.UserConfig.ZeroGY
-        Y2 = GYcfg.UserConfig.FullGY
-        a1 = GYcfg.FactoryConfig.aZero(1)
-        a2 = GYcfg.FactoryConfig.aFull(1)
-        X1 = GYcfg.UserConfig.aZero(1)
-        X2 = GYcfg.UserConfig.aFull(1)
-        k = GYcfg.UserConfig.FullOut - GYcfg.UserConfig.ZeroOut
-        b2 = GYcfg.Status.sample(0) + nudFullOffset2.Value * 1000 / k * (Y2 - Y1)
+        Y1 = UserConfig.ZeroGY(GYcfg)
+        Y2 = UserConfig.FullGY(GYcfg)
+        a1 = FactoryConfig.aZero(GYcfg, 1)
+        a2 = FactoryConfig.aFull(GYcfg, 1)
+        X1 = UserConfig.aZero(GYcfg, 1)
+        X2 = UserConfig.aFull(GYcfg, 1)
+        k = UserConfig.FullOut(GYcfg) - UserConfig.ZeroOut(GYcfg)
+        b2 = Status.sample(GYcfg, 0) + nudFullOffset2.Value * 1000 / k * (Y2 - Y1)
         ' b1 is the position at which the current user line outputs the factory zero a1. The new
         ' line runs through (b1, a1) and (b2, a2), so the shifted current position now gives the
         ' factory full output. This needs b2 to differ from b1.
         b1 = (a1 - X1) / (X2 - X1) * (Y2 - Y1) + Y1
         nudUaZero2.Value = (a2 - a1) / (b2 - b1) * (Y1 - b1) + a1
         nudUaFull2.Value = (a2 - a1) / (b2 - b1) * (Y2 - b1) + a1
-        GYcfg.UserConfig.aZero(1) = nudUaZero2.Value
-        GYcfg.UserConfig.aFull(1) = nudUaFull2.Value
+        UserConfig.aZero(GYcfg, 1) = nudUaZero2.Value
+        UserConfig.aFull(GYcfg, 1) = nudUaFull2.Value
         UpdateParam = False
         tmSync.Enabled = True
     End Sub
@@ -86,12 +86,12 @@ Partial Public Class frmUserView
         tmSync.Enabled = False
         UpdateParam = True
 
-        Dim raw As Long = GYcfg.Status.DigitalOut
+        Dim raw As Long = Status.DigitalOut(GYcfg)
         Dim LSB As Long
         Dim Resolution As Byte
         'LSB
         Dim resolutionTable() As Single = {100, 50, 20, 10, 6.25, 5, 2, 1}
-        Resolution = GYcfg.User_Standard_DO_Config.Resolution
+        Resolution = User_Standard_DO_Config(GYcfg).Resolution
         ' The Single product is rounded when stored in a Long. For example, raw 3 at code 4 gives
         ' 3 * 6.25 = 18.75, which becomes 19.
         LSB = raw * resolutionTable(Resolution)
@@ -101,8 +101,8 @@ Partial Public Class frmUserView
         ' while startup is True.
         nudUZeroOUT.Value -= LSB
         nudUFullOUT.Value -= LSB
-        GYcfg.UserConfig.ZeroOut = nudUZeroOUT.Value
-        GYcfg.UserConfig.FullOut = nudUFullOUT.Value
+        UserConfig.ZeroOut(GYcfg) = nudUZeroOUT.Value
+        UserConfig.FullOut(GYcfg) = nudUFullOUT.Value
         UpdateParam = False
         tmSync.Enabled = True
 
@@ -121,19 +121,19 @@ Partial Public Class frmUserView
         tmSync.Enabled = False
         UpdateParam = True
 
-        Y1 = GYcfg.UserConfig.ZeroGY
-        Y2 = GYcfg.UserConfig.FullGY
+        Y1 = UserConfig.ZeroGY(GYcfg)
+        Y2 = UserConfig.FullGY(GYcfg)
 
-        a1 = GYcfg.FactoryConfig.ZeroOut
-        a2 = GYcfg.FactoryConfig.FullOut
+        a1 = FactoryConfig.ZeroOut(GYcfg)
+        a2 = FactoryConfig.FullOut(GYcfg)
 
-        X1 = GYcfg.UserConfig.ZeroOut
-        X2 = GYcfg.UserConfig.FullOut
+        X1 = UserConfig.ZeroOut(GYcfg)
+        X2 = UserConfig.FullOut(GYcfg)
 
-        GYcfg.UserConfig.ZeroGY = CInt(nudUZeroGY.Value)
-        GYcfg.UserConfig.FullGY = CInt(nudUFullGY.Value)
+        UserConfig.ZeroGY(GYcfg) = CInt(nudUZeroGY.Value)
+        UserConfig.FullGY(GYcfg) = CInt(nudUFullGY.Value)
 
-        b2 = GYcfg.Status.sample(0)
+        b2 = Status.sample(GYcfg, 0)
         ' Y1 and Y2 were read before ZeroGY and FullGY were replaced above, so this remap still
         ' uses the old positions. CLng rounds half to even, so b1 and b2 are whole position
         ' counts.
@@ -142,8 +142,8 @@ Partial Public Class frmUserView
         ' Its values at the old Y1 and Y2 become the user digital zero and full points.
         nudUZeroOUT.Value = (a2 - a1) / (b2 - b1) * (Y1 - b1) + a1
         nudUFullOUT.Value = (a2 - a1) / (b2 - b1) * (Y2 - b1) + a1
-        GYcfg.UserConfig.ZeroOut = nudUZeroOUT.Value
-        GYcfg.UserConfig.FullOut = nudUFullOUT.Value
+        UserConfig.ZeroOut(GYcfg) = nudUZeroOUT.Value
+        UserConfig.FullOut(GYcfg) = nudUFullOUT.Value
         UpdateParam = False
         tmSync.Enabled = True
     End Sub
@@ -154,7 +154,7 @@ Partial Public Class frmUserView
         If startup Then
             tmSync.Enabled = False
             UpdateParam = True
-            GYcfg.UserConfig.ZeroGY = nudUZeroGY.Value
+            UserConfig.ZeroGY(GYcfg) = nudUZeroGY.Value
             UpdateParam = False
             tmSync.Enabled = True
         End If
@@ -163,7 +163,7 @@ Partial Public Class frmUserView
         If startup Then
             tmSync.Enabled = False
             UpdateParam = True
-            GYcfg.UserConfig.FullGY = nudUFullGY.Value
+            UserConfig.FullGY(GYcfg) = nudUFullGY.Value
             UpdateParam = False
             tmSync.Enabled = True
         End If
@@ -176,7 +176,7 @@ Partial Public Class frmUserView
         If startup Then
             tmSync.Enabled = False
             UpdateParam = True
-            GYcfg.UserConfig.aZero(0) = nudUaZero1.Value
+            UserConfig.aZero(GYcfg, 0) = nudUaZero1.Value
             UpdateParam = False
             tmSync.Enabled = True
         End If
@@ -185,7 +185,7 @@ Partial Public Class frmUserView
         If startup Then
             tmSync.Enabled = False
             UpdateParam = True
-            GYcfg.UserConfig.aFull(0) = nudUaFull1.Value
+            UserConfig.aFull(GYcfg, 0) = nudUaFull1.Value
             UpdateParam = False
             tmSync.Enabled = True
         End If
@@ -194,7 +194,7 @@ Partial Public Class frmUserView
         If startup Then
             tmSync.Enabled = False
             UpdateParam = True
-            GYcfg.UserConfig.aZero(1) = nudUaZero2.Value
+            UserConfig.aZero(GYcfg, 1) = nudUaZero2.Value
             UpdateParam = False
             tmSync.Enabled = True
         End If
@@ -203,7 +203,7 @@ Partial Public Class frmUserView
         If startup Then
             tmSync.Enabled = False
             UpdateParam = True
-            GYcfg.UserConfig.aFull(1) = nudUaFull2.Value
+            UserConfig.aFull(GYcfg, 1) = nudUaFull2.Value
             UpdateParam = False
             tmSync.Enabled = True
         End If
@@ -212,7 +212,7 @@ Partial Public Class frmUserView
         If startup Then
             tmSync.Enabled = False
             UpdateParam = True
-            GYcfg.UserConfig.ZeroOut = nudUZeroOUT.Value
+            UserConfig.ZeroOut(GYcfg) = nudUZeroOUT.Value
             UpdateParam = False
             tmSync.Enabled = True
         End If
@@ -221,7 +221,7 @@ Partial Public Class frmUserView
         If startup Then
             tmSync.Enabled = False
             UpdateParam = True
-            GYcfg.UserConfig.FullOut = nudUFullOUT.Value
+            UserConfig.FullOut(GYcfg) = nudUFullOUT.Value
             UpdateParam = False
             tmSync.Enabled = True
         End If
@@ -417,8 +417,7 @@ Partial Public Class frmUserView
         ' Only firmware above 414 receives these four settings. For older firmware they are left
         ' unset in DigitalConfig and Reg.
         If FirmVersion > 414 Then
-            ' CByte(True) is 255 in Visual Basic, not the 1 that the IIf flags around it produce.
-            DigitalConfig.Error_Bit = CByte(chkUErrorBit.Checked)
+            DigitalConfig.Error_Bit = IIf(chkUErrorBit.Checked, 1, 0)
             DigitalConfig.Exa_Parity = cmbUExaParity.SelectedIndex
             Reg.MaxError = chkUMaxError.Checked
             Reg.TipMask = TipMask_Disable.Checked
@@ -453,8 +452,8 @@ Partial Public Class frmUserView
         End If
         ' Both blocks are rebuilt from the controls on every call. Any field without a control
         ' here is sent as left unset.
-        GYcfg.User_Standard_DO_Config = DigitalConfig
-        GYcfg.User_General_Reg_Config = Reg
+        User_Standard_DO_Config(GYcfg) = DigitalConfig
+        User_General_Reg_Config(GYcfg) = Reg
 
     End Sub
     Private Sub btnSave_Click(sender As System.Object, e As System.EventArgs) Handles btnSave.Click
@@ -505,18 +504,18 @@ Partial Public Class frmUserView
             MsgBox(My.Resources.msgDisconnect)
             Return False
         End If
-        txtSerialNo.Text = GYcfg.FactoryConfig.SerialNo
-        Dim User As Str_OutSpec = GYcfg.OutSpec
+        txtSerialNo.Text = FactoryConfig.SerialNo(GYcfg)
+        Dim User As Str_OutSpec = OutSpec(GYcfg)
         chkOutAnalog.Checked = User.Analog
         chkOutDigital.Checked = User.Digital
         Dim DO_cfg As Std_DO_Config
-        DO_cfg = GYcfg.Factory_Standard_DO_Config
-        nudaZero1.Value = GYcfg.FactoryConfig.aZero(0)
-        nudaZero2.Value = GYcfg.FactoryConfig.aZero(1)
-        nudaGain1.Value = GYcfg.FactoryConfig.aFull(0)
-        nudaGain2.Value = GYcfg.FactoryConfig.aFull(1)
-        nudZeroOut.Value = GYcfg.FactoryConfig.ZeroOut
-        nudFullOut.Value = GYcfg.FactoryConfig.FullOut
+        DO_cfg = Factory_Standard_DO_Config(GYcfg)
+        nudaZero1.Value = FactoryConfig.aZero(GYcfg, 0)
+        nudaZero2.Value = FactoryConfig.aZero(GYcfg, 1)
+        nudaGain1.Value = FactoryConfig.aFull(GYcfg, 0)
+        nudaGain2.Value = FactoryConfig.aFull(GYcfg, 1)
+        nudZeroOut.Value = FactoryConfig.ZeroOut(GYcfg)
+        nudFullOut.Value = FactoryConfig.FullOut(GYcfg)
 
         Dim ver As Long = GYcfg.Product
         ' ForceEnableAllFunction skips every product-based lockout below.
@@ -538,11 +537,11 @@ Partial Public Class frmUserView
                 End If
             End If
         End If
-        ' FS is the factory digital span. The velocity boxes show Velocity * 10 / FS, so Velocity
-        ' 500 with FS 10000 shows 0.5. An FS of 0 throws on that division.
-        FS = GYcfg.FactoryConfig.FullOut - GYcfg.FactoryConfig.ZeroOut
+        ' FS is the factory digital span. The velocity boxes show FS * 10 / Velocity, the value
+        ' the Validated handlers wrote, so Velocity 200000 with FS 10000 shows 0.5.
+        FS = FactoryConfig.FullOut(GYcfg) - FactoryConfig.ZeroOut(GYcfg)
         Dim outfn1, outfn2 As OutputFunctionList
-        outfn1 = GYcfg.FactoryConfig.OutputFunction(0)
+        outfn1 = FactoryConfig.OutputFunction(GYcfg, 0)
         ' For these output functions the user zero and full analog panels are disabled. Velocity
         ' is shown instead when VERSION is above 19.
         If outfn1 = OutputFunctionList.Crane Or outfn1 = OutputFunctionList.Crane2 Or outfn1 = OutputFunctionList.oft_sin _
@@ -552,10 +551,10 @@ Partial Public Class frmUserView
             pnlAZ1.Enabled = False
             If GYcfg.VERSION > 19 Or My.Settings.ForceEnableAllFunction Then
                 pnlVelocity1.Enabled = True
-                nudVelocity1.Value = GYcfg.UserConfig.Velocity(0) * 10 / FS
+                nudVelocity1.Value = FS * 10 / UserConfig.Velocity(GYcfg, 0)
             End If
         End If
-        outfn2 = GYcfg.FactoryConfig.OutputFunction(1)
+        outfn2 = FactoryConfig.OutputFunction(GYcfg, 1)
         If outfn2 = OutputFunctionList.Crane Or outfn2 = OutputFunctionList.Crane2 Or outfn2 = OutputFunctionList.oft_sin _
             Or outfn2 = OutputFunctionList.thk_sin Or outfn2 = OutputFunctionList.thk_cos _
                 Or outfn2 = OutputFunctionList.oft_tan Or outfn2 = OutputFunctionList.oft_cos Then
@@ -563,7 +562,7 @@ Partial Public Class frmUserView
             pnlAZ2.Enabled = False
             If GYcfg.VERSION > 19 Or My.Settings.ForceEnableAllFunction Then
                 pnlVelocity2.Enabled = True
-                nudVelocity2.Value = GYcfg.UserConfig.Velocity(1) * 10 / FS
+                nudVelocity2.Value = FS * 10 / UserConfig.Velocity(GYcfg, 1)
             End If
         End If
         Return True

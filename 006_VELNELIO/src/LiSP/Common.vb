@@ -916,6 +916,13 @@ Public Class Common
         DoubleMagnet
         Magnet1Acc
         MultiMagnet
+        Crane
+        Crane2
+        oft_sin
+        thk_sin
+        thk_cos
+        oft_tan
+        oft_cos
     End Enum
 
     ''' <summary>
@@ -1306,4 +1313,15 @@ Public Class Common
     End Property
 
 End Class
+
+''' <summary>
+''' Values of Std_DO_Config.Low_Freq and Std_DO_Config.Alarm.
+''' </summary>
+Public Enum eLowFreq
+    LowFreq = 1
+End Enum
+
+Public Enum eAlarmPolarity
+    Reverse = 1
+End Enum
 End Namespace
