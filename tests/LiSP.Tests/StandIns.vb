@@ -1,6 +1,9 @@
 Imports System.IO
 Imports System.Threading
 
+' The stand-ins are single devices and the programs search every port: one test at a time.
+<Assembly: CollectionBehavior(DisableTestParallelization:=True)>
+
 ''' <summary>
 ''' Starts a socat pty pair (the program's end at /dev/ttyUSB{n}, the device's at /dev/ttyUSB{n+1})
 ''' and, when given, a stand-in device program from stubs/ on the device's end. Dispose ends both.
@@ -43,11 +46,14 @@ Public Class PtyLine
     End Sub
 End Class
 
-''' <summary>The stand-in sensor on /dev/ttyUSB40 for every test of the sensor collection.</summary>
+''' <summary>
+''' The stand-in sensor on /dev/ttyUSB40 (or the number in SENSOR_PTY) for every test of the sensor
+''' collection.
+''' </summary>
 Public Class SensorFixture
     Inherits PtyLine
     Public Sub New()
-        MyBase.New(40, "SensorStandIn.exe")
+        MyBase.New(If(Environ("SENSOR_PTY") = "", 40, CInt(Environ("SENSOR_PTY"))), "SensorStandIn.exe")
     End Sub
 End Class
 
