@@ -72,6 +72,7 @@ Partial Public Class frmUserView
         Dim theVersion As System.Version = assemName.Version
         lblver.Text = String.Format("ver. {0}", theVersion.ToString())
 
+        LoadConfig()
         InitVerifyControls()
         ' The count is taken after the list is built, so it reflects which firmware-dependent
         ' controls were added.
@@ -121,7 +122,7 @@ Partial Public Class frmUserView
 
 
         Dim User As String = SystemInformation.UserName
-        Dim FolderName As String = "C:\Users\" & User & "\Documents\VELNELIO"
+        Dim FolderName As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\VELNELIO"
 
 
         ' UpdateParam is True while a download, copy or calibration writes to the device. Polling

@@ -537,8 +537,8 @@ Partial Public Class frmUserView
                 End If
             End If
         End If
-        ' FS is the factory digital span. The velocity boxes show FS * 10 / Velocity, the value
-        ' the Validated handlers wrote, so Velocity 200000 with FS 10000 shows 0.5.
+        ' FS is the factory digital span. The velocity boxes show Velocity * 10 / FS, so Velocity
+        ' 500 with FS 10000 shows 0.5. An FS of 0 throws on that division.
         FS = FactoryConfig.FullOut(GYcfg) - FactoryConfig.ZeroOut(GYcfg)
         Dim outfn1, outfn2 As OutputFunctionList
         outfn1 = FactoryConfig.OutputFunction(GYcfg, 0)
@@ -551,7 +551,7 @@ Partial Public Class frmUserView
             pnlAZ1.Enabled = False
             If GYcfg.VERSION > 19 Or My.Settings.ForceEnableAllFunction Then
                 pnlVelocity1.Enabled = True
-                nudVelocity1.Value = FS * 10 / UserConfig.Velocity(GYcfg, 0)
+                nudVelocity1.Value = UserConfig.Velocity(GYcfg, 0) * 10 / FS
             End If
         End If
         outfn2 = FactoryConfig.OutputFunction(GYcfg, 1)
@@ -562,7 +562,7 @@ Partial Public Class frmUserView
             pnlAZ2.Enabled = False
             If GYcfg.VERSION > 19 Or My.Settings.ForceEnableAllFunction Then
                 pnlVelocity2.Enabled = True
-                nudVelocity2.Value = FS * 10 / UserConfig.Velocity(GYcfg, 1)
+                nudVelocity2.Value = UserConfig.Velocity(GYcfg, 1) * 10 / FS
             End If
         End If
         Return True

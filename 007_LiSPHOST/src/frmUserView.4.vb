@@ -293,7 +293,7 @@ Partial Public Class frmUserView
     Friend Sub SaveFile_Fac(Optional ByVal FileName As String = "")
 
         Dim UserName As String = SystemInformation.UserName
-        Dim path1 As String = "C:\Users\" & UserName & "\Documents\VELNELIO"
+        Dim path1 As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\VELNELIO"
         Dim filename1 As String = txtSerialNo.Text & "_Factory.gy"
 
         If System.IO.File.Exists(path1 + "\" & filename1) = False Then

@@ -12,8 +12,8 @@ Module Program
     ReadOnly Start As DateTime = DateTime.Now
 
     Sub Main(ByVal args() As String)
-        FactoryRom = New Integer() {12345, 1, 0, 0, 20000, 280000, 0, 1000, 1000, 5000, 5000, 1, 1, 0, 0, 1, 1, 1, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0}
-        UserRom = New Integer() {1000, 1000, 5000, 5000, 0, 0, 0, 0, 1, 1, 0, 20000, 280000, 1, 12345, 0, 0, 0}
+        FactoryRom = New Integer() {12345, 1, 0, 10000, 20000, 280000, 0, 13107, 13107, 52428, 52428, 1, 1, 0, 0, 1, 1, 1, 3, 0, 0, 0, 0, 0, 0, 0, 0, 0}
+        UserRom = New Integer() {13107, 13107, 52428, 52428, 0, 0, 10000, 0, 1, 1, 0, 20000, 280000, 1, 12345, 0, 0, 0}
         Reload()
         Dim Echo As Boolean = args.Length > 1 AndAlso args(1) = "--echo"
         Using Line As New FileStream(args(0), FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)
@@ -79,7 +79,7 @@ Module Program
 
     ''' <summary>
     ''' The magnet swings between 50 and 250 mm (in um) with a 20 s period. 0-1 samples, 2 unused,
-    ''' 3 digital out (um from the user zero), 4-5 analog out between the factory analog zero and full
+    ''' 3 digital out (from the user zero, in steps of the user resolution), 4-5 analog out between the factory analog zero and full
     ''' over the user zero to full span, 6 error bits (none), 7 velocity (um/s).
     ''' </summary>
     Function Status(ByVal Adr As Byte) As Integer
@@ -88,7 +88,7 @@ Module Program
         Dim Span As Double = Math.Max(1, User(12) - User(11))
         Select Case Adr
             Case 0, 1 : Return Pos
-            Case 3 : Return Pos - User(11)
+            Case 3 : Return CInt((Pos - User(11)) / New Double() {100, 50, 20, 10, 6.25, 5, 2, 1}((User(7) \ &H100) And 7))
             Case 4, 5 : Return CInt(Factory(3 + Adr) + (Pos - User(11)) / Span * (Factory(5 + Adr) - Factory(3 + Adr)))
             Case 7 : Return CInt(100000 * Math.PI / 10 * Math.Cos(t))
             Case 2, 6 : Return 0
