@@ -3,6 +3,7 @@
 #   bash run.sh test                      build everything, run all tests, print "N passed, N failed"
 #   bash run.sh GYConfig                  the user tool, against the stand-in sensor
 #   bash run.sh LiSPHOST [window [args]]  the factory tool (frmHome) or one of its windows
+#   bash run.sh ProfDpExample             the ProfDpClass example, against the stand-in master
 set -euo pipefail
 cd "$(dirname "$0")"
 top=$PWD
@@ -63,5 +64,6 @@ case "${1:-test}" in
       frmHome|frmUserView) line 40 $sensor ;;
     esac
     cd 007_LiSPHOST/src/bin/Debug/net48 && LD_PRELOAD=$shim mono LiSPHOST.exe "${@:2}" ;;
-  *) echo "usage: bash run.sh [test | GYConfig | LiSPHOST [window [args]]]" >&2; exit 2 ;;
+  ProfDpExample) mono 008_ProfDpClass/example/bin/Debug/net48/ProfDpExample.exe ;;
+  *) echo "usage: bash run.sh [test | GYConfig | LiSPHOST [window [args]] | ProfDpExample]" >&2; exit 2 ;;
 esac
