@@ -177,7 +177,7 @@ Public Class CANopenAPI
         ' The node's object dictionary is loaded from this EDS file; COP_ImportEDS fills errIndex
         ' and errSubIndex by reference.
         If ok Then
-            res = COP_ImportEDS(boardHandle, nodeID, "D:\home\user\VB\LiSP_System2010\CANopenAPI\GY_CANOpen.eds", 0, errIndex, errSubIndex)
+            res = COP_ImportEDS(boardHandle, nodeID, IO.Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "GY_CANOpen.eds"), 0, errIndex, errSubIndex)
 
             If (0 <> res) Then
                 ShowErrorMessage(res, "Error EDS import")
