@@ -174,7 +174,7 @@ Public Class frmCANOpen
             GYcfgC.DAC_FULL(SlaveAddress) = nudDAC_FULL.Value
         End If
 
-        GYcfgC.Save(SlaveAddress, VELNELIO.CANopenAPI.SaveAction.SaveToEEPROM)
+        GYcfgC.Save(SlaveAddress, VELNELIO.CANopenAPI.SaveAction.All)
 
         System.Threading.Thread.Sleep(100)
 
@@ -380,7 +380,7 @@ Public Class frmCANOpen
     Public Sub Save()
         'Restore
         GYcfgC.FactorySetting(SlaveAddress) = CLng(&H64777370)
-        GYcfgC.Save(SlaveAddress, VELNELIO.CANopenAPI.SaveAction.SaveToEEPROM)
+        GYcfgC.Save(SlaveAddress, VELNELIO.CANopenAPI.SaveAction.All)
         System.Threading.Thread.Sleep(100)
     End Sub
 
@@ -396,9 +396,9 @@ Public Class frmCANOpen
             End If
             ' The CANopen save comes first, then a 30 ms pause, then the EEPROM save. The message
             ' tells the user that node ID and bitrate take effect only after the sensor restarts.
-            GYcfgC.Save(SlaveAddress, VELNELIO.CANopenAPI.SaveAction.SaveCANOpen)
+            GYcfgC.Save(SlaveAddress, VELNELIO.CANopenAPI.SaveAction.Communication)
             System.Threading.Thread.Sleep(30)
-            GYcfgC.Save(SlaveAddress, VELNELIO.CANopenAPI.SaveAction.SaveToEEPROM)
+            GYcfgC.Save(SlaveAddress, VELNELIO.CANopenAPI.SaveAction.All)
             MsgBox("設定を送信しました。ノードID、bitrateはセンサ再起動後から適用されます。")
         Catch ex As Exception
         End Try
@@ -409,7 +409,7 @@ Public Class frmCANOpen
     Private Sub btnPreset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnPreset.Click
         ' GY offset
         GYcfgC.Offset(SlaveAddress) = CInt(nudPreset.Value)
-        GYcfgC.Save(SlaveAddress, VELNELIO.CANopenAPI.SaveAction.SaveToEEPROM)
+        GYcfgC.Save(SlaveAddress, VELNELIO.CANopenAPI.SaveAction.All)
     End Sub
 
     Private Sub btnRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRestore.Click
