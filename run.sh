@@ -39,6 +39,7 @@ display() {
 }
 
 sensor=stubs/SensorStandIn/bin/Debug/net48/SensorStandIn.exe
+adapter=stubs/EtherNetIPAdapter/bin/Debug/net48/EtherNetIPAdapter.exe
 
 case "${1:-test}" in
   test)
@@ -61,6 +62,9 @@ case "${1:-test}" in
     case "${2:-frmHome}" in
       Test) line 40 $sensor --echo ;;
       frmHome|frmUserView) line 40 $sensor ;;
+      frmEtherNetIP2)
+        mono "$top/$adapter" & pids+=($!)
+        for _ in $(seq 100); do (exec 3<>/dev/tcp/127.0.0.1/44818) 2>/dev/null && break; sleep 0.1; done ;;
     esac
     cd 007_LiSPHOST/src/bin/Debug/net48 && LD_PRELOAD=$shim mono LiSPHOST.exe "${@:2}" ;;
   *) echo "usage: bash run.sh [test | GYConfig | LiSPHOST [window [args]]]" >&2; exit 2 ;;
