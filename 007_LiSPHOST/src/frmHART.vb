@@ -113,7 +113,7 @@ Public Class frmHART
         pgbComm.Value = 6
         nudFullGY.Value = GYcfg.FullGY
         pgbComm.Value = 7
-        nudStroke.Value = GYcfg.Stroke(VELNELIO.HartAPI.Length_Unit.Millimeter)
+        nudStroke.Value = GYcfg.Stroke(VELNELIO.HartAPI.Length_Unit.MILL_UNIT)
         pgbComm.Value = 8
         nudAnalogZero.Value = GYcfg.AnalogZero(0)
         pgbComm.Value = 9
@@ -142,7 +142,7 @@ Public Class frmHART
         pgbComm.Value = 4
         GYcfg.FullGY = nudFullGY.Value
         pgbComm.Value = 5
-        GYcfg.Stroke(VELNELIO.HartAPI.Length_Unit.Millimeter) = nudStroke.Value
+        GYcfg.Stroke(VELNELIO.HartAPI.Length_Unit.MILL_UNIT) = nudStroke.Value
         pgbComm.Value = 6
         GYcfg.AnalogZero(0) = nudAnalogZero.Value
         pgbComm.Value = 7
