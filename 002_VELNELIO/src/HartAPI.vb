@@ -322,8 +322,8 @@ Public Class HartAPI
     Public Property DeviceId() As Integer
         Get
             Dim id As Integer
-            ' Cached from command 0. Setting it sends command 200 but leaves this cache unchanged,
-            ' so frames keep the old address until Open runs again.
+            ' Cached from command 0; setting it with command 200 updates it, so later frames
+            ' reach the device at its new address.
             id = unique_addr
             Return id
         End Get
@@ -333,6 +333,7 @@ Public Class HartAPI
             ReDim Preserve st(2)
             Array.Reverse(st)
             send_command(200, st, 3)
+            unique_addr = value And &HFFFFFF
         End Set
     End Property
 
@@ -423,6 +424,7 @@ Public Class HartAPI
             Dim buf1(0) As Byte
             Dim buf(4) As Byte
             Dim value As Integer
+            buf1(0) = ch
             buf = send_command(&HAE, buf1, 1)
             If Not IsNothing(buf) Then
                 If 0 < buf.Length Then
@@ -451,6 +453,7 @@ Public Class HartAPI
             Dim buf1(0) As Byte
             Dim buf(4) As Byte
             Dim value As Integer
+            buf1(0) = ch
             buf = send_command(&HB0, buf1, 1)
             If Not IsNothing(buf) Then
                 If 0 < buf.Length Then
