@@ -61,6 +61,7 @@ case "${1:-test}" in
     case "${2:-frmHome}" in
       Test) line 40 $sensor --echo ;;
       frmHome|frmUserView) line 40 $sensor ;;
+      frmHART) line 50 stubs/HartStandIn/bin/Debug/net48/HartStandIn.exe ;;
     esac
     cd 007_LiSPHOST/src/bin/Debug/net48 && LD_PRELOAD=$shim mono LiSPHOST.exe "${@:2}" ;;
   *) echo "usage: bash run.sh [test | GYConfig | LiSPHOST [window [args]]]" >&2; exit 2 ;;
