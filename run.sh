@@ -66,6 +66,7 @@ case "${1:-test}" in
       frmEtherNetIP2)
         mono "$top/$adapter" & pids+=($!)
         for _ in $(seq 100); do (exec 3<>/dev/tcp/127.0.0.1/44818) 2>/dev/null && break; sleep 0.1; done ;;
+      frmHART) line 50 stubs/HartStandIn/bin/Debug/net48/HartStandIn.exe ;;
     esac
     cd 007_LiSPHOST/src/bin/Debug/net48 && LD_PRELOAD=$shim mono LiSPHOST.exe "${@:2}" ;;
   ProfDpExample) mono 008_ProfDpClass/example/bin/Debug/net48/ProfDpExample.exe ;;
