@@ -102,8 +102,18 @@ Public Class AB937J_Lib
         Dim Data As Integer
     End Structure
 
-    Private Declare Sub MemCopySend Lib "kernel32" Alias "RtlMoveMemory" (ByRef Dest As Byte, ByRef Src As CommFrame, ByVal length As Integer)
-    Private Declare Sub MemCopyReceive Lib "kernel32" Alias "RtlMoveMemory" (ByRef Dest As CommFrame, ByRef Src As Byte, ByVal length As Integer)
+    Private Sub MemCopySend(ByVal Dest() As Byte, ByRef Src As CommFrame, ByVal length As Integer)
+        Dim Ptr As IntPtr = Marshal.AllocHGlobal(length)
+        Marshal.StructureToPtr(Src, Ptr, False)
+        Marshal.Copy(Ptr, Dest, 0, length)
+        Marshal.FreeHGlobal(Ptr)
+    End Sub
+    Private Sub MemCopyReceive(ByRef Dest As CommFrame, ByVal Src() As Byte, ByVal length As Integer)
+        Dim Ptr As IntPtr = Marshal.AllocHGlobal(length)
+        Marshal.Copy(Src, 0, Ptr, length)
+        Dest = CType(Marshal.PtrToStructure(Ptr, GetType(CommFrame)), CommFrame)
+        Marshal.FreeHGlobal(Ptr)
+    End Sub
 
     Public Property ComPortNumber() As String
         Get
@@ -359,7 +369,7 @@ Public Class AB937J_Lib
         Frame.Checksum = 0
         Frame.Checksum = Checksum(Frame)
 
-        MemCopySend(Dest(0), Frame, length)
+        MemCopySend(Dest, Frame, length)
         SerialPort.Write(Dest, 0, length)
         ' Gives the device time to answer, since the port's ReadTimeout is only 10 ms.
         Thread.Sleep(25)
@@ -378,7 +388,7 @@ Public Class AB937J_Lib
         Try
             ' A read timeout or a checksum mismatch yields False.
             SerialPort.Read(Src, 0, length)
-            MemCopyReceive(Frame, Src(0), length)
+            MemCopyReceive(Frame, Src, length)
             ChecksumValue = Frame.Checksum
             ' Zeroed so the sum is taken the same way the sender took it.
             Frame.Checksum = 0
@@ -404,7 +414,7 @@ Public Class AB937J_Lib
         Dim Sum As UInt32
 
         Sum = 0
-        MemCopySend(Src(0), Frame, length)
+        MemCopySend(Src, Frame, length)
 
         For i = 0 To Src.Length - 1
             Sum += Src(i)
