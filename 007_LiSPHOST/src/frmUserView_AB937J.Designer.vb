@@ -803,7 +803,6 @@ Partial Class frmUserView_AB937J
         Me.AB937J_Lib1.ComPortNumber = "COM1"
         resources.ApplyResources(Me.AB937J_Lib1, "AB937J_Lib1")
         Me.AB937J_Lib1.Name = "AB937J_Lib1"
-        Me.AB937J_Lib1.SerialNo = 0
         '
         'CheckBox1
         '

@@ -80,8 +80,8 @@ Public Class frmUserView_AB937J
                 ' Bits 8 to 10 of STD_DO_REG select an entry of UIMIN_Rev, and the And 7 keeps the
                 ' index inside the eight entries. For example, &H520 \ &H100 = 5 and 5 And 7 = 5,
                 ' so the multiplier is 5.
-                ulMOLLO(0) = (AB937J_Lib1.get_STD_DO_REG(0) \ Resolution_MASK) And 7
-                ulMOLLO(1) = (AB937J_Lib1.get_STD_DO_REG(1) \ Resolution_MASK) And 7
+                ulMOLLO(0) = (AB937J_Lib1.STD_DO_REG(0) \ Resolution_MASK) And 7
+                ulMOLLO(1) = (AB937J_Lib1.STD_DO_REG(1) \ Resolution_MASK) And 7
 
                 Dim lWork As Int32
                 Dim UIMIN_Rev(7) As Int32
@@ -95,14 +95,14 @@ Public Class frmUserView_AB937J
                 UIMIN_Rev(7) = 1
 
 
-                lWork = AB937J_Lib1.get_DigitalOut(0)
+                lWork = AB937J_Lib1.DigitalOut(0)
                 ' If the read fails, the label keeps its previous value.
                 If AB937J_Lib1.IsCommSuccess Then
                     lblSensorBin1.Text = lWork
                 End If
 
 
-                lWork = AB937J_Lib1.get_DigitalOut(1)
+                lWork = AB937J_Lib1.DigitalOut(1)
                 If AB937J_Lib1.IsCommSuccess Then
                     lblSensorBin2.Text = lWork
                 End If
@@ -117,12 +117,12 @@ Public Class frmUserView_AB937J
                 ' colour.
                 Dim ulERR(1) As Int32
 
-                lWork = AB937J_Lib1.get_SysError(0)
+                lWork = AB937J_Lib1.SysError(0)
                 If AB937J_Lib1.IsCommSuccess Then
                     ulERR(0) = lWork
                 End If
 
-                lWork = AB937J_Lib1.get_SysError(1)
+                lWork = AB937J_Lib1.SysError(1)
                 If AB937J_Lib1.IsCommSuccess Then
                     ulERR(1) = lWork
                 End If
@@ -166,12 +166,12 @@ Public Class frmUserView_AB937J
                 ' A failed read leaves 0 here, which clears all switch boxes and greys that
                 ' channel's readings below.
                 Dim ulSW(1) As Int32
-                lWork = AB937J_Lib1.get_Switch(0)
+                lWork = AB937J_Lib1.Switch(0)
                 If AB937J_Lib1.IsCommSuccess Then
                     ulSW(0) = lWork
                 End If
 
-                lWork = AB937J_Lib1.get_Switch(1)
+                lWork = AB937J_Lib1.Switch(1)
                 If AB937J_Lib1.IsCommSuccess Then
                     ulSW(1) = lWork
                 End If
@@ -223,36 +223,36 @@ Public Class frmUserView_AB937J
         ' If any Value assignment below throws because a reading is outside the control's Minimum
         ' or Maximum, UpdateParam stays True and every later tick is skipped.
         UpdateParam = True
-        nudUCZero1.Value = AB937J_Lib1.get_UZeroGY(0)
-        nudUCZero2.Value = AB937J_Lib1.get_UZeroGY(1)
+        nudUCZero1.Value = AB937J_Lib1.UZeroGY(0)
+        nudUCZero2.Value = AB937J_Lib1.UZeroGY(1)
 
-        nudUCFull1.Value = AB937J_Lib1.get_UFullGY(0)
-        nudUCFull2.Value = AB937J_Lib1.get_UFullGY(1)
+        nudUCFull1.Value = AB937J_Lib1.UFullGY(0)
+        nudUCFull2.Value = AB937J_Lib1.UFullGY(1)
 
         ' The span shown is full output minus zero output. The user write adds the current zero
         ' output back, so an unchanged span writes the same full output.
-        nudUdFull1.Value = AB937J_Lib1.get_UFullOut(0) - AB937J_Lib1.get_UZeroOut(0)
-        nudUdFull2.Value = AB937J_Lib1.get_UFullOut(1) - AB937J_Lib1.get_UZeroOut(1)
+        nudUdFull1.Value = AB937J_Lib1.UFullOut(0) - AB937J_Lib1.UZeroOut(0)
+        nudUdFull2.Value = AB937J_Lib1.UFullOut(1) - AB937J_Lib1.UZeroOut(1)
 
-        cmbUResolution1.SelectedIndex = (AB937J_Lib1.get_STD_DO_REG(0) \ Resolution_MASK) And 7
-        cmbUResolution2.SelectedIndex = (AB937J_Lib1.get_STD_DO_REG(1) \ Resolution_MASK) And 7
+        cmbUResolution1.SelectedIndex = (AB937J_Lib1.STD_DO_REG(0) \ Resolution_MASK) And 7
+        cmbUResolution2.SelectedIndex = (AB937J_Lib1.STD_DO_REG(1) \ Resolution_MASK) And 7
 
-        nudUSerialNo1.Value = AB937J_Lib1.get_USerialNo(0)
-        nudUSerialNo2.Value = AB937J_Lib1.get_USerialNo(1)
+        nudUSerialNo1.Value = AB937J_Lib1.USerialNo(0)
+        nudUSerialNo2.Value = AB937J_Lib1.USerialNo(1)
 
-        nudFCZero1.Value = AB937J_Lib1.get_FZeroGY(0)
-        nudFCZero2.Value = AB937J_Lib1.get_FZeroGY(1)
+        nudFCZero1.Value = AB937J_Lib1.FZeroGY(0)
+        nudFCZero2.Value = AB937J_Lib1.FZeroGY(1)
 
-        nudFCFull1.Value = AB937J_Lib1.get_FFullGY(0)
-        nudFCFull2.Value = AB937J_Lib1.get_FFullGY(1)
+        nudFCFull1.Value = AB937J_Lib1.FFullGY(0)
+        nudFCFull2.Value = AB937J_Lib1.FFullGY(1)
 
         ' In factory mode the write sets zero output to 0 and full output to this value, so after
         ' a factory write the display equals the stored full output.
-        nudFdFull1.Value = AB937J_Lib1.get_FFullOut(0) + AB937J_Lib1.get_FZeroOut(0)
-        nudFdFull2.Value = AB937J_Lib1.get_FFullOut(1) + AB937J_Lib1.get_FZeroOut(1)
+        nudFdFull1.Value = AB937J_Lib1.FFullOut(0) + AB937J_Lib1.FZeroOut(0)
+        nudFdFull2.Value = AB937J_Lib1.FFullOut(1) + AB937J_Lib1.FZeroOut(1)
 
-        nudFMask1.Value = AB937J_Lib1.get_Mask(0)
-        nudFMask2.Value = AB937J_Lib1.get_Mask(1)
+        nudFMask1.Value = AB937J_Lib1.Mask(0)
+        nudFMask2.Value = AB937J_Lib1.Mask(1)
 
         nudSerialNo.Value = AB937J_Lib1.SerialNo
 
@@ -267,21 +267,21 @@ Public Class frmUserView_AB937J
         ' UpdateMode is 1 only after the password prompt. It is reset to 0 at the end, so the next
         ' plain write uses the user parameters again.
         If UpdateMode = 0 Then
-            AB937J_Lib1.set_UZeroGY(0, nudUCZero1.Value)
-            AB937J_Lib1.set_UFullGY(0, nudUCFull1.Value)
+            AB937J_Lib1.UZeroGY(0) = nudUCZero1.Value
+            AB937J_Lib1.UFullGY(0) = nudUCFull1.Value
 
 
-            AB937J_Lib1.set_UZeroGY(1, nudUCZero2.Value)
-            AB937J_Lib1.set_UFullGY(1, nudUCFull2.Value)
+            AB937J_Lib1.UZeroGY(1) = nudUCZero2.Value
+            AB937J_Lib1.UFullGY(1) = nudUCFull2.Value
 
 
-            AB937J_Lib1.set_UFullOut(0, nudUdFull1.Value + AB937J_Lib1.get_UZeroOut(0))
-            AB937J_Lib1.set_UFullOut(1, nudUdFull2.Value + AB937J_Lib1.get_UZeroOut(1))
+            AB937J_Lib1.UFullOut(0) = nudUdFull1.Value + AB937J_Lib1.UZeroOut(0)
+            AB937J_Lib1.UFullOut(1) = nudUdFull2.Value + AB937J_Lib1.UZeroOut(1)
 
             ' The index is moved into bits 8 to 10 and the register is written whole, so every
             ' other bit is written as 0.
-            AB937J_Lib1.set_STD_DO_REG(0, cmbUResolution1.SelectedIndex * Resolution_MASK)
-            AB937J_Lib1.set_STD_DO_REG(1, cmbUResolution2.SelectedIndex * Resolution_MASK)
+            AB937J_Lib1.STD_DO_REG(0) = cmbUResolution1.SelectedIndex * Resolution_MASK
+            AB937J_Lib1.STD_DO_REG(1) = cmbUResolution2.SelectedIndex * Resolution_MASK
 
 
             AB937J_Lib1.SAVE(0, 0)
@@ -290,13 +290,13 @@ Public Class frmUserView_AB937J
             System.Threading.Thread.Sleep(100)
 
         Else
-            AB937J_Lib1.set_FZeroGY(0, nudFCZero1.Value)
-            AB937J_Lib1.set_FFullGY(0, nudFCFull1.Value)
+            AB937J_Lib1.FZeroGY(0) = nudFCZero1.Value
+            AB937J_Lib1.FFullGY(0) = nudFCFull1.Value
 
-            AB937J_Lib1.set_FZeroOut(0, 0)
-            AB937J_Lib1.set_FFullOut(0, nudFdFull1.Value)
+            AB937J_Lib1.FZeroOut(0) = 0
+            AB937J_Lib1.FFullOut(0) = nudFdFull1.Value
 
-            AB937J_Lib1.set_Mask(0, nudFMask1.Value)
+            AB937J_Lib1.Mask(0) = nudFMask1.Value
 
             ' SerialNo is set before channel 0's factory SAVE and is not set again for channel 1.
             AB937J_Lib1.SerialNo = nudSerialNo.Value
@@ -304,13 +304,13 @@ Public Class frmUserView_AB937J
             AB937J_Lib1.SAVE(0, 1)
             System.Threading.Thread.Sleep(100)
 
-            AB937J_Lib1.set_FZeroGY(1, nudFCZero2.Value)
-            AB937J_Lib1.set_FFullGY(1, nudFCFull2.Value)
+            AB937J_Lib1.FZeroGY(1) = nudFCZero2.Value
+            AB937J_Lib1.FFullGY(1) = nudFCFull2.Value
 
-            AB937J_Lib1.set_FZeroOut(1, 0)
-            AB937J_Lib1.set_FFullOut(1, nudFdFull2.Value)
+            AB937J_Lib1.FZeroOut(1) = 0
+            AB937J_Lib1.FFullOut(1) = nudFdFull2.Value
 
-            AB937J_Lib1.set_Mask(1, nudFMask2.Value)
+            AB937J_Lib1.Mask(1) = nudFMask2.Value
 
             AB937J_Lib1.SAVE(1, 1)
             System.Threading.Thread.Sleep(100)
