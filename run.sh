@@ -61,6 +61,7 @@ case "${1:-test}" in
     case "${2:-frmHome}" in
       Test) line 40 $sensor --echo ;;
       frmHome|frmUserView) line 40 $sensor ;;
+      frmUserView_AB937J) line 52 stubs/AB937JStandIn/bin/Debug/net48/AB937JStandIn.exe ;;
     esac
     cd 007_LiSPHOST/src/bin/Debug/net48 && LD_PRELOAD=$shim mono LiSPHOST.exe "${@:2}" ;;
   *) echo "usage: bash run.sh [test | GYConfig | LiSPHOST [window [args]]]" >&2; exit 2 ;;
