@@ -17,22 +17,24 @@ Module Program
         Reload()
         Dim Echo As Boolean = args.Length > 1 AndAlso args(1) = "--echo"
         Using Line As New FileStream(args(0), FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)
-            Dim Rx(7) As Byte
+            ' Whole chunks are read: Mono's FileStream may resend a byte of a short read on the next write.
+            Dim Chunk(63) As Byte, Rx(7) As Byte, n As Integer = 0
             Do
-                Dim n As Integer = 0
-                While n < 8
-                    Dim got As Integer = Line.Read(Rx, n, 8 - n)
-                    If got = 0 Then Return
-                    n += got
-                End While
-                If Echo Then Line.Write(Rx, 0, 8)
-                If Sum(Rx) <> Rx(0) Then Continue Do
-                Dim Data As Integer = BitConverter.ToInt32(Rx, 4)
-                Rx(1) = Answer(Rx(1), Rx(2), Data)
-                BitConverter.GetBytes(Data).CopyTo(Rx, 4)
-                Rx(0) = Sum(Rx)
-                Line.Write(Rx, 0, 8)
-                Line.Flush()
+                Dim got As Integer = Line.Read(Chunk, 0, Chunk.Length)
+                If got = 0 Then Return
+                For i As Integer = 0 To got - 1
+                    Rx(n) = Chunk(i) : n += 1
+                    If n < 8 Then Continue For
+                    n = 0
+                    If Echo Then Line.Write(Rx, 0, 8)
+                    If Sum(Rx) <> Rx(0) Then Continue For
+                    Dim Data As Integer = BitConverter.ToInt32(Rx, 4)
+                    Rx(1) = Answer(Rx(1), Rx(2), Data)
+                    BitConverter.GetBytes(Data).CopyTo(Rx, 4)
+                    Rx(0) = Sum(Rx)
+                    Line.Write(Rx, 0, 8)
+                    Line.Flush()
+                Next
             Loop
         End Using
     End Sub

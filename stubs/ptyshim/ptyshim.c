@@ -1,11 +1,13 @@
-/* Stand-in for the modem-control lines of a real serial port: an LD_PRELOAD library whose ioctl lets
-   TIOCMBIS, TIOCMBIC, TIOCMSET and TIOCMGET succeed where a pseudo-terminal refuses them (ENOTTY),
-   so Mono's SerialPort opens the socat pty pairs that the stand-in devices sit on. */
+/* Stand-in for the modem-control lines and parity of a real serial port: an LD_PRELOAD library whose
+   ioctl lets TIOCMBIS, TIOCMBIC, TIOCMSET and TIOCMGET succeed where a pseudo-terminal refuses them
+   (ENOTTY), and whose tcsetattr lets a parity setting that a pty refuses (EINVAL) pass, so Mono's
+   SerialPort opens, and reopens, the socat pty pairs that the stand-in devices sit on. */
 #define _GNU_SOURCE
 #include <dlfcn.h>
 #include <errno.h>
 #include <stdarg.h>
 #include <sys/ioctl.h>
+#include <termios.h>
 
 int ioctl(int fd, unsigned long request, ...)
 {
@@ -24,6 +26,21 @@ int ioctl(int fd, unsigned long request, ...)
         (request == TIOCMBIS || request == TIOCMBIC || request == TIOCMSET || request == TIOCMGET)) {
         if (request == TIOCMGET && arg)
             *(int *)arg = 0;
+        errno = 0;
+        return 0;
+    }
+    return rc;
+}
+
+int tcsetattr(int fd, int optional_actions, const struct termios *termios_p)
+{
+    static int (*real)(int, int, const struct termios *);
+    int rc;
+
+    if (!real)
+        real = (int (*)(int, int, const struct termios *))dlsym(RTLD_NEXT, "tcsetattr");
+    rc = real(fd, optional_actions, termios_p);
+    if (rc == -1 && errno == EINVAL && (termios_p->c_cflag & PARENB)) {
         errno = 0;
         return 0;
     }

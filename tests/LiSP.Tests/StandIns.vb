@@ -31,6 +31,7 @@ Public Class PtyLine
     End Sub
 
     Public Sub Dispose() Implements IDisposable.Dispose
+        Procs.Reverse()
         For Each p As Process In Procs
             If Not p.HasExited Then p.Kill()
             p.WaitForExit()
@@ -72,3 +73,31 @@ Public Module UI
         Loop While DateTime.Now < Until
     End Sub
 End Module
+
+''' <summary>
+''' Answers every modal window the code under test opens while it is alive: message boxes with
+''' Answer, other dialogs through OnDialog. Shown lists their types in order.
+''' </summary>
+Public Class Dialogs
+    Implements IDisposable
+    Private WithEvents Poll As New System.Windows.Forms.Timer With {.Interval = 100}
+    Public ReadOnly Shown As New List(Of String)
+    Public Answer As System.Windows.Forms.DialogResult = System.Windows.Forms.DialogResult.OK
+    Public OnDialog As Action(Of System.Windows.Forms.Form)
+
+    Public Sub New()
+        Poll.Start()
+    End Sub
+
+    Private Sub Poll_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Poll.Tick
+        For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
+            If Not f.Modal OrElse f.DialogResult <> System.Windows.Forms.DialogResult.None Then Continue For
+            Shown.Add(f.GetType().Name)
+            If OnDialog IsNot Nothing AndAlso Not f.GetType().Name.Contains("MessageBox") Then OnDialog(f) Else f.DialogResult = Answer
+        Next
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Poll.Dispose()
+    End Sub
+End Class
