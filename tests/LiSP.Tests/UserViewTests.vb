@@ -206,3 +206,40 @@ Public Class UserViewTests
         Assert.False(usb.IsOpen())
     End Sub
 End Class
+
+''' <summary>frmUserView on a line of its own: no sensor at all, and a sensor that goes away and comes back.</summary>
+Public Class UserViewLineTests
+
+    <Fact>
+    Public Sub SaysNoSensorWasFoundAndCloses()
+        Using Answers As New Dialogs
+            Dim f As New frmUserView
+            ' Load disposes the form; Mono's Show then fails on the disposed window.
+            Record.Exception(Sub() f.Show())
+            Assert.Single(Answers.Shown)
+            Assert.True(f.IsDisposed)
+        End Using
+    End Sub
+
+    <Fact>
+    Public Sub ReconnectsAfterTheSensorWasLost()
+        Using Line As New PtyLine(48)
+            Dim StandIn As String = String.Format("""{0}"" {1}", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SensorStandIn.exe"), Line.DevicePort)
+            Dim Sensor As Process = Process.Start("mono", StandIn)
+            Using f As New frmUserView
+                f.Show()
+                Pump(4000)
+                Assert.True(f.gpbMonitor.Enabled)
+                Sensor.Kill() : Sensor.WaitForExit()
+                Pump(3000)
+                Assert.False(f.gpbMonitor.Enabled)
+                Assert.Equal(LiSPHOST.My.Resources.lblDisconnect, f.stbpConnection.Text)
+                Sensor = Process.Start("mono", StandIn)
+                Pump(4000)
+                Assert.True(f.gpbMonitor.Enabled)
+                Assert.Equal(LiSPHOST.My.Resources.lblConnect, f.stbpConnection.Text)
+            End Using
+            Sensor.Kill()
+        End Using
+    End Sub
+End Class
