@@ -12,8 +12,8 @@ Module Program
     ReadOnly Start As DateTime = DateTime.Now
 
     Sub Main(ByVal args() As String)
-        FactoryRom = New Integer() {12345, 1, 0, 0, 20000, 280000, 0, 1000, 1000, 5000, 5000, 1, 1, 0, 0, 1, 1, 1, 0, 0, 0, 0, 0, 0, 0, 0, 0, 0}
-        UserRom = New Integer() {1000, 1000, 5000, 5000, 0, 0, 0, 0, 1, 1, 0, 20000, 280000, 1, 12345, 0, 0, 0}
+        FactoryRom = New Integer() {12345, 1, 0, 0, 20000, 280000, 0, 1000, 1000, 5000, 5000, 10000, 10000, 0, 0, 1, 1, 1, 0, 30, 0, 0, 0, 0, 0, 0, 0, 0}
+        UserRom = New Integer() {1000, 1000, 5000, 5000, 0, 0, 0, 0, 10000, 10000, 0, 20000, 280000, 1, 12345, 0, 0, 0}
         Reload()
         Dim Echo As Boolean = args.Length > 1 AndAlso args(1) = "--echo"
         Using Line As New FileStream(args(0), FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)
