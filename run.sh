@@ -7,6 +7,8 @@ set -euo pipefail
 cd "$(dirname "$0")"
 top=$PWD
 export MONO_IOMAP=all
+# Windows always sets TEMP: frmHome writes its verify and linearisation files to Environ("TEMP") & "\".
+export TEMP=${TEMP:-/tmp}
 shim=$top/stubs/ptyshim/bin/ptyshim.so
 xunit=${NUGET_PACKAGES:-$HOME/.nuget/packages}/xunit.runner.console/2.9.3/tools/net48/xunit.console.exe
 pids=()

@@ -423,25 +423,25 @@ Partial Public Class frmHome
         End If
 
     End Sub
-    Private Sub mnuCommAllUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuCommAllUpdate_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCommAllUpdate.Click
         ' Factory parameters are always sent before user parameters, and lispver runs only after
         ' both.
         mnuCommFactoryUpdate_Click(sender, e)
         mnuCommUserUpdate_Click(sender, e)
         lispver()
     End Sub
-    Private Sub mnuCommAllDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuCommAllDownload_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCommAllDownload.Click
         mnuCommFactoryDownload_Click(sender, e)
         mnuCommUserDownload_Click(sender, e)
     End Sub
-    Private Sub mnuCommReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuCommReset_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuCommReset.Click
         GYcfg.RESET()
     End Sub
-    Private Sub mnuSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuSetting_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuSetting.Click
         Dim S As New frmSetting
         S.ShowDialog()
     End Sub
-    Private Sub mnuTestCommTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuTestCommTest_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTestCommTest.Click
         Dim Count As Integer
         ' This runs at most 11 rounds and stops early once chkErrorChecksum is checked. DoEvents
         ' keeps the form responsive between rounds.
@@ -454,7 +454,7 @@ Partial Public Class frmHome
             Count += 1
         Loop While (Count <= 10)
     End Sub
-    Private Sub mnuTestSaveData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuTestSaveData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTestSaveData.Click
         Dim Try_Count As Integer
 
         Try_Count = 1
@@ -465,7 +465,7 @@ Partial Public Class frmHome
         Next
         GYcfg.LOAD()
     End Sub
-    Private Sub mnuTestLoadData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub mnuTestLoadData_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuTestLoadData.Click
         Dim Try_Count As Integer
 
         Try_Count = 1
@@ -490,27 +490,27 @@ Partial Public Class frmHome
         ' When GUI is False, the fields set inside the If GUI blocks keep whatever GYcfg already
         ' holds.
         If GUI Then
-            GYcfg.SerialNo = txtSerialNo.Text
+            FactoryConfig.SerialNo(GYcfg) = txtSerialNo.Text
             ' MagnetNum is 1-based on the device and the combo is 0-based.
-            GYcfg.MagnetNum = cmbMagnet.SelectedIndex + 1
-            GYcfg.OutputFunction(0) = cmbFunction1.SelectedIndex
-            GYcfg.OutputFunction(1) = cmbFunction2.SelectedIndex
+            FactoryConfig.MagnetNum(GYcfg) = cmbMagnet.SelectedIndex + 1
+            FactoryConfig.OutputFunction(GYcfg, 0) = cmbFunction1.SelectedIndex
+            FactoryConfig.OutputFunction(GYcfg, 1) = cmbFunction2.SelectedIndex
 
             ' The device value is the combo index minus 2, so index 0 is sent as -2.
             ' FactoryDownload adds 2 back.
-            GYcfg.Sampling = cmbSamplingRate.SelectedIndex - 2
+            FactoryConfig.Sampling(GYcfg) = cmbSamplingRate.SelectedIndex - 2
             ' Mask is stored on the device at twice the form value. FactoryDownload divides it
             ' back with integer division, so a device value of 5 shows as 2.
-            GYcfg.Mask = nudStartMASK.Value * 2
+            FactoryConfig.Mask(GYcfg) = nudStartMASK.Value * 2
 
         End If
-        GYcfg.ZeroGY = nudZeroGY.Value
-        GYcfg.FullGY = nudFullGY.Value
+        FactoryConfig.ZeroGY(GYcfg) = nudZeroGY.Value
+        FactoryConfig.FullGY(GYcfg) = nudFullGY.Value
 
 
-        GYcfg.Pitch = CInt(uPitch)
-        GYcfg.addPitch = CInt(uaddPitch)
-        GYcfg.addsto = CInt(uaddsto)
+        FactoryConfig.Pitch(GYcfg) = CInt(uPitch)
+        FactoryConfig.addPitch(GYcfg) = CInt(uaddPitch)
+        FactoryConfig.addsto(GYcfg) = CInt(uaddsto)
 
         '****************************'
         genReg.NC_Disable = chkNoiseCancel.Checked = False
@@ -544,26 +544,26 @@ Partial Public Class frmHome
             genReg.ZerocheckL = False
         End If
 
-        GYcfg.Factory_General_Reg_Config = genReg
+        Factory_General_Reg_Config(GYcfg) = genReg
         If GUI Then
             outSpecVal.Analog = chkOutAnalog.Checked
             outSpecVal.Digital = chkOutDigital.Checked
             outSpecVal.UART = chkOutUART.Checked
-            GYcfg.OutSpec = outSpecVal
+            OutSpec(GYcfg) = outSpecVal
         End If
         If GUI Then
-            GYcfg.AnalogAVG(0) = cmbAnalogAVG1.SelectedIndex
-            GYcfg.AnalogAVG(1) = cmbAnalogAVG2.SelectedIndex
+            FactoryConfig.AnalogAVG(GYcfg, 0) = cmbAnalogAVG1.SelectedIndex
+            FactoryConfig.AnalogAVG(GYcfg, 1) = cmbAnalogAVG2.SelectedIndex
         End If
-        GYcfg.aZero(0) = nudaZero1.Value
-        GYcfg.aZero(1) = nudaZero2.Value
-        GYcfg.aFull(0) = nudaGain1.Value
-        GYcfg.aFull(1) = nudaGain2.Value
-        GYcfg.Velocity(0) = nudVel1.Value
-        GYcfg.Velocity(1) = nudVel2.Value
+        FactoryConfig.aZero(GYcfg, 0) = nudaZero1.Value
+        FactoryConfig.aZero(GYcfg, 1) = nudaZero2.Value
+        FactoryConfig.aFull(GYcfg, 0) = nudaGain1.Value
+        FactoryConfig.aFull(GYcfg, 1) = nudaGain2.Value
+        FactoryConfig.Velocity(GYcfg, 0) = nudVel1.Value
+        FactoryConfig.Velocity(GYcfg, 1) = nudVel2.Value
         If GUI Then
-            GYcfg.ZeroOut = nudZeroOut.Value
-            GYcfg.FullOut = nudFullOut.Value
+            FactoryConfig.ZeroOut(GYcfg) = nudZeroOut.Value
+            FactoryConfig.FullOut(GYcfg) = nudFullOut.Value
             With DDF
                 .DD_Code = cmbDD_Coding.SelectedIndex
                 .ENC_Enable = IIf(chkQuadEncoder.Checked, 1, 0)
@@ -586,7 +586,7 @@ Partial Public Class frmHome
             End With
             DDF.Error_Bit = IIf(chkErrorBit.Checked, 1, 0)
 
-            GYcfg.Factory_Standard_DO_Config = DDF
+            Factory_Standard_DO_Config(GYcfg) = DDF
         End If
         Return True
     End Function
@@ -601,23 +601,23 @@ Partial Public Class frmHome
 
             Return False
         End If
-        txtSerialNo.Text = GYcfg.SerialNo
-        cmbMagnet.SelectedIndex = GYcfg.MagnetNum - 1
-        cmbFunction1.SelectedIndex = GYcfg.OutputFunction(0)
-        cmbFunction2.SelectedIndex = GYcfg.OutputFunction(1)
-        nudStartMASK.Value = GYcfg.Mask \ 2
+        txtSerialNo.Text = FactoryConfig.SerialNo(GYcfg)
+        cmbMagnet.SelectedIndex = FactoryConfig.MagnetNum(GYcfg) - 1
+        cmbFunction1.SelectedIndex = FactoryConfig.OutputFunction(GYcfg, 0)
+        cmbFunction2.SelectedIndex = FactoryConfig.OutputFunction(GYcfg, 1)
+        nudStartMASK.Value = FactoryConfig.Mask(GYcfg) \ 2
 
-        nudZeroGY.Value = GYcfg.ZeroGY
-        nudFullGY.Value = GYcfg.FullGY
+        nudZeroGY.Value = FactoryConfig.ZeroGY(GYcfg)
+        nudFullGY.Value = FactoryConfig.FullGY(GYcfg)
 
-        uPitch = GYcfg.Pitch
-        uaddPitch = GYcfg.addPitch
-        uaddsto = GYcfg.addsto
+        uPitch = FactoryConfig.Pitch(GYcfg)
+        uaddPitch = FactoryConfig.addPitch(GYcfg)
+        uaddsto = FactoryConfig.addsto(GYcfg)
         '**************************'
 
-        cmbSamplingRate.SelectedIndex = GYcfg.Sampling + 2
+        cmbSamplingRate.SelectedIndex = FactoryConfig.Sampling(GYcfg) + 2
 
-        genReg = GYcfg.Factory_General_Reg_Config
+        genReg = Factory_General_Reg_Config(GYcfg)
         chkNoiseCancel.Checked = Not genReg.NC_Disable
         chkZeroOnError.Checked = genReg.ZeroOnError
         chkFactoryAlarmPol.Checked = genReg.AlarmPolarity
@@ -645,23 +645,23 @@ Partial Public Class frmHome
         chkMaxError.Checked = genReg.MaxError
         chkFTipMask.Checked = genReg.TipMask
 
-        outSpecVal = GYcfg.OutSpec
+        outSpecVal = OutSpec(GYcfg)
         chkOutAnalog.Checked = outSpecVal.Analog
         chkOutDigital.Checked = outSpecVal.Digital
         chkOutUART.Checked = outSpecVal.UART
 
 
-        nudaZero1.Value = GYcfg.aZero(0)
-        nudaZero2.Value = GYcfg.aZero(1)
-        nudaGain1.Value = GYcfg.aFull(0)
-        nudaGain2.Value = GYcfg.aFull(1)
-        nudVel1.Value = GYcfg.Velocity(0)
-        nudVel2.Value = GYcfg.Velocity(1)
-        cmbAnalogAVG1.SelectedIndex = GYcfg.AnalogAVG(0)
-        cmbAnalogAVG2.SelectedIndex = GYcfg.AnalogAVG(1)
-        DDF = GYcfg.Factory_Standard_DO_Config
-        nudZeroOut.Value = GYcfg.ZeroOut
-        nudFullOut.Value = GYcfg.FullOut
+        nudaZero1.Value = FactoryConfig.aZero(GYcfg, 0)
+        nudaZero2.Value = FactoryConfig.aZero(GYcfg, 1)
+        nudaGain1.Value = FactoryConfig.aFull(GYcfg, 0)
+        nudaGain2.Value = FactoryConfig.aFull(GYcfg, 1)
+        nudVel1.Value = FactoryConfig.Velocity(GYcfg, 0)
+        nudVel2.Value = FactoryConfig.Velocity(GYcfg, 1)
+        cmbAnalogAVG1.SelectedIndex = FactoryConfig.AnalogAVG(GYcfg, 0)
+        cmbAnalogAVG2.SelectedIndex = FactoryConfig.AnalogAVG(GYcfg, 1)
+        DDF = Factory_Standard_DO_Config(GYcfg)
+        nudZeroOut.Value = FactoryConfig.ZeroOut(GYcfg)
+        nudFullOut.Value = FactoryConfig.FullOut(GYcfg)
 
         cmbDD_Coding.SelectedIndex = DDF.DD_Code
         ' A value of exactly 1 means enabled here. Error_Bit below is treated as set for any

@@ -90,7 +90,7 @@ Partial Public Class frmHome
 
         ' The general register is written for both firmware branches, with old firmware getting
         ' the forced False flags.
-        Common.set_User_General_Reg_Config(GYcfg, Dval)
+        Common.User_General_Reg_Config(GYcfg) = Dval
 
         ' The digital output config is only built and sent when GUI is on.
         If GUI Then
@@ -119,7 +119,7 @@ Partial Public Class frmHome
             D0.ToggleAlarm = IIf(chkUToggleAlarm.Checked = True, 1, 0)
             D0.Error_Bit = IIf(chkUErrorBit.Checked = True, 1, 0)
 
-            Common.set_User_Standard_DO_Config(GYcfg, D0)
+            Common.User_Standard_DO_Config(GYcfg) = D0
         End If
 
         Return True
@@ -150,7 +150,7 @@ Partial Public Class frmHome
         nudUaFull1.Value = UserConfig.aFull(GYcfg, 0)
         nudUaFull2.Value = UserConfig.aFull(GYcfg, 1)
 
-        Dval = Common.get_User_General_Reg_Config(GYcfg)
+        Dval = Common.User_General_Reg_Config(GYcfg)
         chkUserAlarmPol.Checked = Dval.AlarmPolarity
         ' Noise cancel shows as on for firmware of 399 or below. The register bit is stored
         ' inverted, as NC_Disable.
@@ -191,7 +191,7 @@ Partial Public Class frmHome
             nudUVel2.Value = UserConfig.Velocity(GYcfg, 1)
         End If
 
-        Dval2 = Common.get_User_Standard_DO_Config(GYcfg)
+        Dval2 = Common.User_Standard_DO_Config(GYcfg)
         chkUSSI_Enable.Checked = Dval2.SSI_Enable
         chkUQuadEnable.Checked = Dval2.ENC_Enable
         chkUInitAbsOut.Checked = Dval2.InitAbsOut
@@ -678,7 +678,7 @@ Partial Public Class frmHome
         chkUZeroOnError.Checked = False
     End Sub
 
-    Private Sub ChkZeroOnError_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub ChkZeroOnError_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkZeroOnError.Click
         chkMaxError.Checked = False
     End Sub
 

@@ -2,6 +2,8 @@ Imports System.IO.Ports
 Imports System.Threading
 Imports VELNELIO.LiSP.USB
 Imports System.IO
+Imports VELNELIO.LiSP
+Imports VELNELIO.LiSP.Common
 
 Partial Public Class frmHome
     Inherits System.Windows.Forms.Form
@@ -19,6 +21,23 @@ Partial Public Class frmHome
     ''' must check for Nothing first.
     ''' </summary>
     Private components As System.ComponentModel.IContainer
+
+    Public Sub New()
+        'Load Config (SavePath, the language, ...)
+        LoadConfig()
+        ' Without AutoLang the texts follow the language of the options; with it, the system's.
+        If Not AutoLang Then
+            Thread.CurrentThread.CurrentUICulture = New Globalization.CultureInfo(If(Enlang, "en", "ja-JP"))
+        End If
+        InitializeComponent()
+    End Sub
+
+    Protected Overrides Sub Dispose(ByVal disposing As Boolean)
+        If disposing AndAlso components IsNot Nothing Then
+            components.Dispose()
+        End If
+        MyBase.Dispose(disposing)
+    End Sub
 #End Region
 
     ''' <summary>
@@ -369,5 +388,282 @@ Partial Public Class frmHome
     Dim zeroFresolution As Boolean  'used for checking of LiSP Absolute Resolution
     Dim zeroF2resolution As Boolean  'used for checking of LiSP Absolute Resolution
     Dim zeroF5resolution As Boolean  'used for checking of LiSP Absolute Resolution
+
+    Private Sub frmHome_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        GUI = True
+        SmpRate = tmSync.Interval
+        GYcfg = New VELNELIO.LiSP.USB
+        VerifyControls = New ArrayList
+        UVerifyControls = New ArrayList
+        dtSet = New DataSet1
+        ReDim lin_tab_BASE(99)
+        ReDim lin_tab_COMP(99)
+        InitVerifyControls()
+
+        ' With no sensor found the form is disposed; a failed open leaves it up without polling.
+        CommCableType = CommHardware.RS232c
+        Serial = GYcfg.DeviceSearch(CommCableType)
+        If Serial Is Nothing Then
+            MsgBox(msgLineNotFound.Text)
+            Me.Dispose()
+            Exit Sub
+        End If
+        If Not GYcfg.OpenGY(Serial, CommCableType) Then
+            MsgBox(msgDisconnect.Text)
+        Else
+            tmSync.Enabled = True
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Polls the sensor. On the first answer, and again after a loss, factory and user parameters
+    ''' are read into the form before the monitor runs. Skipped while UpdateParam is set.
+    ''' </summary>
+    Private Sub tmSync_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmSync.Tick
+        If UpdateParam Then Exit Sub
+
+        chkHasConnection.Checked = GYcfg.PING(10)
+        If chkHasConnection.Checked Then
+            Disconnect_Delay = 0
+            lispver()
+            If Not IsConnect Then
+                mnuCommAllDownload_Click(sender, e)
+            End If
+            IsConnect = True
+            tmSync.Interval = SmpRate
+            stbpConnection.Text = msgConnect.Text
+            UpdateMonitor()
+        Else
+            ' While disconnected the line is polled every 100 ms.
+            IsConnect = False
+            tmSync.Interval = 100
+            stbpConnection.Text = msgDisconnect.Text
+        End If
+
+        ' A checked zero-check range locks the resolution at index 7.
+        chkzeroFreolution()
+        chkzeroUreolution()
+    End Sub
+
+    ''' <summary>
+    ''' Samples of both magnets, analog outputs in percent of the factory analog zero to full, the
+    ''' digital output (ZeroMoni) and the error flags.
+    ''' </summary>
+    Private Sub UpdateMonitor()
+        Dim Analog() As Label = {lblAnalog1, lblAnalog2}
+        Dim Errors As SysErrorBit
+
+        lblSpl1.Text = Status.sample(GYcfg, 0)
+        lblSpl2.Text = Status.sample(GYcfg, 1)
+        If chkOutAnalog.Checked Then
+            For i As Integer = 0 To 1
+                Dim AOZero As Long = FactoryConfig.aZero(GYcfg, i)
+                Analog(i).Text = Format((Status.AnalogOut(GYcfg, i) - AOZero) / (FactoryConfig.aFull(GYcfg, i) - AOZero) * 100, "0.000")
+            Next
+        End If
+        If chkOutDigital.Checked Or chkOutUART.Checked Then
+            ZeroMoni()
+        End If
+
+        Errors = SysError2(GYcfg)
+        chkErrorChecksum.Checked = Errors.ChecksumError
+        chkErrorWire.Checked = Errors.WireError
+        chkErrorMagnet.Checked = Errors.MagnetError
+        chkErrorTDC.Checked = Errors.TDCError
+        chkErrorAC.Checked = Errors.AutoCalError
+    End Sub
+
+    ''' <summary>
+    ''' Shows the digital output in mm in lblMoni1, in the unit of the sensor's user resolution; a
+    ''' checked user zero-check range (0.0001, 0.0002, 0.0005) replaces it.
+    ''' </summary>
+    Private Sub ZeroMoni()
+        Dim DOAlertBand As Integer() = New Integer() {100, 50, 20, 10, 6, 5, 2, 1}
+        Dim DigOut As Long = Status.DigitalOut(GYcfg)
+
+        If chkUZeroR1check.Checked Then
+            lblMoni1.Text = Format(DigOut / 10000.0, "0.0000")
+        ElseIf chkUZeroR2check.Checked Then
+            lblMoni1.Text = Format(DigOut / 5000.0, "0.0000")
+        ElseIf chkUZeroR5check.Checked Then
+            lblMoni1.Text = Format(DigOut / 2000.0, "0.0000")
+        Else
+            lblMoni1.Text = Format(DigOut * DOAlertBand(User_Standard_DO_Config(GYcfg).Resolution) / 1000, "0.000")
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Reads the protocol version (LispVersion) and, above 20, the firmware version (FirmVersion)
+    ''' of the sensor and shows them.
+    ''' </summary>
+    Private Sub lispver()
+        LispVersion = GYcfg.VERSION
+        If LispVersion > 20 Then
+            FirmVersion = GYcfg.FirmWareVersion
+        End If
+        lblLispversion.Text = LispVersion
+        lblFirmware.Text = FirmVersion
+    End Sub
+
+    ''' <summary>
+    ''' Takes the user zero-check boxes into the flags the next chkzeroUreolution applies.
+    ''' </summary>
+    Private Sub zeroUreso()
+        zeroUresolution = chkUZeroR1check.Checked
+        zeroU2resolution = chkUZeroR2check.Checked
+        zeroU5resolution = chkUZeroR5check.Checked
+    End Sub
+
+    ''' <summary>
+    ''' Takes the factory zero-check boxes into the flags the next chkzeroFreolution applies.
+    ''' </summary>
+    Private Sub zeroFreso()
+        zeroFresolution = chkZeroR1check.Checked
+        zeroF2resolution = chkZeroR2check.Checked
+        zeroF5resolution = chkZeroR5check.Checked
+    End Sub
+
+    ''' <summary>
+    ''' The controls a .gy file keeps (SaveFile, LoadFile) and an update verifies: the ones the
+    ''' factory and user updates write and the downloads read back.
+    ''' </summary>
+    Private Sub InitVerifyControls()
+        VerifyControls.Clear()
+        VerifyControls.AddRange(New Control() {txtSerialNo, cmbMagnet, cmbFunction1, cmbFunction2, cmbSamplingRate, nudStartMASK,
+            nudZeroGY, nudFullGY, chkNoiseCancel, chkZeroOnError, chkFactoryAlarmPol, chkIgnoreAC, chkEnableLinearity,
+            chkVelretiaCheck, chkZeroR1check, chkZeroR2check, chkZeroR5check, IC_MCB, chkMaxError, chkFTipMask,
+            chkOutAnalog, chkOutDigital, chkOutUART, cmbAnalogAVG1, cmbAnalogAVG2, nudaZero1, nudaZero2, nudaGain1, nudaGain2,
+            nudVel1, nudVel2, nudZeroOut, nudFullOut, cmbDD_Coding, chkQuadEncoder, chkInitAbsOut, chkSSI, cmbLogicPolarity,
+            cmbSync, cmbssibit, cmbQuadFreq, cmbDD_Func, chkToggleAlarm, chkErrorBit, cmbExaParity, cmbResolution,
+            nudUZeroOUT, nudUFullOUT, nudUaZero1, nudUaZero2, nudUaFull1, nudUaFull2, chkUserAlarmPol, chkUZeroOnError,
+            cmbUDD_Coding, cmbULogicPolarity, cmbUSync, cmbUQuadFreq, cmbUssibit, cmbUResolution, cmbUExaParity,
+            chkUToggleAlarm, chkUErrorBit})
+        ' The sensor keeps these user values only above firmware 399 (UserUpdate, UserDownload).
+        If FirmVersion > 399 Then
+            VerifyControls.AddRange(New Control() {chkUNoiseCancel, chkUIgnoreAC, chkUEnableLinearity, chkUVelretiaCheck,
+                chkUTipMask, chkUZeroR1check, chkUZeroR2check, chkUZeroR5check, chkUMaxError, nudUZeroGY, nudUFullGY,
+                nudPreset, nudUVel1, nudUVel2})
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' The controls of the customer .gy file (UGYfile): the ones the user tool's LoadFile
+    ''' (frmUserView) reads, for the firmware of the sensor.
+    ''' </summary>
+    Private Sub UInitVerifyControls()
+        UVerifyControls.Clear()
+        UVerifyControls.AddRange(New Control() {nudStartMASK, chkOutAnalog, chkOutDigital, chkOutUART, cmbSamplingRate,
+            chkUserAlarmPol, nudUZeroGY, nudUFullGY, nudUaZero1, nudUaZero2, nudUaFull1, nudUaFull2, nudaZero1, nudaGain1,
+            nudaZero2, nudaGain2, nudZeroOffset1, nudZeroOffset2, nudFullOffset1, nudFullOffset2, nudUZeroOUT, nudUFullOUT,
+            nudZeroOut, nudFullOut, cmbUResolution, cmbUDD_Coding, cmbULogicPolarity, cmbUSync, cmbUQuadFreq})
+        If FirmVersion > 412 Then
+            UVerifyControls.AddRange(New Control() {chkUZeroR1check, chkUZeroR2check, chkUZeroR5check})
+        End If
+        UVerifyControls.Add(chkUZeroOnError)
+        If FirmVersion > 414 Then
+            UVerifyControls.AddRange(New Control() {chkUMaxError, cmbUExaParity, chkUErrorBit})
+        End If
+    End Sub
+
+    ''' <summary>
+    ''' Resets the sensor and releases the link on quitting.
+    ''' </summary>
+    Private Sub frmHome_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+        If GYcfg.IsOpen() Then
+            GYcfg.RESET()
+            GYcfg.Disponse()
+        End If
+    End Sub
+
+    Private Sub mnuFileLoad_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFileLoad.Click
+        LoadFile()
+    End Sub
+
+    Private Sub mnuFileSave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFileSave.Click
+        SaveFile()
+    End Sub
+
+    Private Sub mnuFileQuit_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuFileQuit.Click
+        Me.Close()
+    End Sub
+
+    ''' <summary>
+    ''' Zero and full point from the live sample of what output function 1 measures: magnet 1
+    ''' (indexes 0-2, Func 0), magnet 2 (3-5, Func 1), or the distance of the two magnets (Func 2).
+    ''' </summary>
+    Private Sub btnSetZero_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetZero.Click
+        SetGYZero(cmbFunction1.SelectedIndex \ 3)
+    End Sub
+
+    Private Sub btnSetFull_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSetFull.Click
+        SetGYFull(cmbFunction1.SelectedIndex \ 3)
+    End Sub
+
+    ''' <summary>
+    ''' The sensor's factory values into the user controls, which UserUpdate then writes. Polling
+    ''' waits meanwhile.
+    ''' </summary>
+    Private Sub btnCopyF2U_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnCopyF2U.Click
+        tmSync.Enabled = False
+        UpdateParam = True
+        Dim Config As Std_DO_Config = Factory_Standard_DO_Config(GYcfg)
+        Dim General As General_Reg = Factory_General_Reg_Config(GYcfg)
+
+        nudUZeroGY.Value = FactoryConfig.ZeroGY(GYcfg)
+        nudUFullGY.Value = FactoryConfig.FullGY(GYcfg)
+        nudUaZero1.Value = FactoryConfig.aZero(GYcfg, 0)
+        nudUaZero2.Value = FactoryConfig.aZero(GYcfg, 1)
+        nudUaFull1.Value = FactoryConfig.aFull(GYcfg, 0)
+        nudUaFull2.Value = FactoryConfig.aFull(GYcfg, 1)
+        nudUZeroOUT.Value = FactoryConfig.ZeroOut(GYcfg)
+        nudUFullOUT.Value = FactoryConfig.FullOut(GYcfg)
+
+        chkUNoiseCancel.Checked = Not General.NC_Disable
+        chkUIgnoreAC.Checked = General.IgnoreAutoCal
+        chkUVelretiaCheck.Checked = General.VelretiaCheck
+        chkUEnableLinearity.Checked = General.EnableLinearity
+        chkUZeroOnError.Checked = General.ZeroOnError
+        chkUMaxError.Checked = General.MaxError
+        chkUTipMask.Checked = General.TipMask
+        chkUZeroR1check.Checked = General.ZerocheckL And Not General.ZerocheckH
+        chkUZeroR2check.Checked = General.ZerocheckH And Not General.ZerocheckL
+        chkUZeroR5check.Checked = General.ZerocheckH And General.ZerocheckL
+
+        cmbUDD_Coding.SelectedIndex = Config.DD_Code
+        cmbULogicPolarity.SelectedIndex = Config.DD_Polarity
+        cmbUResolution.SelectedIndex = Config.Resolution
+        cmbUSync.SelectedIndex = Config.SSI_Sync
+        cmbUssibit.SelectedIndex = Config.SSIBitSel
+        cmbUExaParity.SelectedIndex = Config.Exa_Parity
+        ' Same packing of the quad frequency as UserDownload.
+        cmbUQuadFreq.SelectedIndex = Config.Quad_Freq + IIf(Config.Low_Freq = eLowFreq.LowFreq, 0, 4)
+        chkUserAlarmPol.Checked = (Config.Alarm = eAlarmPolarity.Reverse)
+        chkUToggleAlarm.Checked = Config.ToggleAlarm <> 0
+        chkUErrorBit.Checked = Config.Error_Bit <> 0
+
+        UserUpdate()
+
+        UpdateParam = False
+        tmSync.Enabled = True
+    End Sub
+
+    Private Sub chkOutAnalog_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkOutAnalog.CheckedChanged
+        lblAnalog1.Enabled = chkOutAnalog.Checked
+        lblAnalog2.Enabled = chkOutAnalog.Checked
+        gpbUAnalog.Enabled = chkOutAnalog.Checked
+    End Sub
+
+    Private Sub chkOutDigital_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkOutDigital.CheckedChanged
+        gpbUDigital.Enabled = chkOutDigital.Checked
+        chkOutUART_CheckedChanged(sender, e)
+    End Sub
+
+    ''' <summary>
+    ''' The digital monitor shows the position for the digital output and for the UART one.
+    ''' </summary>
+    Private Sub chkOutUART_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles chkOutUART.CheckedChanged
+        lblMoni1.Enabled = chkOutDigital.Checked Or chkOutUART.Checked
+        lblMoniU1.Enabled = lblMoni1.Enabled
+    End Sub
 
 End Class
