@@ -5,15 +5,15 @@
 Public Class frmSetting
     Inherits System.Windows.Forms.Form
 
-    Friend WithEvents chkAutoSave As New CheckBox With {.Text = "更新時に自動保存する", .AutoSize = True}
-    Friend WithEvents txtSavePath As New TextBox With {.Width = 300}
-    Friend WithEvents txtRecordFilePath As New TextBox With {.Width = 300}
-    Friend WithEvents chkAutoLang As New CheckBox With {.Text = "言語を自動で選ぶ", .AutoSize = True}
-    Friend WithEvents chkEnlang As New CheckBox With {.Text = "English", .AutoSize = True}
-    Friend WithEvents nudStartUpBehaviour As New NumericUpDown With {.Maximum = 255}
-    Friend WithEvents nudPbSimComPort As New NumericUpDown With {.Maximum = 255}
-    Friend WithEvents btnOK As New Button With {.Text = "OK"}
-    Friend WithEvents btnCancel As New Button With {.Text = "キャンセル", .DialogResult = DialogResult.Cancel}
+    Friend WithEvents chkAutoSave As New CheckBox With {.Name = "chkAutoSave", .Text = "更新時に自動保存する", .AutoSize = True}
+    Friend WithEvents txtSavePath As New TextBox With {.Name = "txtSavePath", .Width = 300}
+    Friend WithEvents txtRecordFilePath As New TextBox With {.Name = "txtRecordFilePath", .Width = 300}
+    Friend WithEvents chkAutoLang As New CheckBox With {.Name = "chkAutoLang", .Text = "言語を自動で選ぶ", .AutoSize = True}
+    Friend WithEvents chkEnlang As New CheckBox With {.Name = "chkEnlang", .Text = "English", .AutoSize = True}
+    Friend WithEvents nudStartUpBehaviour As New NumericUpDown With {.Name = "nudStartUpBehaviour", .Maximum = 255}
+    Friend WithEvents nudPbSimComPort As New NumericUpDown With {.Name = "nudPbSimComPort", .Maximum = 255}
+    Friend WithEvents btnOK As New Button With {.Name = "btnOK", .Text = "OK"}
+    Friend WithEvents btnCancel As New Button With {.Name = "btnCancel", .Text = "キャンセル", .DialogResult = DialogResult.Cancel}
 
     Public Sub New()
         Dim Table As New TableLayoutPanel With {.Dock = DockStyle.Fill, .ColumnCount = 2, .Padding = New Padding(8)}
