@@ -12,6 +12,7 @@ Namespace Windows.Forms
             [ReadOnly] = True
             ScrollBars = Global.System.Windows.Forms.ScrollBars.Both
             WordWrap = False
+            TabStop = False
         End Sub
 
         Public Property ReportSource() As Object
