@@ -13,6 +13,7 @@ Imports VELNELIO.LiSP.Common
 Public Class HomeTests
     Implements IDisposable
 
+    Private Shared ReadOnly Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "HomeTests")).FullName
     Private ReadOnly Sensor As SensorFixture
     Private ReadOnly Home As New LiSPHOST.frmHome
     Private ReadOnly GYcfg As USB
@@ -32,6 +33,7 @@ Public Class HomeTests
             Pump(100)
         End While
         GYcfg = CType(Member("GYcfg"), USB)
+        Globals().GetField("SavePath").SetValue(Nothing, Folder)
         For a As Integer = 0 To 27 : GYcfg.Param_RW(Command.FCNF_READ, a, Factory(a), 1000) : Next
         For a As Integer = 0 To 17 : GYcfg.Param_RW(Command.UCNF_READ, a, User(a), 1000) : Next
     End Sub
@@ -128,13 +130,13 @@ Public Class HomeTests
     ''' <summary>H3: Update all writes, verifies, stores and saves a dated .gy file in SavePath.</summary>
     <Fact>
     Public Sub UpdateAllVerifiesStoresAndAutoSaves()
-        Dim Folder As String = Directory.CreateDirectory(Path.Combine(Path.GetTempPath(), "HomeTests")).FullName
-        Globals().GetField("SavePath").SetValue(Nothing, Folder)
+        Dim Saved As String = Path.Combine(Folder, "12345_" & Now.Year & Now.Month & Now.Day & ".gy")
+        File.Delete(Saved)
         Member("nudaZero1").Value = 1234
         Member("nudUaFull1").Value = 4321
         Member("mnuCommAllUpdate").PerformClick()
         Assert.Equal("Complete", Member("stbMain").Text)
-        Assert.True(File.Exists(Path.Combine(Folder, "12345_" & Now.Year & Now.Month & Now.Day & ".gy")))
+        Assert.True(File.Exists(Saved))
         GYcfg.RESET()
         Assert.Equal(1234, FactoryConfig.aZero(GYcfg, 0))
         Assert.Equal(4321, UserConfig.aFull(GYcfg, 0))
@@ -197,7 +199,6 @@ Public Class HomeTests
         For Each p As Configuration.SettingsProperty In Settings.Properties
             Keep(p.Name) = Settings(p.Name)
         Next
-        Dim Folder As String = Path.GetTempPath().TrimEnd("/"c)
         Answer(Sub(f)
                    f.Controls.Find("txtSavePath", True)(0).Text = Folder
                    CType(f.Controls.Find("chkAutoSave", True)(0), CheckBox).Checked = False
