@@ -165,7 +165,10 @@ Namespace LiSP
             Dim Count As Integer = 0
             Try
                 While Count < Buffer.Length
-                    Count += Port.Read(Buffer, Count, Buffer.Length - Count)
+                    Dim Got As Integer = Port.Read(Buffer, Count, Buffer.Length - Count)
+                    ' A line that has hung up gives 0 at once, again and again.
+                    If Got = 0 Then Return False
+                    Count += Got
                 End While
             Catch ex As TimeoutException
                 Return False
