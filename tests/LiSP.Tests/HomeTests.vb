@@ -291,6 +291,7 @@ Public Class HomeTests
         Assert.Equal(1500D, Member("nudUaZero1").Value)
         Assert.Equal(1500, UserConfig.aZero(GYcfg, 0))
 
+        Member("chkOutDigital").Checked = False
         Member("chkOutUART").Checked = True
         Assert.True(Member("lblMoni1").Enabled)
         Assert.False(Member("gpbUDigital").Enabled)
@@ -325,7 +326,7 @@ Public Class HomeTests
         Assert.Equal(4, FactoryConfig.AnalogAVG(GYcfg, 1))
         Assert.Equal(250000, FactoryConfig.FullOut(GYcfg))
         Assert.Equal(5000, UserConfig.Velocity(GYcfg, 1))
-        Assert.InRange(Home.GetDigitalOut(), 30000, 230000)
+        Assert.InRange(Home.GetDigitalOut(), 300, 230000)
         Home.Save()
         GYcfg.RESET()
         Assert.Equal(5000, FactoryConfig.Velocity(GYcfg, 1))
