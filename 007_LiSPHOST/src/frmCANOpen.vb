@@ -98,7 +98,7 @@ Public Class frmCANOpen
             OPparameter.SelectedIndex = 1
         End If
 
-        nudPreset.Text = GYcfgC.Offset(SlaveAddress)
+        nudPreset.Value = GYcfgC.Offset(SlaveAddress)
 
         Dim RestoreFlag As Integer
         RestoreFlag = GYcfgC.GeneralFlag(SlaveAddress)

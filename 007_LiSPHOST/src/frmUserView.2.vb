@@ -153,11 +153,11 @@ Partial Public Class frmUserView
                 chkUZeroR2check.Enabled = (FirmVersion > 412)
                 chkUZeroR5check.Enabled = (FirmVersion > 412)
 
-                ' A disabled monitor group means the first connection or a reconnect. Factory and
+                ' IsConnect False means the first connection or a reconnect. Factory and
                 ' then user parameters are reloaded before the panels are enabled. UpdateParam is
                 ' False here, so neither download handler exits early. Each one re-enables tmSync
                 ' when it finishes.
-                If Not gpbMonitor.Enabled Then
+                If Not IsConnect Then
                     'if GPM is Disconnect then Update factory parameter.
                     startup = False
                     mnuCommFactoryDownload_Click(sender, e)

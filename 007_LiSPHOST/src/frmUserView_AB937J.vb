@@ -327,11 +327,14 @@ Public Class frmUserView_AB937J
     End Sub
 
     Private Sub MenuItem2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem2.Click
-        ' Any other entry, including cancel, leaves the mode unchanged and writes nothing.
+        ' Any other entry, including cancel, leaves the mode unchanged and writes nothing. The tick
+        ' does nothing while the box is open.
+        UpdateParam = True
         If InputBox("Enter the password") = "1234" Then
             UpdateMode = 1
             MenuItem7_Click(sender, e)
         End If
+        UpdateParam = False
     End Sub
 
     Private Sub CheckBox1_CheckedChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles CheckBox1.CheckedChanged

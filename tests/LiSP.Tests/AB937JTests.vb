@@ -32,9 +32,9 @@ Public Class AB937JTests
         Window.Menu.MenuItems(0).MenuItems(Index).PerformClick()
     End Sub
 
-    ''' <summary>The password InputBox is modal: a timer of its message loop types the answer and clicks OK.</summary>
+    ''' <summary>The password InputBox is modal: a timer of its message loop types the answer and clicks OK, after a polling tick.</summary>
     Private Sub WriteFactory(ByVal Password As String)
-        Dim T As New Timer With {.Interval = 200}
+        Dim T As New Timer With {.Interval = 1200}
         AddHandler T.Tick, Sub()
                                Dim Box As Form = Application.OpenForms.Cast(Of Form).FirstOrDefault(Function(f) f IsNot Window)
                                If Box Is Nothing Then Return
@@ -91,7 +91,8 @@ Public Class AB937JTests
 
     <Fact>
     Public Sub A4_WriteFactoryParametersAfterPassword()
-        Menu(0)
+        Ctl(Of CheckBox)("CheckBox1").Checked = True
+        Pump(1500)
         Ctl(Of NumericUpDown)("nudFCZero2").Value = 600000
         Ctl(Of NumericUpDown)("nudFMask1").Value = 9
         Ctl(Of NumericUpDown)("nudSerialNo").Value = 777

@@ -84,6 +84,9 @@ Public Class Dialogs
     Public ReadOnly Shown As New List(Of String)
     Public Answer As System.Windows.Forms.DialogResult = System.Windows.Forms.DialogResult.OK
     Public OnDialog As Action(Of System.Windows.Forms.Form)
+    ''' <summary>How long (ms) a window stays open before it is answered, as a user takes time to read it.</summary>
+    Public Hold As Integer
+    Private ReadOnly Opened As New Dictionary(Of System.Windows.Forms.Form, DateTime)
 
     Public Sub New()
         Poll.Start()
@@ -92,6 +95,8 @@ Public Class Dialogs
     Private Sub Poll_Tick(ByVal sender As Object, ByVal e As EventArgs) Handles Poll.Tick
         For Each f As System.Windows.Forms.Form In System.Windows.Forms.Application.OpenForms.Cast(Of System.Windows.Forms.Form).ToList()
             If Not f.Modal OrElse f.DialogResult <> System.Windows.Forms.DialogResult.None Then Continue For
+            If Not Opened.ContainsKey(f) Then Opened(f) = DateTime.Now
+            If DateTime.Now < Opened(f).AddMilliseconds(Hold) Then Continue For
             Shown.Add(f.GetType().Name)
             If OnDialog IsNot Nothing AndAlso Not f.GetType().Name.Contains("MessageBox") Then OnDialog(f) Else f.DialogResult = Answer
         Next

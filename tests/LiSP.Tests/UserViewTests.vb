@@ -139,6 +139,9 @@ Public Class UserViewTests
             f.SaveFile(GyFile)
             Assert.Contains("UaZero2,2222", File.ReadAllLines(GyFile))
             Nud(f, "nudUaZero2").Value = 3333
+            Raise(Nud(f, "nudUaZero2"), "OnValidated")
+            ' The polling ticks under the box that says the file was loaded leave its values.
+            Answers.Hold = 2500
             f.LoadFile(GyFile)
             Assert.Equal(2222D, Nud(f, "nudUaZero2").Value)
         End Using
