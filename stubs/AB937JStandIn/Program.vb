@@ -5,7 +5,7 @@
 ' index byte) and status: a magnet moving over each channel, its digital value from the user
 ' registers, the unit's switches, and the magnet error when it leaves the factory zero-to-full range.
 ' A byte that does not start a valid frame (EPING's leading "A") is skipped.
-' Usage: AB937JStandIn.exe /dev/ttyUSB53
+' Usage: AB937JStandIn.exe /dev/standin53
 Imports System.IO
 
 Module Program
@@ -31,6 +31,7 @@ Module Program
         Dim Rx As New List(Of Byte)
         Try
             Using Line As New FileStream(args(0), FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)
+                DropQueued(Line)
                 Do
                     Dim got As Integer = Line.Read(Buf, 0, Buf.Length)
                     If got = 0 Then Return

@@ -5,7 +5,7 @@
 ' written (zero/full, stroke, analog zero/full of both channels, damping, serial, device id, fixed
 ' current, trims) and answers reads from it; the magnet moves so PV, raw and DAC values change.
 ' Status bits: 0x40 config changed (set by a write, cleared by the store command 0xDC), 0x08 current
-' fixed, 0x04 current saturated, 0x01 PV outside 0 to stroke. Usage: HartStandIn.exe /dev/ttyUSB51
+' fixed, 0x04 current saturated, 0x01 PV outside 0 to stroke. Usage: HartStandIn.exe /dev/standin51
 Imports System.IO
 
 Module Program
@@ -19,6 +19,7 @@ Module Program
 
     Sub Main(ByVal args() As String)
         Line = New FileStream(args(0), FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)
+        DropQueued(Line)
         Try
             Do
                 Dim b As Integer = Line.ReadByte()

@@ -2,7 +2,7 @@
 ' USB's 8-byte frames (checksum, command, address, reserved, Int32 data) on one end of a socat pty
 ' pair. It keeps the user (0-17), factory (0-27), status (0-7) and linearisation (0-99) registers,
 ' answers reads from what was written, does STORE/LOAD/RESET with its own EEPROM copy, and moves
-' the magnet so the monitors change. Usage: SensorStandIn.exe /dev/ttyUSB41 [--echo]
+' the magnet so the monitors change. Usage: SensorStandIn.exe /dev/standin41 [--echo]
 ' (--echo gives back each frame first, as a single-wire ISO9141 line does).
 Imports System.IO
 
@@ -17,6 +17,7 @@ Module Program
         Reload()
         Dim Echo As Boolean = args.Length > 1 AndAlso args(1) = "--echo"
         Using Line As New FileStream(args(0), FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)
+            DropQueued(Line)
             ' Whole chunks are read: Mono's FileStream may resend a byte of a short read on the next write.
             Dim Chunk(63) As Byte, Rx(7) As Byte, n As Integer = 0
             Do
@@ -80,20 +81,23 @@ Module Program
     End Function
 
     ''' <summary>
-    ''' The magnet swings between 50 and 250 mm (in um) with a 20 s period. 0-1 samples, 2 unused,
-    ''' 3 digital out (from the user zero, in steps of the user resolution), 4-5 analog out between the factory analog zero and full
-    ''' over the user zero to full span, 6 error bits (none), 7 velocity (um/s).
+    ''' The magnet swings between 15 and 285 mm (in um) with a 20 s period, so that near each end it
+    ''' leaves the default factory zero (20 mm) to full (280 mm) points for a while. 0-1 samples, 2 unused,
+    ''' 3 digital out (from the user zero, in steps of the user resolution), 4-5 analog out between the user analog zero and full
+    ''' over the user zero to full span (reversed where full lies below zero), held in the 16-bit DAC's
+    ''' range, 6 error bits (4, magnet: outside the span of the factory zero and full points), 7 velocity (um/s).
     ''' </summary>
     Function Status(ByVal Adr As Byte) As Integer
         Dim t As Double = (DateTime.Now - Start).TotalSeconds * Math.PI / 10
-        Dim Pos As Integer = CInt(150000 + 100000 * Math.Sin(t))
-        Dim Span As Double = Math.Max(1, User(12) - User(11))
+        Dim Pos As Integer = CInt(150000 + 135000 * Math.Sin(t))
+        Dim Span As Double = CDbl(User(12)) - User(11)
         Select Case Adr
             Case 0, 1 : Return Pos
             Case 3 : Return CInt((Pos - User(11)) / New Double() {100, 50, 20, 10, 6.25, 5, 2, 1}((User(7) \ &H100) And 7))
-            Case 4, 5 : Return CInt(Factory(3 + Adr) + (Pos - User(11)) / Span * (Factory(5 + Adr) - Factory(3 + Adr)))
-            Case 7 : Return CInt(100000 * Math.PI / 10 * Math.Cos(t))
-            Case 2, 6 : Return 0
+            Case 4, 5 : Return CInt(Math.Min(65535, Math.Max(0, User(Adr - 4) + (CDbl(Pos) - User(11)) / If(Span = 0, 1, Span) * (CDbl(User(Adr - 2)) - User(Adr - 4)))))
+            Case 6 : Return If(Pos < Math.Min(Factory(4), Factory(5)) OrElse Pos > Math.Max(Factory(4), Factory(5)), 4, 0)
+            Case 7 : Return CInt(135000 * Math.PI / 10 * Math.Cos(t))
+            Case 2 : Return 0
         End Select
         Throw New IndexOutOfRangeException()
     End Function

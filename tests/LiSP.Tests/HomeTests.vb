@@ -108,7 +108,7 @@ Public Class HomeTests
         Assert.Equal("12345", Member("txtSerialNo").Text)
         Assert.Equal(20000D, Member("nudZeroGY").Value)
         Assert.Equal("415", Member("lblFirmware").Text)
-        Assert.InRange(CInt(Member("lblSpl1").Text), 50000, 250000)
+        Assert.InRange(CInt(Member("lblSpl1").Text), 15000, 285000)
         Member("chkOutAnalog").Checked = True
         Pump(1500)
         Assert.True(Member("lblAnalog1").Enabled)
@@ -278,7 +278,7 @@ Public Class HomeTests
     Public Sub SetZeroAndFullFromTheSample()
         Click(Member("btnSetZero"))
         Click(Member("btnSetFull"))
-        Assert.InRange(CInt(Member("nudZeroGY").Value), 50000, 250000)
+        Assert.InRange(CInt(Member("nudZeroGY").Value), 15000, 285000)
         Assert.Equal(CInt(Member("nudZeroGY").Value), FactoryConfig.ZeroGY(GYcfg))
         Assert.Equal(CInt(Member("nudFullGY").Value), UserConfig.FullGY(GYcfg))
     End Sub

@@ -5,8 +5,9 @@ Imports System.Threading
 <Assembly: CollectionBehavior(DisableTestParallelization:=True)>
 
 ''' <summary>
-''' Starts a socat pty pair (the program's end at /dev/ttyUSB{n}, the device's at /dev/ttyUSB{n+1})
-''' and, when given, a stand-in device program from stubs/ on the device's end. Dispose ends both.
+''' Starts a socat pty pair (the program's end at /dev/ttyUSB{n}, the device's at /dev/standin{n+1},
+''' which Mono's port list leaves out) and, when given, a stand-in device program from stubs/ on the
+''' device's end. Dispose ends both.
 ''' </summary>
 Public Class PtyLine
     Implements IDisposable
@@ -17,7 +18,7 @@ Public Class PtyLine
 
     Public Sub New(ByVal n As Integer, Optional ByVal Device As String = Nothing, Optional ByVal DeviceArgs As String = "")
         Port = "/dev/ttyUSB" & n
-        DevicePort = "/dev/ttyUSB" & (n + 1)
+        DevicePort = "/dev/standin" & (n + 1)
         RemoveLinks()
         Procs.Add(Process.Start("socat", String.Format("pty,raw,echo=0,link={0} pty,raw,echo=0,link={1}", Port, DevicePort)))
         Dim Until As DateTime = DateTime.Now.AddSeconds(10)

@@ -90,6 +90,11 @@ Public Class UserViewTests
             Dim usb As USB = Link(f)
             Common.UserConfig.aZero(usb, 0) = 13107
             f.TabControl1.SelectedTab = f.tbAnalog
+            ' The magnet leaves the factory zero to full points near each end of its swing: teach without that error.
+            Dim Until As DateTime = DateTime.Now.AddSeconds(5)
+            While f.chkErrorMagnet.Checked AndAlso DateTime.Now < Until
+                Pump(100)
+            End While
             f.btnUAZ1.PerformClick()
             Assert.Equal(CInt(Nud(f, "nudUaZero1").Value), Common.UserConfig.aZero(usb, 0))
             Assert.NotEqual(13107, Common.UserConfig.aZero(usb, 0))
@@ -229,6 +234,7 @@ Public Class UserViewLineTests
         Using Line As New PtyLine(48)
             Dim StandIn As String = String.Format("""{0}"" {1}", Path.Combine(AppDomain.CurrentDomain.BaseDirectory, "SensorStandIn.exe"), Line.DevicePort)
             Dim Sensor As Process = Process.Start("mono", StandIn)
+            Thread.Sleep(1500)
             Using f As New frmUserView
                 f.Show()
                 Pump(4000)
