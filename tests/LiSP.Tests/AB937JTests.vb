@@ -5,7 +5,8 @@ Imports LiSPHOST
 
 ''' <summary>
 ''' A1-A5: frmUserView_AB937J, created as LiSPHOST's start creates it (the port after the window's
-''' name), against the stand-in AB937J unit on /dev/ttyUSB52 (its end /dev/standin53). The controls are reached by name.
+''' name), against the stand-in AB937J unit on /dev/ttyUSB52 (its end /dev/standin53). The controls
+''' are reached by name.
 ''' </summary>
 Public Class AB937JTests
     Implements IDisposable
