@@ -416,8 +416,9 @@ Partial Public Class frmHome
     End Sub
 
     ''' <summary>
-    ''' Polls the sensor. On the first answer, and again after a loss, factory and user parameters
-    ''' are read into the form before the monitor runs. Skipped while UpdateParam is set.
+    ''' Polls the sensor. On the first answer, and again after a loss, the verify controls are built
+    ''' for the firmware read, then factory and user parameters are read into the form before the
+    ''' monitor runs. Skipped while UpdateParam is set.
     ''' </summary>
     Private Sub tmSync_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles tmSync.Tick
         If UpdateParam Then Exit Sub
@@ -427,6 +428,7 @@ Partial Public Class frmHome
             Disconnect_Delay = 0
             lispver()
             If Not IsConnect Then
+                InitVerifyControls()
                 mnuCommAllDownload_Click(sender, e)
             End If
             IsConnect = True

@@ -166,11 +166,17 @@ Public Class HomeTests
     <Fact>
     Public Sub SaveOpenAndQuit()
         Dim Name As String = Path.Combine(Path.GetTempPath(), "HomeTests.gy")
+        ' Opened first, before any save: the user zero that firmware above 399 keeps is taken.
+        File.WriteAllLines(Name, {"Version4", "UZeroGY,40000"})
+        Answer(Sub(f) Choose(Name, f))
+        Member("mnuFileLoad").PerformClick()
+        Assert.Equal(40000D, Member("nudUZeroGY").Value)
         File.Delete(Name)
         Answer(Sub(f) Choose(Name, f))
         Member("nudaZero1").Value = 2222
         Member("mnuFileSave").PerformClick()
         Member("nudaZero1").Value = 1
+        Answered.Clear()   ' Mono shows the open dialog again in the same window.
         Answer(Sub(f) Choose(Name, f))
         Member("mnuFileLoad").PerformClick()
         Assert.Equal(2222D, Member("nudaZero1").Value)
