@@ -89,7 +89,7 @@ Module globals
         ElseIf Ctrl.GetType() Is GetType(RadioButton) Then
             CType(Ctrl, RadioButton).Checked = CBool(Value)
         ElseIf Ctrl.GetType() Is GetType(NumericUpDown) Then
-            CType(Ctrl, NumericUpDown).Value = CInt(Value)
+            CType(Ctrl, NumericUpDown).Value = CDec(Value)
         End If
 
     End Sub

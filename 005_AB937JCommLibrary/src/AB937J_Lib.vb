@@ -386,8 +386,11 @@ Public Class AB937J_Lib
         End If
 
         Try
-            ' A read timeout or a checksum mismatch yields False.
-            SerialPort.Read(Src, 0, length)
+            ' A read timeout or a checksum mismatch yields False. A reply may arrive in pieces.
+            Dim Count As Integer = 0
+            Do While Count < length
+                Count += SerialPort.Read(Src, Count, length - Count)
+            Loop
             MemCopyReceive(Frame, Src, length)
             ChecksumValue = Frame.Checksum
             ' Zeroed so the sum is taken the same way the sender took it.

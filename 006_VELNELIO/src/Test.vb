@@ -24,8 +24,11 @@ Public Class Test
     End Sub
 
     Private Sub btnSend_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSend.Click
-        ' CInt throws on empty or non-numeric text, so an invalid data entry raises an exception
-        ' here.
+        ' Empty or non-numeric data is refused before anything is sent.
+        If Not IsNumeric(txtTxData.Text) Then
+            MsgBox("データを数値で入力してください")
+            Exit Sub
+        End If
         Dim iTxData As Integer = CInt(txtTxData.Text)
 
         ' The address control allows only 0 to 255, so the byte conversion cannot overflow.

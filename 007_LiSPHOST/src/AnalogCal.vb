@@ -141,13 +141,19 @@ Public Class AnalogCal
 
     End Sub
     Private Sub btnAnalogCal_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnAnalogCal.Click
-        If comChannel.SelectedIndex = 0 Then
-            GYStroke(FaZero1, FaGain1, UzeroGY, UfullGY)
-            'channel1
-        Else
-            GYStroke(FaZero2, FaGain2, UzeroGY, UfullGY)
-            'channel2
-        End If
+        ' A stroke of 0 makes GYStroke divide by zero: nothing is computed and Apply stays as it was.
+        Try
+            If comChannel.SelectedIndex = 0 Then
+                GYStroke(FaZero1, FaGain1, UzeroGY, UfullGY)
+                'channel1
+            Else
+                GYStroke(FaZero2, FaGain2, UzeroGY, UfullGY)
+                'channel2
+            End If
+        Catch ex As Exception
+            MsgBox("0は入力出来ません")
+            Exit Sub
+        End Try
         ' Apply stays disabled until a calibration has run.
         btnApply.Enabled = True
     End Sub
@@ -162,8 +168,8 @@ Public Class AnalogCal
             Label7.Text = "V"
             Label8.Text = "V"
             Label9.Text = "V"
-            ' Only the F analog readouts are recomputed; the U analog fields keep the previous
-            ' unit's values.
+            ' The F analog readouts are recomputed in the new unit, and the U analog fields start
+            ' again from them, as on a channel change.
             AnalogOUT(FullDACOut, ZeroDACOut)
 
         Else
@@ -174,5 +180,7 @@ Public Class AnalogCal
             AnalogOUT(FullDACOut, ZeroDACOut)
 
         End If
+        numUAnalogZero.Value = numFAnalogZero.Value
+        numUAnalogFull.Value = numFAnalogFull.Value
     End Sub
 End Class

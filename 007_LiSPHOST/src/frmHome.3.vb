@@ -296,6 +296,7 @@ Partial Public Class frmHome
                 Me.Cursor = Cursors.Default
 
                 frmOrderApp.ShowDialog()
+                frmOrderApp.Dispose()
             Else
 
                 MsgBox("レポート発行を中止しました")
@@ -332,6 +333,7 @@ Partial Public Class frmHome
         End Try
         If D = False Then
             stbMain.Text = "Communication Fault."
+            tmSync.Enabled = True
             Exit Sub
         End If
         ' Read the device back into the form and save it as the received file before reloading the
@@ -349,9 +351,8 @@ Partial Public Class frmHome
         Else
             If GUI Then stbMain.Text = msgCommError.Text
         End If
-        ' The date suffix is not zero-padded, so month 1 with day 11 gives the same digits as
-        ' month 11 with day 1.
-        If GUI And AutoSave Then SaveFile(SavePath & "\" & txtSerialNo.Text & "_" & Now.Year & Now.Month & Now.Day & ".gy")
+        ' The date suffix is zero-padded (yyyyMMdd), so no two days give the same name.
+        If GUI And AutoSave Then SaveFile(SavePath & "\" & txtSerialNo.Text & "_" & Now.ToString("yyyyMMdd") & ".gy")
         tmSync.Enabled = True
     End Sub
     Private Sub mnuCommFactoryDownload_Click(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -387,6 +388,7 @@ Partial Public Class frmHome
         End Try
         If D = False Then
             stbMain.Text = "Communication Fault."
+            tmSync.Enabled = True
             Exit Sub
         End If
         mnuCommUserDownload_Click(sender, e)
@@ -458,8 +460,9 @@ Partial Public Class frmHome
         Dim Try_Count As Integer
 
         Try_Count = 1
-        Try_Count = InputBox("Enter Try Count.")
-        ' A count of 0 or less skips the saves, and one LOAD still follows.
+        If Not Integer.TryParse(InputBox("Enter Try Count."), Try_Count) Then Exit Sub
+        ' Cancel or a non-number does nothing. A count of 0 or less skips the saves, and one LOAD
+        ' still follows.
         For Count As Integer = 1 To Try_Count
             GYcfg.SAVE(1)
         Next
@@ -469,7 +472,7 @@ Partial Public Class frmHome
         Dim Try_Count As Integer
 
         Try_Count = 1
-        Try_Count = InputBox("Enter Try Count.")
+        If Not Integer.TryParse(InputBox("Enter Try Count."), Try_Count) Then Exit Sub
         For Count As Integer = 1 To Try_Count
             GYcfg.LOAD()
         Next
@@ -625,6 +628,10 @@ Partial Public Class frmHome
         chkEnableLinearity.Checked = genReg.EnableLinearity
         chkVelretiaCheck.Checked = genReg.VelretiaCheck
         'added 2019/05/28
+        ' All three are cleared first, so at most one ends up checked.
+        chkZeroR1check.Checked = False
+        chkZeroR2check.Checked = False
+        chkZeroR5check.Checked = False
         If genReg.ZerocheckH = False And genReg.ZerocheckL = True Then
             chkZeroR1check.Checked = True
         ElseIf genReg.ZerocheckH = True And genReg.ZerocheckL = False Then

@@ -98,9 +98,9 @@ Partial Public Class frmHome
 
             ' in analog content
             D0.DD_Code = cmbUDD_Coding.SelectedIndex
-            D0.ENC_Enable = IIf(chkQuadEncoder.Checked = True, 1, 0)
-            D0.InitAbsOut = IIf(chkInitAbsOut.Checked = True, 1, 0)
-            D0.SSI_Enable = IIf(chkSSI.Checked = True, 1, 0)
+            D0.ENC_Enable = IIf(chkUQuadEnable.Checked = True, 1, 0)
+            D0.InitAbsOut = IIf(chkUInitAbsOut.Checked = True, 1, 0)
+            D0.SSI_Enable = IIf(chkUSSI_Enable.Checked = True, 1, 0)
             ' Index 1 maps to 1, and any other index, including no selection, maps to 0.
             D0.DD_Polarity = IIf(cmbULogicPolarity.SelectedIndex = 1, 1, 0)
             D0.SSI_Sync = IIf(cmbUSync.SelectedIndex = 1, 1, 0)
@@ -152,6 +152,7 @@ Partial Public Class frmHome
 
         Dval = Common.User_General_Reg_Config(GYcfg)
         chkUserAlarmPol.Checked = Dval.AlarmPolarity
+        chkUZeroOnError.Checked = Dval.ZeroOnError
         ' Noise cancel shows as on for firmware of 399 or below. The register bit is stored
         ' inverted, as NC_Disable.
         chkUNoiseCancel.Checked = True
@@ -161,11 +162,13 @@ Partial Public Class frmHome
 
             chkUIgnoreAC.Checked = Dval.IgnoreAutoCal
             chkUEnableLinearity.Checked = Dval.EnableLinearity
-            chkUZeroOnError.Checked = Dval.ZeroOnError
             chkUVelretiaCheck.Checked = Dval.VelretiaCheck
             chkUTipMask.Checked = Dval.TipMask
-            ' This decodes the two bits back into one of the three boxes. It follows the same
-            ' table as UserUpdate.
+            ' This decodes the two bits back into one of the three boxes, cleared first. It follows
+            ' the same table as UserUpdate.
+            chkUZeroR1check.Checked = False
+            chkUZeroR2check.Checked = False
+            chkUZeroR5check.Checked = False
             If Dval.ZerocheckH = False And Dval.ZerocheckL = True Then
                 chkUZeroR1check.Checked = True
             ElseIf Dval.ZerocheckH = True And Dval.ZerocheckL = False Then
@@ -533,24 +536,24 @@ Partial Public Class frmHome
             End With
         End If
         'TFOS STANDARD
-        Dim sr As New System.IO.StreamReader(FileName, System.Text.Encoding.ASCII)
-        While sr.Peek <> -1
-            strLine = sr.ReadLine
-            If strLine = "Version4" Then
-                Version4 = True
-            End If
-
-            ' Each line is "name,value". A line is applied only when its first field equals a
-            ' verify control's name after RemovePrefix, and unknown names are ignored.
-            Fields = strLine.Split(",")
-            For Each Ctrl As Control In VerifyControls
-                If RemovePrefix(Ctrl) = Fields(0) Then
-                    SetValue(Ctrl, Fields(1))
-
+        Using sr As New System.IO.StreamReader(FileName, System.Text.Encoding.ASCII)
+            While sr.Peek <> -1
+                strLine = sr.ReadLine
+                If strLine = "Version4" Then
+                    Version4 = True
                 End If
-            Next
-        End While
-        sr.Close()
+
+                ' Each line is "name,value". A line is applied only when its first field equals a
+                ' verify control's name after RemovePrefix, and unknown names are ignored.
+                Fields = strLine.Split(",")
+                For Each Ctrl As Control In VerifyControls
+                    If RemovePrefix(Ctrl) = Fields(0) Then
+                        SetValue(Ctrl, Fields(1))
+
+                    End If
+                Next
+            End While
+        End Using
 
         ' Files without the "Version4" line get their sampling index moved up by two, the same
         ' offset UserDownload applies. SaveFile always writes the marker, so this shift only
@@ -560,7 +563,7 @@ Partial Public Class frmHome
         End If
 
         InitVerifyControls()
-        OrgFileName = Me.OpenFileDialog1.FileName
+        OrgFileName = FileName
         Me.Text = FileName
     End Sub
     Friend Sub SaveFile(Optional ByVal FileName As String = "")
@@ -806,8 +809,8 @@ Partial Public Class frmHome
             Fields = strLine.Split(",")
             ' Every line is checked against each index from 0 to 99, so line order does not
             ' matter. Indices outside that range are ignored, and for a repeated index the last
-            ' line wins. A first field that is not numeric makes the comparison throw
-            ' InvalidCastException.
+            ' line wins. A line whose first field is not a number, a blank one too, is skipped.
+            If Not IsNumeric(Fields(0)) Then Continue While
             For I = 99 To 0 Step -1
                 If I = Fields(0) Then
                     lin_tab_COMP(I) = Fields(2)

@@ -146,6 +146,7 @@ Partial Public Class frmUserView
 
                     MsgBox("ご使用のコントローラは このGPMに対応していません" & Chr(13) & "旧型対応のGPMをご使用ください")
                     Me.Close()
+                    Exit Sub
 
                 End If
 
@@ -702,37 +703,40 @@ Partial Public Class frmUserView
         End If
         tmSync.Enabled = False
         UpdateParam = True
-        Dim AOZ As Decimal, AOF As Decimal, NAZ As Decimal, NAF As Decimal, DCZ As Decimal, DCF As Decimal
+        Try
+            Dim AOZ As Decimal, AOF As Decimal, NAZ As Decimal, NAF As Decimal, DCZ As Decimal, DCF As Decimal
 
-        AOZ = VELNELIO.LiSP.Common.UserConfig.ZeroGY(GYcfg)
-        AOF = VELNELIO.LiSP.Common.UserConfig.FullGY(GYcfg)
+            AOZ = VELNELIO.LiSP.Common.UserConfig.ZeroGY(GYcfg)
+            AOF = VELNELIO.LiSP.Common.UserConfig.FullGY(GYcfg)
 
-        DCZ = VELNELIO.LiSP.Common.FactoryConfig.aZero(GYcfg, 0)
-        DCF = VELNELIO.LiSP.Common.FactoryConfig.aFull(GYcfg, 0)
-        NAZ = VELNELIO.LiSP.Common.UserConfig.aZero(GYcfg, 0)
-        NAF = VELNELIO.LiSP.Common.UserConfig.aFull(GYcfg, 0)
+            DCZ = VELNELIO.LiSP.Common.FactoryConfig.aZero(GYcfg, 0)
+            DCF = VELNELIO.LiSP.Common.FactoryConfig.aFull(GYcfg, 0)
+            NAZ = VELNELIO.LiSP.Common.UserConfig.aZero(GYcfg, 0)
+            NAF = VELNELIO.LiSP.Common.UserConfig.aFull(GYcfg, 0)
 
-        Dim Denom As Decimal = (VELNELIO.LiSP.Common.UserConfig.FullOut(GYcfg) - VELNELIO.LiSP.Common.UserConfig.ZeroOut(GYcfg))
+            Dim Denom As Decimal = (VELNELIO.LiSP.Common.UserConfig.FullOut(GYcfg) - VELNELIO.LiSP.Common.UserConfig.ZeroOut(GYcfg))
 
-        Dim PAnOut As Decimal = VELNELIO.LiSP.Common.Status.sample(GYcfg, 0) + ((nudZeroOffset1.Value * 1000 / Denom) * (AOF - AOZ))
+            Dim PAnOut As Decimal = VELNELIO.LiSP.Common.Status.sample(GYcfg, 0) + ((nudZeroOffset1.Value * 1000 / Denom) * (AOF - AOZ))
 
-        'NFG(New User Full Gage):aFull
+            'NFG(New User Full Gage):aFull
 
-        Dim NFG As Decimal = ((DCF - NAZ) / (NAF - NAZ)) * (AOF - AOZ) + AOZ
+            Dim NFG As Decimal = ((DCF - NAZ) / (NAF - NAZ)) * (AOF - AOZ) + AOZ
 
-        'NZG(New User Zero Gage):aZero
-        Dim NZG As Decimal = ((DCF - DCZ) / (NFG - PAnOut)) * (AOZ - PAnOut) + DCZ
+            'NZG(New User Zero Gage):aZero
+            Dim NZG As Decimal = ((DCF - DCZ) / (NFG - PAnOut)) * (AOZ - PAnOut) + DCZ
 
-        Dim newNAF As Decimal = ((DCF - DCZ) / (NFG - PAnOut)) * (AOF - PAnOut) + DCZ
+            Dim newNAF As Decimal = ((DCF - DCZ) / (NFG - PAnOut)) * (AOF - PAnOut) + DCZ
 
-        ' NumericUpDown.Value throws if the result is outside the control's Minimum and Maximum.
-        nudUaZero1.Value = NZG
-        nudUaFull1.Value = newNAF
+            ' NumericUpDown.Value throws if the result is outside the control's Minimum and Maximum.
+            nudUaZero1.Value = NZG
+            nudUaFull1.Value = newNAF
 
-        VELNELIO.LiSP.Common.UserConfig.aZero(GYcfg, 0) = Convert.ToInt32(nudUaZero1.Value)
-        VELNELIO.LiSP.Common.UserConfig.aFull(GYcfg, 0) = Convert.ToInt32(nudUaFull1.Value)
-        UpdateParam = False
-        tmSync.Enabled = True
+            VELNELIO.LiSP.Common.UserConfig.aZero(GYcfg, 0) = Convert.ToInt32(nudUaZero1.Value)
+            VELNELIO.LiSP.Common.UserConfig.aFull(GYcfg, 0) = Convert.ToInt32(nudUaFull1.Value)
+        Finally
+            UpdateParam = False
+            tmSync.Enabled = True
+        End Try
     End Sub
 
     ''' <summary>
@@ -747,30 +751,33 @@ Partial Public Class frmUserView
         End If
         tmSync.Enabled = False
         UpdateParam = True
-        Dim AOZ As Decimal, AOF As Decimal, NAZ As Decimal, NAF As Decimal, DCZ As Decimal, DCF As Decimal
+        Try
+            Dim AOZ As Decimal, AOF As Decimal, NAZ As Decimal, NAF As Decimal, DCZ As Decimal, DCF As Decimal
 
-        AOZ = VELNELIO.LiSP.Common.UserConfig.ZeroGY(GYcfg)
-        AOF = VELNELIO.LiSP.Common.UserConfig.FullGY(GYcfg)
-        DCZ = VELNELIO.LiSP.Common.FactoryConfig.aZero(GYcfg, 0)
-        DCF = VELNELIO.LiSP.Common.FactoryConfig.aFull(GYcfg, 0)
-        NAZ = VELNELIO.LiSP.Common.UserConfig.aZero(GYcfg, 0)
-        NAF = VELNELIO.LiSP.Common.UserConfig.aFull(GYcfg, 0)
+            AOZ = VELNELIO.LiSP.Common.UserConfig.ZeroGY(GYcfg)
+            AOF = VELNELIO.LiSP.Common.UserConfig.FullGY(GYcfg)
+            DCZ = VELNELIO.LiSP.Common.FactoryConfig.aZero(GYcfg, 0)
+            DCF = VELNELIO.LiSP.Common.FactoryConfig.aFull(GYcfg, 0)
+            NAZ = VELNELIO.LiSP.Common.UserConfig.aZero(GYcfg, 0)
+            NAF = VELNELIO.LiSP.Common.UserConfig.aFull(GYcfg, 0)
 
-        Dim Denom As Decimal = (VELNELIO.LiSP.Common.UserConfig.FullOut(GYcfg) - VELNELIO.LiSP.Common.UserConfig.ZeroOut(GYcfg))
-        Dim PAnOut As Decimal = VELNELIO.LiSP.Common.Status.sample(GYcfg, 0) + ((nudFullOffset1.Value * 1000 / Denom) * (AOF - AOZ))
+            Dim Denom As Decimal = (VELNELIO.LiSP.Common.UserConfig.FullOut(GYcfg) - VELNELIO.LiSP.Common.UserConfig.ZeroOut(GYcfg))
+            Dim PAnOut As Decimal = VELNELIO.LiSP.Common.Status.sample(GYcfg, 0) + ((nudFullOffset1.Value * 1000 / Denom) * (AOF - AOZ))
 
-        Dim NFG As Decimal = ((DCZ - NAZ) / (NAF - NAZ)) * (AOF - AOZ) + AOZ
+            Dim NFG As Decimal = ((DCZ - NAZ) / (NAF - NAZ)) * (AOF - AOZ) + AOZ
 
-        Dim NZG As Decimal = ((DCF - DCZ) / (PAnOut - NFG)) * (AOZ - NFG) + DCZ
-        Dim newNAF As Decimal = ((DCF - DCZ) / (PAnOut - NFG)) * (AOF - NFG) + DCZ
+            Dim NZG As Decimal = ((DCF - DCZ) / (PAnOut - NFG)) * (AOZ - NFG) + DCZ
+            Dim newNAF As Decimal = ((DCF - DCZ) / (PAnOut - NFG)) * (AOF - NFG) + DCZ
 
-        nudUaZero1.Value = NZG
-        nudUaFull1.Value = newNAF
+            nudUaZero1.Value = NZG
+            nudUaFull1.Value = newNAF
 
-        VELNELIO.LiSP.Common.UserConfig.aZero(GYcfg, 0) = Convert.ToInt32(nudUaZero1.Value)
-        VELNELIO.LiSP.Common.UserConfig.aFull(GYcfg, 0) = Convert.ToInt32(nudUaFull1.Value)
-        UpdateParam = False
-        tmSync.Enabled = True
+            VELNELIO.LiSP.Common.UserConfig.aZero(GYcfg, 0) = Convert.ToInt32(nudUaZero1.Value)
+            VELNELIO.LiSP.Common.UserConfig.aFull(GYcfg, 0) = Convert.ToInt32(nudUaFull1.Value)
+        Finally
+            UpdateParam = False
+            tmSync.Enabled = True
+        End Try
     End Sub
 
 

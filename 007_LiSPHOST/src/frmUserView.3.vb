@@ -11,40 +11,43 @@ Partial Public Class frmUserView
         End If
         tmSync.Enabled = False
         UpdateParam = True
-        tmSync.Enabled = False
-        UpdateParam = True
-        Dim Y, Y1, a1, b1, a2, b2 As Decimal
-        Dim X1 As Decimal
-        Dim Y2 As Decimal
-        Dim X2 As Decimal
-        Dim k As Decimal
-        Y1 = UserConfig.ZeroGY(GYcfg)
-        Y2 = UserConfig.FullGY(GYcfg)
-        a1 = FactoryConfig.aZero(GYcfg, 1)
-        a2 = FactoryConfig.aFull(GYcfg, 1)
-        X1 = UserConfig.aZero(GYcfg, 1)
-        X2 = UserConfig.aFull(GYcfg, 1)
-        k = UserConfig.FullOut(GYcfg) - UserConfig.ZeroOut(GYcfg)
-        ' The offset box is scaled to position units: offset * 1000 / k * (Y2 - Y1), where k is
-        ' the user digital span. With offset 0.5, k 10000, and Y1 0 to Y2 20000, that adds 1000 to
-        ' the current sample.
-        b2 = Status.sample(GYcfg, 0) + nudZeroOffset2.Value * 1000 / k * (Y2 - Y1)
-        ' Y is the position at which the current user line for analog 2 outputs the factory full
-        ' value a2. This assumes X2 differs from X1, because Decimal division by zero throws.
-        Y = (a2 - X1) / (X2 - X1) * (Y2 - Y1) + Y1
-        ' The new line runs through (b2, a1) and (Y, a2), so the shifted current position now
-        ' gives the factory zero output. b1 must be taken before a1 is overwritten on the next
-        ' line, since both use the factory a1.
-        b1 = (a2 - a1) / (Y - b2) * (Y1 - b2) + a1
-        ' a1 is reused here to hold the new full output at Y2. From this point it no longer holds
-        ' the factory zero.
-        a1 = (a2 - a1) / (Y - b2) * (Y2 - b2) + a1
-        nudUaZero2.Value = b1
-        nudUaFull2.Value = a1
-        UserConfig.aZero(GYcfg, 1) = nudUaZero2.Value
-        UserConfig.aFull(GYcfg, 1) = nudUaFull2.Value
-        UpdateParam = False
-        tmSync.Enabled = True
+        Try
+            tmSync.Enabled = False
+            UpdateParam = True
+            Dim Y, Y1, a1, b1, a2, b2 As Decimal
+            Dim X1 As Decimal
+            Dim Y2 As Decimal
+            Dim X2 As Decimal
+            Dim k As Decimal
+            Y1 = UserConfig.ZeroGY(GYcfg)
+            Y2 = UserConfig.FullGY(GYcfg)
+            a1 = FactoryConfig.aZero(GYcfg, 1)
+            a2 = FactoryConfig.aFull(GYcfg, 1)
+            X1 = UserConfig.aZero(GYcfg, 1)
+            X2 = UserConfig.aFull(GYcfg, 1)
+            k = UserConfig.FullOut(GYcfg) - UserConfig.ZeroOut(GYcfg)
+            ' The offset box is scaled to position units: offset * 1000 / k * (Y2 - Y1), where k is
+            ' the user digital span. With offset 0.5, k 10000, and Y1 0 to Y2 20000, that adds 1000 to
+            ' the current sample.
+            b2 = Status.sample(GYcfg, 0) + nudZeroOffset2.Value * 1000 / k * (Y2 - Y1)
+            ' Y is the position at which the current user line for analog 2 outputs the factory full
+            ' value a2. This assumes X2 differs from X1, because Decimal division by zero throws.
+            Y = (a2 - X1) / (X2 - X1) * (Y2 - Y1) + Y1
+            ' The new line runs through (b2, a1) and (Y, a2), so the shifted current position now
+            ' gives the factory zero output. b1 must be taken before a1 is overwritten on the next
+            ' line, since both use the factory a1.
+            b1 = (a2 - a1) / (Y - b2) * (Y1 - b2) + a1
+            ' a1 is reused here to hold the new full output at Y2. From this point it no longer holds
+            ' the factory zero.
+            a1 = (a2 - a1) / (Y - b2) * (Y2 - b2) + a1
+            nudUaZero2.Value = b1
+            nudUaFull2.Value = a1
+            UserConfig.aZero(GYcfg, 1) = nudUaZero2.Value
+            UserConfig.aFull(GYcfg, 1) = nudUaFull2.Value
+        Finally
+            UpdateParam = False
+            tmSync.Enabled = True
+        End Try
     End Sub
     Private Sub btnUAF2_Click(sender As System.Object, e As System.EventArgs) Handles btnUAF2.Click
         If chkErrorMagnet.Checked = True Then
@@ -53,29 +56,32 @@ Partial Public Class frmUserView
         End If
         tmSync.Enabled = False
         UpdateParam = True
-        Dim Y1, a1, b1, a2, b2 As Decimal
-        Dim X1 As Decimal
-        Dim Y2 As Decimal
-        Dim X2 As Decimal
-        Dim k As Decimal
-        Y1 = UserConfig.ZeroGY(GYcfg)
-        Y2 = UserConfig.FullGY(GYcfg)
-        a1 = FactoryConfig.aZero(GYcfg, 1)
-        a2 = FactoryConfig.aFull(GYcfg, 1)
-        X1 = UserConfig.aZero(GYcfg, 1)
-        X2 = UserConfig.aFull(GYcfg, 1)
-        k = UserConfig.FullOut(GYcfg) - UserConfig.ZeroOut(GYcfg)
-        b2 = Status.sample(GYcfg, 0) + nudFullOffset2.Value * 1000 / k * (Y2 - Y1)
-        ' b1 is the position at which the current user line outputs the factory zero a1. The new
-        ' line runs through (b1, a1) and (b2, a2), so the shifted current position now gives the
-        ' factory full output. This needs b2 to differ from b1.
-        b1 = (a1 - X1) / (X2 - X1) * (Y2 - Y1) + Y1
-        nudUaZero2.Value = (a2 - a1) / (b2 - b1) * (Y1 - b1) + a1
-        nudUaFull2.Value = (a2 - a1) / (b2 - b1) * (Y2 - b1) + a1
-        UserConfig.aZero(GYcfg, 1) = nudUaZero2.Value
-        UserConfig.aFull(GYcfg, 1) = nudUaFull2.Value
-        UpdateParam = False
-        tmSync.Enabled = True
+        Try
+            Dim Y1, a1, b1, a2, b2 As Decimal
+            Dim X1 As Decimal
+            Dim Y2 As Decimal
+            Dim X2 As Decimal
+            Dim k As Decimal
+            Y1 = UserConfig.ZeroGY(GYcfg)
+            Y2 = UserConfig.FullGY(GYcfg)
+            a1 = FactoryConfig.aZero(GYcfg, 1)
+            a2 = FactoryConfig.aFull(GYcfg, 1)
+            X1 = UserConfig.aZero(GYcfg, 1)
+            X2 = UserConfig.aFull(GYcfg, 1)
+            k = UserConfig.FullOut(GYcfg) - UserConfig.ZeroOut(GYcfg)
+            b2 = Status.sample(GYcfg, 0) + nudFullOffset2.Value * 1000 / k * (Y2 - Y1)
+            ' b1 is the position at which the current user line outputs the factory zero a1. The new
+            ' line runs through (b1, a1) and (b2, a2), so the shifted current position now gives the
+            ' factory full output. This needs b2 to differ from b1.
+            b1 = (a1 - X1) / (X2 - X1) * (Y2 - Y1) + Y1
+            nudUaZero2.Value = (a2 - a1) / (b2 - b1) * (Y1 - b1) + a1
+            nudUaFull2.Value = (a2 - a1) / (b2 - b1) * (Y2 - b1) + a1
+            UserConfig.aZero(GYcfg, 1) = nudUaZero2.Value
+            UserConfig.aFull(GYcfg, 1) = nudUaFull2.Value
+        Finally
+            UpdateParam = False
+            tmSync.Enabled = True
+        End Try
     End Sub
 
     Private Sub btnUDZ_Click(sender As System.Object, e As System.EventArgs) Handles btnUDZ.Click
@@ -85,26 +91,29 @@ Partial Public Class frmUserView
         End If
         tmSync.Enabled = False
         UpdateParam = True
+        Try
 
-        Dim raw As Long = Status.DigitalOut(GYcfg)
-        Dim LSB As Long
-        Dim Resolution As Byte
-        'LSB
-        Dim resolutionTable() As Single = {100, 50, 20, 10, 6.25, 5, 2, 1}
-        Resolution = User_Standard_DO_Config(GYcfg).Resolution
-        ' The Single product is rounded when stored in a Long. For example, raw 3 at code 4 gives
-        ' 3 * 6.25 = 18.75, which becomes 19.
-        LSB = raw * resolutionTable(Resolution)
+            Dim raw As Long = Status.DigitalOut(GYcfg)
+            Dim LSB As Long
+            Dim Resolution As Byte
+            'LSB
+            Dim resolutionTable() As Single = {100, 50, 20, 10, 6.25, 5, 2, 1}
+            Resolution = User_Standard_DO_Config(GYcfg).Resolution
+            ' The Single product is rounded when stored in a Long. For example, raw 3 at code 4 gives
+            ' 3 * 6.25 = 18.75, which becomes 19.
+            LSB = raw * resolutionTable(Resolution)
 
-        ' Both points move by the same LSB, so the span FullOut - ZeroOut stays the same. Setting
-        ' Value raises ValueChanged, whose handler already stores ZeroOut and turns tmSync back on
-        ' while startup is True.
-        nudUZeroOUT.Value -= LSB
-        nudUFullOUT.Value -= LSB
-        UserConfig.ZeroOut(GYcfg) = nudUZeroOUT.Value
-        UserConfig.FullOut(GYcfg) = nudUFullOUT.Value
-        UpdateParam = False
-        tmSync.Enabled = True
+            ' Both points move by the same LSB, so the span FullOut - ZeroOut stays the same. Setting
+            ' Value raises ValueChanged, whose handler already stores ZeroOut and turns tmSync back on
+            ' while startup is True.
+            nudUZeroOUT.Value -= LSB
+            nudUFullOUT.Value -= LSB
+            UserConfig.ZeroOut(GYcfg) = nudUZeroOUT.Value
+            UserConfig.FullOut(GYcfg) = nudUFullOUT.Value
+        Finally
+            UpdateParam = False
+            tmSync.Enabled = True
+        End Try
 
     End Sub
 
@@ -120,32 +129,35 @@ Partial Public Class frmUserView
         Dim X2 As Double
         tmSync.Enabled = False
         UpdateParam = True
+        Try
 
-        Y1 = UserConfig.ZeroGY(GYcfg)
-        Y2 = UserConfig.FullGY(GYcfg)
+            Y1 = UserConfig.ZeroGY(GYcfg)
+            Y2 = UserConfig.FullGY(GYcfg)
 
-        a1 = FactoryConfig.ZeroOut(GYcfg)
-        a2 = FactoryConfig.FullOut(GYcfg)
+            a1 = FactoryConfig.ZeroOut(GYcfg)
+            a2 = FactoryConfig.FullOut(GYcfg)
 
-        X1 = UserConfig.ZeroOut(GYcfg)
-        X2 = UserConfig.FullOut(GYcfg)
+            X1 = UserConfig.ZeroOut(GYcfg)
+            X2 = UserConfig.FullOut(GYcfg)
 
-        UserConfig.ZeroGY(GYcfg) = CInt(nudUZeroGY.Value)
-        UserConfig.FullGY(GYcfg) = CInt(nudUFullGY.Value)
+            UserConfig.ZeroGY(GYcfg) = CInt(nudUZeroGY.Value)
+            UserConfig.FullGY(GYcfg) = CInt(nudUFullGY.Value)
 
-        b2 = Status.sample(GYcfg, 0)
-        ' Y1 and Y2 were read before ZeroGY and FullGY were replaced above, so this remap still
-        ' uses the old positions. CLng rounds half to even, so b1 and b2 are whole position
-        ' counts.
-        b1 = CLng(((a1 - X1) / (X2 - X1)) * (Y2 - Y1) + Y1)
-        ' The new line passes through (b1, factory ZeroOut) and (current sample, factory FullOut).
-        ' Its values at the old Y1 and Y2 become the user digital zero and full points.
-        nudUZeroOUT.Value = (a2 - a1) / (b2 - b1) * (Y1 - b1) + a1
-        nudUFullOUT.Value = (a2 - a1) / (b2 - b1) * (Y2 - b1) + a1
-        UserConfig.ZeroOut(GYcfg) = nudUZeroOUT.Value
-        UserConfig.FullOut(GYcfg) = nudUFullOUT.Value
-        UpdateParam = False
-        tmSync.Enabled = True
+            b2 = Status.sample(GYcfg, 0)
+            ' Y1 and Y2 were read before ZeroGY and FullGY were replaced above, so this remap still
+            ' uses the old positions. CLng rounds half to even, so b1 and b2 are whole position
+            ' counts.
+            b1 = CLng(((a1 - X1) / (X2 - X1)) * (Y2 - Y1) + Y1)
+            ' The new line passes through (b1, factory ZeroOut) and (current sample, factory FullOut).
+            ' Its values at the old Y1 and Y2 become the user digital zero and full points.
+            nudUZeroOUT.Value = (a2 - a1) / (b2 - b1) * (Y1 - b1) + a1
+            nudUFullOUT.Value = (a2 - a1) / (b2 - b1) * (Y2 - b1) + a1
+            UserConfig.ZeroOut(GYcfg) = nudUZeroOUT.Value
+            UserConfig.FullOut(GYcfg) = nudUFullOUT.Value
+        Finally
+            UpdateParam = False
+            tmSync.Enabled = True
+        End Try
     End Sub
     ''' <summary>
     ''' This handles ValueChanged despite the name, so every arrow step writes ZeroGY right away.

@@ -40,6 +40,8 @@ Partial Public Class frmUserView
         DO_reg.Low_Freq = IIf(cmbUQuadFreq.SelectedIndex < 2, 1, 0)
         DO_reg.Alarm = IIf(chkUserAlarmPol.Checked = True, 1, 0)
         DO_reg.InitAbsOut = IIf(InitAbs.Checked = True, 1, 0)
+        DO_reg.DD_Func = DD_Func.SelectedIndex
+        DO_reg.SSIBitSel = cmbssibit.SelectedIndex
 
         Dim gControl As New General_Reg
 
@@ -281,7 +283,7 @@ Partial Public Class frmUserView
 
         new_sr.Close()
         Call InitVerifyControls()
-        OrgFileName = OpenFileDialog1.FileName
+        OrgFileName = FileName
         Text = FileName
         MsgBox("設定を読み込みました" & vbCrLf & "設定をセンサEEPROMに保存を押してください")
     End Sub
@@ -362,8 +364,9 @@ Partial Public Class frmUserView
                 sw.Close()
             End Try
 
+            Dim new_sw As System.IO.StreamWriter = Nothing
             Try
-                Dim new_sw As New System.IO.StreamWriter(FileName, False, System.Text.Encoding.ASCII)
+                new_sw = New System.IO.StreamWriter(FileName, False, System.Text.Encoding.ASCII)
                 Dim key As String
                 Dim str As String
                 For Each ctl As Control In VerifyControls
@@ -381,7 +384,7 @@ Partial Public Class frmUserView
             Catch ex As Exception
                 MsgBox("保存に失敗しました")
 
-                sw.Close()
+                If new_sw IsNot Nothing Then new_sw.Close()
             End Try
         Else
             MsgBox("設定の保存を中止しました。")
@@ -438,6 +441,8 @@ Partial Public Class frmUserView
 
         Catch ex As Exception
             MsgBox("0は入力出来ません")
+            UpdateParam = False
+            tmSync.Enabled = True
         End Try
 
     End Sub
@@ -487,6 +492,8 @@ Partial Public Class frmUserView
             tmSync.Enabled = True
         Catch ex As Exception
             MsgBox("0は入力出来ません")
+            UpdateParam = False
+            tmSync.Enabled = True
         End Try
     End Sub
 
@@ -531,6 +538,8 @@ Partial Public Class frmUserView
             tmSync.Enabled = True
         Catch ex As Exception
             MsgBox("0は入力できません")
+            UpdateParam = False
+            tmSync.Enabled = True
         End Try
 
     End Sub
@@ -574,6 +583,8 @@ Partial Public Class frmUserView
             tmSync.Enabled = True
         Catch ex As Exception
             MsgBox("0は入力できません")
+            UpdateParam = False
+            tmSync.Enabled = True
         End Try
 
     End Sub

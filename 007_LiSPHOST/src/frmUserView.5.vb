@@ -155,6 +155,7 @@ Partial Public Class frmUserView
             UserConfig.aFull(GYcfg, 1) = CInt(Me.nudUaFull2.Value)
 
         End If
+        newDlg.Dispose()
 
     End Sub
 

@@ -221,41 +221,45 @@ Public Class frmUserView_AB937J
 
     Private Sub MenuItem6_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem6.Click
         ' If any Value assignment below throws because a reading is outside the control's Minimum
-        ' or Maximum, UpdateParam stays True and every later tick is skipped.
+        ' or Maximum, the rest is skipped with a message, and UpdateParam is cleared all the same.
         UpdateParam = True
-        nudUCZero1.Value = AB937J_Lib1.UZeroGY(0)
-        nudUCZero2.Value = AB937J_Lib1.UZeroGY(1)
+        Try
+            nudUCZero1.Value = AB937J_Lib1.UZeroGY(0)
+            nudUCZero2.Value = AB937J_Lib1.UZeroGY(1)
 
-        nudUCFull1.Value = AB937J_Lib1.UFullGY(0)
-        nudUCFull2.Value = AB937J_Lib1.UFullGY(1)
+            nudUCFull1.Value = AB937J_Lib1.UFullGY(0)
+            nudUCFull2.Value = AB937J_Lib1.UFullGY(1)
 
-        ' The span shown is full output minus zero output. The user write adds the current zero
-        ' output back, so an unchanged span writes the same full output.
-        nudUdFull1.Value = AB937J_Lib1.UFullOut(0) - AB937J_Lib1.UZeroOut(0)
-        nudUdFull2.Value = AB937J_Lib1.UFullOut(1) - AB937J_Lib1.UZeroOut(1)
+            ' The span shown is full output minus zero output. The user write adds the current zero
+            ' output back, so an unchanged span writes the same full output.
+            nudUdFull1.Value = AB937J_Lib1.UFullOut(0) - AB937J_Lib1.UZeroOut(0)
+            nudUdFull2.Value = AB937J_Lib1.UFullOut(1) - AB937J_Lib1.UZeroOut(1)
 
-        cmbUResolution1.SelectedIndex = (AB937J_Lib1.STD_DO_REG(0) \ Resolution_MASK) And 7
-        cmbUResolution2.SelectedIndex = (AB937J_Lib1.STD_DO_REG(1) \ Resolution_MASK) And 7
+            cmbUResolution1.SelectedIndex = (AB937J_Lib1.STD_DO_REG(0) \ Resolution_MASK) And 7
+            cmbUResolution2.SelectedIndex = (AB937J_Lib1.STD_DO_REG(1) \ Resolution_MASK) And 7
 
-        nudUSerialNo1.Value = AB937J_Lib1.USerialNo(0)
-        nudUSerialNo2.Value = AB937J_Lib1.USerialNo(1)
+            nudUSerialNo1.Value = AB937J_Lib1.USerialNo(0)
+            nudUSerialNo2.Value = AB937J_Lib1.USerialNo(1)
 
-        nudFCZero1.Value = AB937J_Lib1.FZeroGY(0)
-        nudFCZero2.Value = AB937J_Lib1.FZeroGY(1)
+            nudFCZero1.Value = AB937J_Lib1.FZeroGY(0)
+            nudFCZero2.Value = AB937J_Lib1.FZeroGY(1)
 
-        nudFCFull1.Value = AB937J_Lib1.FFullGY(0)
-        nudFCFull2.Value = AB937J_Lib1.FFullGY(1)
+            nudFCFull1.Value = AB937J_Lib1.FFullGY(0)
+            nudFCFull2.Value = AB937J_Lib1.FFullGY(1)
 
-        ' In factory mode the write sets zero output to 0 and full output to this value, so after
-        ' a factory write the display equals the stored full output.
-        nudFdFull1.Value = AB937J_Lib1.FFullOut(0) + AB937J_Lib1.FZeroOut(0)
-        nudFdFull2.Value = AB937J_Lib1.FFullOut(1) + AB937J_Lib1.FZeroOut(1)
+            ' In factory mode the write sets zero output to 0 and full output to this value, so after
+            ' a factory write the display equals the stored full output.
+            nudFdFull1.Value = AB937J_Lib1.FFullOut(0) + AB937J_Lib1.FZeroOut(0)
+            nudFdFull2.Value = AB937J_Lib1.FFullOut(1) + AB937J_Lib1.FZeroOut(1)
 
-        nudFMask1.Value = AB937J_Lib1.Mask(0)
-        nudFMask2.Value = AB937J_Lib1.Mask(1)
+            nudFMask1.Value = AB937J_Lib1.Mask(0)
+            nudFMask2.Value = AB937J_Lib1.Mask(1)
 
-        nudSerialNo.Value = AB937J_Lib1.SerialNo
+            nudSerialNo.Value = AB937J_Lib1.SerialNo
 
+        Catch ex As Exception
+            MsgBox("パラメータ読み込み失敗")
+        End Try
 
         UpdateParam = False
 

@@ -38,9 +38,8 @@ Module globals
             RecordFilePath = Application.LocalUserAppDataPath
         End If
         PbSimComPort = My.Settings.PbSimPort
-        ' Any stored non-zero value counts as the second language, matching the 255 that
-        ' SaveConfig writes for True.
-        Enlang = (My.Settings.language <> 0)
+        ' 1 is English, as in frmUserView's language menu (2 Japanese, 0 the system's).
+        Enlang = (My.Settings.language = 1)
         StartUpBehaviour = My.Settings.StartUpBehaviour
     End Sub
 
@@ -50,9 +49,8 @@ Module globals
         My.Settings.SavePath = SavePath
         My.Settings.RecordFilePath = RecordFilePath
         My.Settings.PbSimPort = PbSimComPort
-        ' CByte(True) gives 255, not 1, so LoadConfig reads the language back as any non-zero
-        ' value.
-        My.Settings.language = CByte(Enlang)
+        ' Stored as frmUserView reads it: 1 English, 2 Japanese.
+        My.Settings.language = If(Enlang, 1, 2)
         My.Settings.StartUpBehaviour = StartUpBehaviour
         My.Settings.Save()
     End Sub
@@ -97,9 +95,9 @@ Module globals
         ElseIf Ctrl.GetType Is GetType(RadioButton) Then
             DirectCast(Ctrl, RadioButton).Checked = CBool(Value)
         ElseIf Ctrl.GetType Is GetType(NumericUpDown) Then
-            ' CInt rounds half to even, so "2.5" sets 2. A result outside the control's
+            ' CDec keeps the decimal places ExtractValue wrote. A value outside the control's
             ' Minimum and Maximum throws.
-            DirectCast(Ctrl, NumericUpDown).Value = CInt(Value)
+            DirectCast(Ctrl, NumericUpDown).Value = CDec(Value)
         ElseIf Ctrl.GetType Is GetType(Label) Then
             Ctrl.Text = Value
         End If

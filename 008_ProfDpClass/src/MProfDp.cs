@@ -882,20 +882,20 @@ namespace ProfDpClass
         [SpecialName]
         public void raise_MDPEventDP()
         {
-            m_MDPEventDP();
+            m_MDPEventDP?.Invoke();
         }
 
         [SpecialName]
         public void raise_MDPEventDPCycle()
         {
-            m_MDPEventDPCycle();
+            m_MDPEventDPCycle?.Invoke();
         }
 
 
         [SpecialName]
         public void raise_MDPEventDPE()
         {
-            m_MDPEventDPE();
+            m_MDPEventDPE?.Invoke();
         }
 
         /// <summary>

@@ -2,20 +2,23 @@
 ' USB's 8-byte frames (checksum, command, address, reserved, Int32 data) on one end of a socat pty
 ' pair. It keeps the user (0-17), factory (0-27), status (0-7) and linearisation (0-99) registers,
 ' answers reads from what was written, does STORE/LOAD/RESET with its own EEPROM copy, and moves
-' the magnet so the monitors change. Usage: SensorStandIn.exe /dev/standin41 [--echo]
-' (--echo gives back each frame first, as a single-wire ISO9141 line does).
+' the magnet so the monitors change. Usage: SensorStandIn.exe /dev/standin41 [--echo | --firmware N]
+' (--echo gives back each frame first, as a single-wire ISO9141 line does; --firmware reports
+' firmware version N instead of 415).
 Imports System.IO
 
 Module Program
     Dim User(17), Factory(27), LinBase(99), LinComp(99) As Integer
     Dim UserRom(17), FactoryRom(27) As Integer
     ReadOnly Start As DateTime = DateTime.Now
+    Dim Firmware As Integer = 415
 
     Sub Main(ByVal args() As String)
         FactoryRom = New Integer() {12345, 1, 0, 10000, 20000, 280000, 0, 13107, 13107, 52428, 52428, 10000, 10000, 0, 0, 1, 1, 1, 3, 30, 0, 0, 0, 0, 0, 0, 0, 0}
         UserRom = New Integer() {13107, 13107, 52428, 52428, 0, 0, 10000, 0, 10000, 10000, 0, 20000, 280000, 1, 12345, 0, 0, 0}
         Reload()
         Dim Echo As Boolean = args.Length > 1 AndAlso args(1) = "--echo"
+        If args.Length > 2 AndAlso args(1) = "--firmware" Then Firmware = CInt(args(2))
         Using Line As New FileStream(args(0), FileMode.Open, FileAccess.ReadWrite, FileShare.ReadWrite, 1)
             DropQueued(Line)
             ' Whole chunks are read: Mono's FileStream may resend a byte of a short read on the next write.
@@ -65,7 +68,7 @@ Module Program
                 Case 5, 7 : Reload()
                 Case 6 : Data = Status(Adr)
                 Case 10 : Data = 21
-                Case 11 : Data = 415
+                Case 11 : Data = Firmware
                 Case 12 : Data = 1
                 Case 20 : Data = LinBase(Adr)
                 Case 21 : LinBase(Adr) = Data

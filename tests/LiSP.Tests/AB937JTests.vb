@@ -74,6 +74,15 @@ Public Class AB937JTests
         Assert.Equal(9500000D, Ctl(Of NumericUpDown)("nudFCFull1").Value)
         Assert.Equal(15D, Ctl(Of NumericUpDown)("nudFMask2").Value)
         Assert.Equal(12345D, Ctl(Of NumericUpDown)("nudSerialNo").Value)
+        ' A value the form cannot show stops the reading with a message, and polling still runs after it.
+        Ctl(Of AB937J_Lib)("AB937J_Lib1").Mask(0) = 9000000
+        Using Answers As New Dialogs
+            Menu(0)
+            Ctl(Of CheckBox)("CheckBox1").Checked = True
+            Pump(1500)
+            Assert.Equal(2, Answers.Shown.Count)
+        End Using
+        Assert.Equal("AB937J Manager (Connected)", Window.Text)
     End Sub
 
     <Fact>

@@ -122,24 +122,40 @@ Public Class HomeTests
     Public Sub ReadAllBringsFactoryAndUserValues()
         FactoryConfig.ZeroGY(GYcfg) = 30000
         UserConfig.Preset(GYcfg) = 777
+        ' The sensor's zero check is R2, where the form had R1 checked.
+        Dim R2 As General_Reg = Factory_General_Reg_Config(GYcfg)
+        R2.ZerocheckH = True : R2.ZerocheckL = False
+        Factory_General_Reg_Config(GYcfg) = R2
+        User_General_Reg_Config(GYcfg) = R2
+        Member("chkZeroR1check").Checked = True
+        Member("chkUZeroR1check").Checked = True
         Member("mnuCommAllDownload").PerformClick()
         Assert.Equal(30000D, Member("nudZeroGY").Value)
         Assert.Equal(777D, Member("nudPreset").Value)
+        For Each Box As String In {"chkZeroR", "chkUZeroR"}
+            Assert.False(Member(Box & "1check").Checked)
+            Assert.True(Member(Box & "2check").Checked)
+        Next
     End Sub
 
     ''' <summary>H3: Update all writes, verifies, stores and saves a dated .gy file in SavePath.</summary>
     <Fact>
     Public Sub UpdateAllVerifiesStoresAndAutoSaves()
-        Dim Saved As String = Path.Combine(Folder, "12345_" & Now.Year & Now.Month & Now.Day & ".gy")
+        Dim Saved As String = Path.Combine(Folder, "12345_" & Now.ToString("yyyyMMdd") & ".gy")
         File.Delete(Saved)
         Member("nudaZero1").Value = 1234
         Member("nudUaFull1").Value = 4321
+        ' The user SSI box goes to the user register, the factory one to the factory register.
+        Member("chkSSI").Checked = False
+        Member("chkUSSI_Enable").Checked = True
         Member("mnuCommAllUpdate").PerformClick()
         Assert.Equal("Complete", Member("stbMain").Text)
         Assert.True(File.Exists(Saved))
         GYcfg.RESET()
         Assert.Equal(1234, FactoryConfig.aZero(GYcfg, 0))
         Assert.Equal(4321, UserConfig.aFull(GYcfg, 0))
+        Assert.Equal(0, CInt(Factory_Standard_DO_Config(GYcfg).SSI_Enable))
+        Assert.Equal(1, CInt(User_Standard_DO_Config(GYcfg).SSI_Enable))
     End Sub
 
     ''' <summary>A factory value the sensor gives back otherwise (a serial number with a leading 0) fails the verify: nothing factory is stored.</summary>
@@ -242,7 +258,8 @@ Public Class HomeTests
     Public Sub TryCountNotANumberStoresNothing()
         FactoryConfig.Pitch(GYcfg) = 33
         Answer(Sub(f) Reply("abc", f))
-        Assert.Throws(Of InvalidCastException)(Sub() Member("mnuTestSaveData").PerformClick())
+        Member("mnuTestSaveData").PerformClick()
+        Assert.Equal(33, FactoryConfig.Pitch(GYcfg))
         GYcfg.RESET()
         Assert.Equal(Factory(25), FactoryConfig.Pitch(GYcfg))
     End Sub
@@ -256,12 +273,14 @@ Public Class HomeTests
         Member("LinRead").PerformClick()
         Dim Name As String = Environ("TEMP") & "\12345_" & CStr(CDate(Today.ToString)).Replace("/", "_") & "_Lin.gy"
         Assert.Contains("5,505,55", File.ReadAllLines(Name))
-        File.WriteAllText(Name, "7,707,77" & vbCrLf)
+        ' A heading and a blank line are skipped.
+        File.WriteAllText(Name, "Index,Base,Comp" & vbCrLf & vbCrLf & "7,707,77" & vbCrLf)
         Answer(Sub(f) Choose(Name, f))
         Answer()
         Member("LinWrite").PerformClick()
         Assert.Equal(707, Lin_tab.LIN_BASE_READ(GYcfg, 7))
         Assert.Equal(77, Lin_tab.LIN_COMP_READ(GYcfg, 7))
+        Assert.True(Member("tmSync").Enabled)
     End Sub
 
     ''' <summary>H10: the customer .gy file on the desktop holds what the user tool reads.</summary>

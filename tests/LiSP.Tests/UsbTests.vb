@@ -19,6 +19,11 @@ Public Class UsbTests
         Assert.Equal(4321, Common.UserConfig.Pitch(GYcfg))
         Assert.Equal(21, GYcfg.VERSION)
         Assert.True(GYcfg.SAVE(0))
+        ' The last output function of the list is written and read back as it is.
+        Common.FactoryConfig.OutputFunction(GYcfg, 0) = Common.OutputFunctionList.MultiMagnet
+        Dim Func As Integer = Common.FactoryConfig.OutputFunction(GYcfg, 0)
+        GYcfg.LOAD()
+        Assert.Equal(Common.OutputFunctionList.MultiMagnet, CType(Func, Common.OutputFunctionList))
         GYcfg.Disponse()
     End Sub
 
@@ -67,6 +72,12 @@ Public Class UsbTests
                 Form.txtTxData.Text = "0"
                 Form.btnSend.PerformClick()
                 Assert.Equal("555", Form.txtRxData.Text)
+                ' Data that is not a number is refused with a message, and nothing is sent.
+                Using Answers As New Dialogs
+                    Form.txtTxData.Text = "abc"
+                    Form.btnSend.PerformClick()
+                    Assert.Single(Answers.Shown)
+                End Using
             End Using
         End Using
     End Sub

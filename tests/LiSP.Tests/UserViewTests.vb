@@ -100,6 +100,25 @@ Public Class UserViewTests
             Assert.NotEqual(13107, Common.UserConfig.aZero(usb, 0))
             Assert.Empty(Answers.Shown)
 
+            ' Equal user coefficients: each teach and offset computation divides by zero, and polling goes on.
+            For ch As Integer = 0 To 1
+                Common.UserConfig.aFull(usb, ch) = Common.UserConfig.aZero(usb, ch)
+            Next
+            For Each b As Button In {f.btnUAZ1, f.btnUAF1, f.btnUAZ2, f.btnUAF2}
+                Assert.Throws(Of DivideByZeroException)(Sub() b.PerformClick())
+                Assert.True(f.tmSync.Enabled)
+            Next
+            For Each b As Button In {f.btnOffsetFromFull1, f.btnOffsetFromZero1, f.btnOffsetFromFull2, f.btnOffsetFromZero2}
+                b.PerformClick()
+                Assert.True(f.tmSync.Enabled)
+            Next
+            Assert.Equal(4, Answers.Shown.Count)
+            Dim Digital As String = f.lblDigital.Text
+            Pump(1500)
+            Assert.NotEqual(Digital, f.lblDigital.Text)
+            usb.LOAD()
+            Answers.Shown.Clear()
+
             f.chkErrorMagnet.Checked = True
             f.TabControl1.SelectedTab = f.tbDigital
             Dim Zero As Integer = Common.UserConfig.ZeroOut(usb)
@@ -114,9 +133,16 @@ Public Class UserViewTests
         Using f As frmUserView = OpenConnected()
             Dim usb As USB = Link(f)
             Common.UserConfig.aFull(usb, 1) = 1234
+            f.DD_Func.SelectedIndex = 1
+            CType(f.Controls.Find("cmbssibit", True)(0), ComboBox).SelectedIndex = 2
             f.btnCopyF2U.PerformClick()
             Assert.Equal(Common.FactoryConfig.aFull(usb, 1), Common.UserConfig.aFull(usb, 1))
             Assert.Equal(Common.FactoryConfig.aFull(usb, 1), CInt(Nud(f, "nudUaFull2").Value))
+            ' The user's DD function and SSI bit choice stay in the register.
+            Dim DO_reg As Common.Std_DO_Config = Common.User_Standard_DO_Config(usb)
+            usb.LOAD()
+            Assert.Equal(1, CInt(DO_reg.DD_Func))
+            Assert.Equal(2, CInt(DO_reg.SSIBitSel))
         End Using
     End Sub
 
@@ -201,6 +227,15 @@ Public Class UserViewTests
             Assert.NotNull(Cal)
             Assert.Equal(CInt(Cal.numAnalogFull.Value), Common.UserConfig.aFull(Link(f), 0))
             Assert.Equal(Cal.numAnalogFull.Value, Nud(f, "nudUaFull1").Value)
+
+            ' A user full stroke of 0 is refused with a message, and Apply stays off.
+            Using Zero As New AnalogCal With {.FaZero1 = 13107, .FaGain1 = 52428, .UfullGY = 280000, .Udfull = 20000}
+                Zero.Show()
+                Zero.numUStrokeFull.Value = 0
+                Zero.btnAnalogCal.PerformClick()
+                Assert.False(Zero.btnApply.Enabled)
+            End Using
+            Assert.Equal(2, Answers.Shown.Count)
         End Using
     End Sub
 
@@ -226,6 +261,19 @@ Public Class UserViewLineTests
             Record.Exception(Sub() f.Show())
             Assert.Single(Answers.Shown)
             Assert.True(f.IsDisposed)
+        End Using
+    End Sub
+
+    ''' <summary>A controller reporting a firmware version below zero is refused: the form says so once, closes and stops polling.</summary>
+    <Fact>
+    Public Sub ClosesOnAControllerItDoesNotSupport()
+        Using Line As New PtyLine(48, "SensorStandIn.exe", "--firmware -1"), Answers As New Dialogs
+            Dim f As New frmUserView
+            f.Show()
+            Pump(3000)
+            Assert.Single(Answers.Shown)
+            Assert.True(f.IsDisposed)
+            Assert.False(f.tmSync.Enabled)
         End Using
     End Sub
 

@@ -512,12 +512,12 @@ Public Class Common
 
         Public Shared Property OutputFunction(ByVal husb As USB, ByVal index As Integer) As Integer
             Get
-                ' Replies are clamped to 0 to 10. The setter below drops values outside that range
-                ' without writing.
+                ' Replies are clamped to 0 to 11 (MultiMagnet). The setter below drops values
+                ' outside that range without writing.
                 Dim reply As Integer = 0
                 If husb.Param_RW(Command.FCNF_READ, 13 + index, reply, 1000) Then
                     If reply < 0 Then reply = 0
-                    If reply > 10 Then reply = 10
+                    If reply > 11 Then reply = 11
                     Return reply
                 Else
                     Return 0
@@ -525,7 +525,7 @@ Public Class Common
             End Get
             Set(ByVal Value As Integer)
                 If Value < 0 Then Exit Property
-                If Value > 10 Then Exit Property
+                If Value > 11 Then Exit Property
                 husb.Param_RW(Command.FCNF_WRITE, 13 + index, Value, 1000)
             End Set
         End Property
