@@ -88,18 +88,24 @@ Public Class EIP_API
         System.Threading.Thread.Sleep(TimeOutMs)
         Dim i As Integer
         ' With no devices found, this is a zero-length array, not Nothing.
-        Dim Result(SeachDevice.Count - 1) As String
-        For i = 0 To SeachDevice.Count - 1
-            Result(i) = SeachDevice(i).IPAdd.ToString
-        Next
-        Return Result
+        SyncLock SeachDevice
+            Dim Result(SeachDevice.Count - 1) As String
+            For i = 0 To SeachDevice.Count - 1
+                Result(i) = SeachDevice(i).IPAdd.ToString
+            Next
+            Return Result
+        End SyncLock
     End Function
 
     Private Sub On_DeviceArrival(ByVal device As EnIPRemoteDevice)
         ' Auto-connect is turned off so a device is only connected through Open. Devices from
         ' other vendors are dropped.
         device.autoConnect = False
-        If device.VendorId = VID Then SeachDevice.Add(device)
+        If device.VendorId = VID Then
+            SyncLock SeachDevice
+                SeachDevice.Add(device)
+            End SyncLock
+        End If
     End Sub
     ''' <summary>
     ''' Requires a prior Open. With RemoteDevice still Nothing this throws.
@@ -158,7 +164,9 @@ Public Class EIP_API
         Dim iResLength As Integer
         Dim iOffset As Integer
         Dim res As Byte()
-        RemoteDevice.SendUCMM_RR_Packet(EnIPPath.GetPath(ClassID, InstanceId, AttributeId, False), CIPServiceCodes.Set_Attribute_Single, Data, iOffset, iResLength, res)
+        ' A request the sensor rejects or that does not reach it throws, so the calling property
+        ' sets CommError.
+        If RemoteDevice.SendUCMM_RR_Packet(EnIPPath.GetPath(ClassID, InstanceId, AttributeId, False), CIPServiceCodes.Set_Attribute_Single, Data, iOffset, iResLength, res) <> EnIPNetworkStatus.OnLine Then Throw New Exception("Set_Attribute_Single failed")
     End Function
     '////////////////////////////////// Factory Settings /////////////
     Public Property FactorySetting As Integer
@@ -380,7 +388,7 @@ Public Class EIP_API
             Catch ex As Exception
                 CommError = True
                 ' On failure this returns a zero-filled array rather than Nothing.
-                Return New Byte() {&H0, &H0, &H0, &H0, &H0}
+                Return New Byte() {&H0, &H0, &H0, &H0, &H0, &H0}
             End Try
         End Get
     End Property
@@ -488,9 +496,8 @@ Public Class EIP_API
             RetVal.EnableLinearity = (status And &H200000) <> 0
             RetVal.ZeroOutonError = (status And &H400000) <> 0
             RetVal.Polarity = (status And &H800000) <> 0
-            ' The masked bits keep their position, so the value is a multiple of &H1000000. For
-            ' example, a field of 2 gives &H2000000.
-            RetVal.MagnetNum = status And &HF000000
+            ' The count sits in bits 24 to 27 and is shifted down, so a field of 2 gives 2.
+            RetVal.MagnetNum = (status And &HF000000) >> 24
             Return RetVal
         End Get
     End Property

@@ -100,6 +100,19 @@ Public Class EtherNetIPTests
         End Using
     End Sub
 
+    ''' <summary>E2: with two magnets set, the status object's magnet count reads 2.</summary>
+    <Fact>
+    Public Sub StatusCountsTwoMagnets()
+        Using Sensor As New Adapter
+            Dim Api As New VELNELIO.EIP_API
+            Api.ScanDevice(1000)
+            Assert.True(Api.Open("127.0.0.1"))
+            Api.MagnetNum = 2
+            Assert.Equal(2, Api.CurrStatus.MagnetNum)
+            Api.Close()
+        End Using
+    End Sub
+
     ''' <summary>E3: zero/full from the live sample, factory and application values sent; a new Open reads them back.</summary>
     <Fact>
     Public Sub ZeroFullFactoryAndApplicationValuesReachTheSensor()
