@@ -4,7 +4,7 @@ Imports System.Globalization
 Public Class frmEtherNetIP2
     Inherits System.Windows.Forms.Form
     Public IsVerbose As Boolean
-    Public ForceJapanese As Boolean = False
+    Public Shared ForceJapanese As Boolean = False
 
     Private GYcfg As New EIP_API
 
@@ -41,8 +41,11 @@ Public Class frmEtherNetIP2
 
                 pnlMonitor.Enabled = True
                 ' Settings are loaded before the timer starts, so the first tick sees filled
-                ' controls.
-                ReadSDO()
+                ' controls. A failed read closes the connection again.
+                If Not ReadSDO() Then
+                    btnStart.PerformClick()
+                    Exit Sub
+                End If
                 pnlLinearity.Enabled = True
                 pnlFactory.Enabled = True
                 pnlLog.Enabled = True
@@ -69,8 +72,9 @@ Public Class frmEtherNetIP2
         End If
     End Sub
 
-    Private Sub ReadSDO()
+    Private Function ReadSDO() As Boolean
         Dim bTimeout As Boolean
+        GYcfg.CommError = False
         nudSerial.Value = Convert.ToDecimal(GYcfg.SerialNo)
         bTimeout = GYcfg.CommError
         ' Mask is halved here and doubled in btnSendFactory_Click; the two must change together or
@@ -123,7 +127,9 @@ Public Class frmEtherNetIP2
         cmbPolarity.SelectedIndex = GYcfg.Polarity
         nudMagnetNum.Value = Convert.ToDecimal(GYcfg.MagnetNum)
         nudvTf.Value = Convert.ToDecimal(GYcfg.vTf)
-    End Sub
+        bTimeout = GYcfg.CommError
+        Return Not bTimeout
+    End Function
 
     Private Sub Timer1_Tick(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Timer1.Tick
         Dim cstat As EIP_API.Sysstatus
@@ -386,7 +392,10 @@ Public Class frmEtherNetIP2
     End Function
 
     Public Function Save_LinTable() As Boolean
+        GYcfg.CommError = False
         GYcfg.LinTableCommand = -1724203518
+        System.Threading.Thread.Sleep(100)
+        Return Not GYcfg.CommError
     End Function
 
 End Class
