@@ -693,7 +693,7 @@ Partial Public Class frmUserView
     ''' nudZeroOffset1 in output units, to factory zero DCZ. NFG, the gauge value where the current
     ''' user line reached factory full DCF, stays mapped to DCF. aZero and aFull are then that line
     ''' evaluated at AOZ and AOF. User FullOut must differ from ZeroOut, and NFG from PAnOut, or the
-    ''' Decimal division throws. Example: AOZ 0, AOF 10000, DCZ 0, DCF 10000, NAZ 0, NAF 10000,
+    ''' Decimal division throws: a message tells it and polling resumes. Example: AOZ 0, AOF 10000, DCZ 0, DCF 10000, NAZ 0, NAF 10000,
     ''' offset 0, sample 500. NFG = 10000, aZero = 10000/9500 * -500 = -526, and aFull stays 10000.
     ''' </summary>
     Private Sub btnUAZ1_Click(sender As Object, e As EventArgs) Handles btnUAZ1.Click
@@ -733,10 +733,11 @@ Partial Public Class frmUserView
 
             VELNELIO.LiSP.Common.UserConfig.aZero(GYcfg, 0) = Convert.ToInt32(nudUaZero1.Value)
             VELNELIO.LiSP.Common.UserConfig.aFull(GYcfg, 0) = Convert.ToInt32(nudUaFull1.Value)
-        Finally
-            UpdateParam = False
-            tmSync.Enabled = True
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
+        UpdateParam = False
+        tmSync.Enabled = True
     End Sub
 
     ''' <summary>
@@ -774,10 +775,11 @@ Partial Public Class frmUserView
 
             VELNELIO.LiSP.Common.UserConfig.aZero(GYcfg, 0) = Convert.ToInt32(nudUaZero1.Value)
             VELNELIO.LiSP.Common.UserConfig.aFull(GYcfg, 0) = Convert.ToInt32(nudUaFull1.Value)
-        Finally
-            UpdateParam = False
-            tmSync.Enabled = True
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
+        UpdateParam = False
+        tmSync.Enabled = True
     End Sub
 
 

@@ -44,10 +44,11 @@ Partial Public Class frmUserView
             nudUaFull2.Value = a1
             UserConfig.aZero(GYcfg, 1) = nudUaZero2.Value
             UserConfig.aFull(GYcfg, 1) = nudUaFull2.Value
-        Finally
-            UpdateParam = False
-            tmSync.Enabled = True
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
+        UpdateParam = False
+        tmSync.Enabled = True
     End Sub
     Private Sub btnUAF2_Click(sender As System.Object, e As System.EventArgs) Handles btnUAF2.Click
         If chkErrorMagnet.Checked = True Then
@@ -78,10 +79,11 @@ Partial Public Class frmUserView
             nudUaFull2.Value = (a2 - a1) / (b2 - b1) * (Y2 - b1) + a1
             UserConfig.aZero(GYcfg, 1) = nudUaZero2.Value
             UserConfig.aFull(GYcfg, 1) = nudUaFull2.Value
-        Finally
-            UpdateParam = False
-            tmSync.Enabled = True
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
+        UpdateParam = False
+        tmSync.Enabled = True
     End Sub
 
     Private Sub btnUDZ_Click(sender As System.Object, e As System.EventArgs) Handles btnUDZ.Click
@@ -110,10 +112,11 @@ Partial Public Class frmUserView
             nudUFullOUT.Value -= LSB
             UserConfig.ZeroOut(GYcfg) = nudUZeroOUT.Value
             UserConfig.FullOut(GYcfg) = nudUFullOUT.Value
-        Finally
-            UpdateParam = False
-            tmSync.Enabled = True
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
+        UpdateParam = False
+        tmSync.Enabled = True
 
     End Sub
 
@@ -154,10 +157,11 @@ Partial Public Class frmUserView
             nudUFullOUT.Value = (a2 - a1) / (b2 - b1) * (Y2 - b1) + a1
             UserConfig.ZeroOut(GYcfg) = nudUZeroOUT.Value
             UserConfig.FullOut(GYcfg) = nudUFullOUT.Value
-        Finally
-            UpdateParam = False
-            tmSync.Enabled = True
+        Catch ex As Exception
+            MsgBox(ex.Message)
         End Try
+        UpdateParam = False
+        tmSync.Enabled = True
     End Sub
     ''' <summary>
     ''' This handles ValueChanged despite the name, so every arrow step writes ZeroGY right away.

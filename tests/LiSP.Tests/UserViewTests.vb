@@ -100,19 +100,15 @@ Public Class UserViewTests
             Assert.NotEqual(13107, Common.UserConfig.aZero(usb, 0))
             Assert.Empty(Answers.Shown)
 
-            ' Equal user coefficients: each teach and offset computation divides by zero, and polling goes on.
+            ' Equal user coefficients: each teach and offset computation divides by zero, says so, and polling goes on.
             For ch As Integer = 0 To 1
                 Common.UserConfig.aFull(usb, ch) = Common.UserConfig.aZero(usb, ch)
             Next
-            For Each b As Button In {f.btnUAZ1, f.btnUAF1, f.btnUAZ2, f.btnUAF2}
-                Assert.Throws(Of DivideByZeroException)(Sub() b.PerformClick())
-                Assert.True(f.tmSync.Enabled)
-            Next
-            For Each b As Button In {f.btnOffsetFromFull1, f.btnOffsetFromZero1, f.btnOffsetFromFull2, f.btnOffsetFromZero2}
+            For Each b As Button In {f.btnUAZ1, f.btnUAF1, f.btnUAZ2, f.btnUAF2, f.btnOffsetFromFull1, f.btnOffsetFromZero1, f.btnOffsetFromFull2, f.btnOffsetFromZero2}
                 b.PerformClick()
                 Assert.True(f.tmSync.Enabled)
             Next
-            Assert.Equal(4, Answers.Shown.Count)
+            Assert.Equal(8, Answers.Shown.Count)
             Dim Digital As String = f.lblDigital.Text
             Pump(1500)
             Assert.NotEqual(Digital, f.lblDigital.Text)
