@@ -96,6 +96,8 @@ Public Class CANopenAPI
                 boardHandle = 0
                 Return False
             End If
+        Else
+            Return False
         End If
         ok = False
         res = COP_AddNode(boardHandle, nodeID, 0, 0, 0)
@@ -324,12 +326,12 @@ Public Class CANopenAPI
     End Property
 
     ''' <summary>
-    ''' Reads four bytes and narrows them to Int16, unlike Temperature, which asks for only two
-    ''' bytes.
+    ''' Reads two bytes, as Temperature does, so a negative value written by the setter reads back
+    ''' as it was written.
     ''' </summary>
     Public Property OperatingParameter(ByVal nodeID) As Int16
         Get
-            OperatingParameter = ReadSDO(nodeID, &H6000, 0)
+            OperatingParameter = ReadInt16SDO(nodeID, &H6000, 0)
         End Get
         Set(ByVal Value As Int16)
             WriteInt16SDO(nodeID, &H6000, 0, Value)
@@ -467,9 +469,10 @@ Public Class CANopenAPI
 
     ''' <summary>
     ''' Object 0x1010 is the CANopen store-parameters entry. The sub-index is the SaveAction value:
-    ''' 1 for all parameters, 2 for communication and 3 for application.
+    ''' 1 for all parameters, 2 for communication and 3 for application. Returns False when the
+    ''' device did not store them.
     ''' </summary>
-    Public Sub Save(ByVal nodeID As Byte, ByVal Action As SaveAction)
+    Public Function Save(ByVal nodeID As Byte, ByVal Action As SaveAction) As Boolean
 
         Dim errCode As UInt32
         Dim res As Short = 0
@@ -488,8 +491,10 @@ Public Class CANopenAPI
         ' parameter group is stored.
         res = COP_WriteSDO(boardHandle, nodeID, 1, 0, &H1010, CByte(Action), 4, data0, errCode)
         If (0 <> res) Then
+            ShowErrorMessage(res, "Set:" & Hex(&H1010) & "hsub:" & CByte(Action))
         End If
-    End Sub
+        Return (0 = res)
+    End Function
 
     Private Sub GetBoardInfo()
 

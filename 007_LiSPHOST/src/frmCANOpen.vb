@@ -183,6 +183,8 @@ Public Class frmCANOpen
     Private Sub btnSearchSlave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearchSlave.Click
         Dim LstView As ListViewItem
 
+        ' The scan uses the board itself, so an open bus is closed first, as btnStart closes it.
+        If btnStart.Text = "Close" Then btnStart.PerformClick()
         ListView1.Items.Clear()
 
         ' The range is inclusive. If Min is above Max the loop runs zero times and the list stays
@@ -395,12 +397,17 @@ Public Class frmCANOpen
                 GYcfgC.OperatingParameter(SlaveAddress) = 8
             End If
             ' The CANopen save comes first, then a 30 ms pause, then the EEPROM save. The message
-            ' tells the user that node ID and bitrate take effect only after the sensor restarts.
-            GYcfgC.Save(SlaveAddress, VELNELIO.CANopenAPI.SaveAction.Communication)
+            ' tells the user that node ID and bitrate take effect only after the sensor restarts, or
+            ' that the sensor did not store them.
+            Dim Saved As Boolean = GYcfgC.Save(SlaveAddress, VELNELIO.CANopenAPI.SaveAction.Communication)
             System.Threading.Thread.Sleep(30)
-            GYcfgC.Save(SlaveAddress, VELNELIO.CANopenAPI.SaveAction.All)
-            MsgBox("設定を送信しました。ノードID、bitrateはセンサ再起動後から適用されます。")
+            If GYcfgC.Save(SlaveAddress, VELNELIO.CANopenAPI.SaveAction.All) And Saved Then
+                MsgBox("設定を送信しました。ノードID、bitrateはセンサ再起動後から適用されます。")
+            Else
+                MsgBox("設定を保存できませんでした。")
+            End If
         Catch ex As Exception
+            MsgBox("設定を送信できませんでした。" & ex.Message)
         End Try
 
 
