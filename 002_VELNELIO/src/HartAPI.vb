@@ -54,10 +54,11 @@ Public Class HartAPI
             Dev.Open()
 
             ' Open succeeds only when the device answers command 0, which fills in the address
-            ' used by every later command.
+            ' used by every later command; else the port is closed again.
             If command_zero() Then
                 Return True
             Else
+                Dev.Close()
                 Return False
             End If
 

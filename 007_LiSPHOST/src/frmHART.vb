@@ -62,7 +62,8 @@ Public Class frmHART
     End Sub
 
     Private Sub TabControl1_SelectedIndexChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles TabControl1.SelectedIndexChanged
-        If TabControl1.SelectedIndex = 0 Then
+        ' Polling runs only while the device is connected.
+        If TabControl1.SelectedIndex = 0 And btnConnect.Text = "Close" Then
             Timer1.Enabled = True
         Else
             Timer1.Enabled = False

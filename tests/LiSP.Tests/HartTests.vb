@@ -55,6 +55,11 @@ Public Class HartTests
             Loop While First = Ctl(Of Label)(F, "lblPositionValue1").Text AndAlso DateTime.Now < Until
             Assert.NotEqual(First, Ctl(Of Label)(F, "lblPositionValue1").Text)
             Assert.InRange(CSng(Ctl(Of Label)(F, "lblPositionValue1").Text), 49, 251)
+            ' Once closed, showing the monitor tab again does not poll.
+            Ctl(Of Button)(F, "btnConnect").PerformClick()
+            Ctl(Of TabControl)(F, "TabControl1").SelectedIndex = 1
+            Ctl(Of TabControl)(F, "TabControl1").SelectedIndex = 0
+            Assert.False(F.Timer1.Enabled)
         End Using
     End Sub
 
@@ -67,6 +72,12 @@ Public Class HartTests
             For Each v In Values
                 Ctl(Of NumericUpDown)(F, v.Key).Value = v.Value
             Next
+            ' Channel 1's analog zero and full are asked for on channel 1.
+            Dim Hart As VELNELIO.HartAPI = CType(GetType(frmHART).GetField("GYcfg", BindingFlags.NonPublic Or BindingFlags.Instance).GetValue(F), VELNELIO.HartAPI)
+            Hart.AnalogZero(1) = 11111
+            Hart.AnalogFull(1) = 22222
+            Assert.Equal(11111, Hart.AnalogZero(1))
+            Assert.Equal(22222, Hart.AnalogFull(1))
             Ctl(Of Button)(F, "btnSendFactory").PerformClick()
             For Each v In Values
                 Ctl(Of NumericUpDown)(F, v.Key).Value = Ctl(Of NumericUpDown)(F, v.Key).Minimum
