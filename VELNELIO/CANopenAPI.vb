@@ -201,17 +201,14 @@ Public Class CANopenAPI
         Dim errCode As UInt32
         Dim res As Short = 0
         Dim data0(3) As Byte
-        Dim v0 As Integer
 
         res = COP_ReadSDO(boardHandle, nodeID, 1, 0, SDO_no, subIndex, 4, data0, errCode)
         If (0 = res) Then
-            v0 = BitConverter.ToInt32(data0, 0)
+            Return BitConverter.ToInt32(data0, 0)
         Else
             ShowErrorMessage(res, "Get:" & Hex(SDO_no) & "hsub:" & subIndex)
             Return 0
         End If
-
-        Return v0
 
     End Function
 
@@ -224,17 +221,14 @@ Public Class CANopenAPI
         Dim errCode As UInt32
         Dim res As Short = 0
         Dim data0(3) As Byte
-        Dim v0 As Int16
 
         res = COP_ReadSDO(boardHandle, nodeID, 1, 0, SDO_no, subIndex, 2, data0, errCode)
         If (0 = res) Then
-            v0 = BitConverter.ToInt16(data0, 0)
+            Return BitConverter.ToInt16(data0, 0)
         Else
             ShowErrorMessage(res, "Get:" & Hex(SDO_no) & "hsub:" & subIndex)
             Return 0
         End If
-
-        Return v0
 
     End Function
 
