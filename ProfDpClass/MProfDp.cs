@@ -518,7 +518,7 @@ namespace ProfDpClass
             // Mutex is re-entrant for the owning thread, so every successful wait must be matched
             // by exactly one ReleaseMutex or other threads will time out.
             if (!m_AccessMutex.WaitOne(1000, false))
-                throw new CMProfDpException(2);
+                throw new CMProfDpException((int)MDpResult.MDP_CALLED_TWICE);
         }
         private void ReleaseMutex()
         {
@@ -721,9 +721,9 @@ namespace ProfDpClass
             // its full value.
             if ((udword & 0xFFFF) == 0)
             {
-                ThrowMProfDpException(1);
+                ThrowMProfDpException((int)MDpResult.MDP_GENERIC_ERROR);
             }
-            if ((udword & 0xFFFF) != 20)
+            if ((udword & 0xFFFF) != (uint)MDpResult.MDP_INCOMPLETE)
             {
                 ThrowMProfDpException((int)udword);
             }
@@ -739,9 +739,9 @@ namespace ProfDpClass
             uint udword = MainModul.DPChangeAddress(OldAddr, NewAddr);
             if ((udword & 0xFFFF) == 0)
             {
-                ThrowMProfDpException(1);
+                ThrowMProfDpException((int)MDpResult.MDP_GENERIC_ERROR);
             }
-            if ((udword & 0xFFFF) != 20)
+            if ((udword & 0xFFFF) != (uint)MDpResult.MDP_INCOMPLETE)
             {
                 ThrowMProfDpException((int)udword);
             }
@@ -755,9 +755,9 @@ namespace ProfDpClass
             uint udword = MainModul.DPGetCfg(SlvAddr, 0, 0);
             if ((udword & 0xFFFF) == 0)
             {
-                ThrowMProfDpException(1);
+                ThrowMProfDpException((int)MDpResult.MDP_GENERIC_ERROR);
             }
-            if ((udword & 0xFFFF) != 20)
+            if ((udword & 0xFFFF) != (uint)MDpResult.MDP_INCOMPLETE)
             {
                 ThrowMProfDpException((int)udword);
             }
@@ -771,7 +771,7 @@ namespace ProfDpClass
             // library is called.
             if (SlvAddr >= m_DpDataList.Length)
             {
-                ThrowMProfDpException(10);
+                ThrowMProfDpException((int)MDpResult.MDP_ILL_ADDRESS);
             }
             // The cached data is dropped before the native close, so it is gone even if the close
             // then fails.
@@ -779,9 +779,9 @@ namespace ProfDpClass
             uint udword = MainModul.DPCloseSlave(SlvAddr);
             if ((udword & 0xFFFF) == 0)
             {
-                ThrowMProfDpException(1);
+                ThrowMProfDpException((int)MDpResult.MDP_GENERIC_ERROR);
             }
-            if ((udword & 0xFFFF) != 20)
+            if ((udword & 0xFFFF) != (uint)MDpResult.MDP_INCOMPLETE)
             {
                 ThrowMProfDpException((int)udword);
             }
@@ -821,7 +821,7 @@ namespace ProfDpClass
             // For this call, a zero return means failure and is reported as MDP_GENERIC_ERROR.
             if (MainModul.DPSetFDLReceiveTimeout((uint)Timeout) == 0)
             {
-                ThrowMProfDpException(1);
+                ThrowMProfDpException((int)MDpResult.MDP_GENERIC_ERROR);
             }
             ReleaseMutex();
         }
@@ -832,7 +832,7 @@ namespace ProfDpClass
             // A zero return is reported as MDP_GENERIC_ERROR.
             if (MainModul.WhichConvFeature(Feature, 0) == 0)
             {
-                ThrowMProfDpException(1);
+                ThrowMProfDpException((int)MDpResult.MDP_GENERIC_ERROR);
             }
             ReleaseMutex();
         }
