@@ -507,8 +507,7 @@ namespace ProfDpClass
             }
             // Clears the static instance reference after teardown.
             m_pMProfDp = null;
-            bool result = true;
-            return result;
+            return true;
         }
 
 
@@ -629,11 +628,9 @@ namespace ProfDpClass
         {
             int i;
             byte* pData = (byte*)pDpDataInt;
-            bool dpv1Supported = *pData != 0;
-            pDpData.m_DPV1_Supported = dpv1Supported;
+            pDpData.m_DPV1_Supported = *pData != 0;
             pDpData.m_Max_Channel_Data_Length = *(pData + 1);
-            bool extraAlarmSap = *(pData + 2) != 0;
-            pDpData.m_Extra_Alarm_SAP = extraAlarmSap;
+            pDpData.m_Extra_Alarm_SAP = *(pData + 2) != 0;
             pDpData.m_C1_Response_Timeout = *(int*)(pData + 4);
             // Norm parameters are always 7 bytes, read from offset 8.
             if (pDpData.m_NormParameters == null || pDpData.m_NormParameters.Length != 7)
@@ -650,7 +647,7 @@ namespace ProfDpClass
                 pDpData.m_UserParameters = new byte[*(pData + 15)];
             }
             num = pDpData.m_UserParameters.Length;
-            for (i = 0; i < num; i = i + 1)
+            for (i = 0; i < num; i++)
             {
                 pDpData.m_UserParameters[i] = *(pData + 16 + i);
             }
@@ -659,7 +656,7 @@ namespace ProfDpClass
                 pDpData.m_Configuration = new byte[*(pData + 264)];
             }
             num = pDpData.m_Configuration.Length;
-            for (i = 0; i < num; i = i + 1)
+            for (i = 0; i < num; i++)
             {
                 pDpData.m_Configuration[i] = *(pData + 265 + i);
             }
@@ -668,7 +665,7 @@ namespace ProfDpClass
                 pDpData.m_OutputData = new byte[*(pData + 521)];
             }
             num = pDpData.m_OutputData.Length;
-            for (i = 0; i < num; i = i + 1)
+            for (i = 0; i < num; i++)
             {
                 pDpData.m_OutputData[i] = *(pData + 522 + i);
             }
@@ -677,7 +674,7 @@ namespace ProfDpClass
                 pDpData.m_InputData = new byte[*(pData + 922)];
             }
             num = pDpData.m_InputData.Length;
-            for (i = 0; i < num; i = i + 1)
+            for (i = 0; i < num; i++)
             {
                 pDpData.m_InputData[i] = *(pData + 923 + i);
             }
@@ -687,7 +684,7 @@ namespace ProfDpClass
                 pDpData.m_NormDiagnosis = new byte[6];
             }
             num = pDpData.m_NormDiagnosis.Length;
-            for (i = 0; i < num; i = i + 1)
+            for (i = 0; i < num; i++)
             {
                 pDpData.m_NormDiagnosis[i] = *(pData + 1179 + i);
             }
@@ -696,17 +693,14 @@ namespace ProfDpClass
                 pDpData.m_UserDiagnosis = new byte[*(pData + 1185)];
             }
             num = pDpData.m_UserDiagnosis.Length;
-            for (i = 0; i < num; i = i + 1)
+            for (i = 0; i < num; i++)
             {
                 pDpData.m_UserDiagnosis[i] = *(pData + 1186 + i);
             }
             // The three status flags are 32-bit ints, and any nonzero value counts as true.
-            bool communicate = *(int*)(pData + 1444) != 0;
-            pDpData.m_Communicate = communicate;
-            bool operate = *(int*)(pData + 1448) != 0;
-            pDpData.m_Operate = operate;
-            bool newDiag = *(int*)(pData + 1452) != 0;
-            pDpData.m_NewDiag = newDiag;
+            pDpData.m_Communicate = *(int*)(pData + 1444) != 0;
+            pDpData.m_Operate = *(int*)(pData + 1448) != 0;
+            pDpData.m_NewDiag = *(int*)(pData + 1452) != 0;
         }
 
         public unsafe void MDPIdentifySlave([In] byte SlvAddr, [In] [MarshalAs(UnmanagedType.U1)] bool NoRetry, out short ID)
@@ -775,7 +769,7 @@ namespace ProfDpClass
             }
             // The cached data is dropped before the native close, so it is gone even if the close
             // then fails.
-            m_DpDataList[(int)SlvAddr] = null;
+            m_DpDataList[SlvAddr] = null;
             uint udword = MainModul.DPCloseSlave(SlvAddr);
             if ((udword & 0xFFFF) == 0)
             {
