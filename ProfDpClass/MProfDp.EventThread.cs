@@ -8,12 +8,12 @@ namespace ProfDpClass
     {
         /// <summary>
         /// Starts the event thread and waits for its message window, then opens the master. A
-        /// failure from the master goes through ThrowMProfDpException while m_bInitialzing is set,
+        /// failure from the master goes through ThrowMProfDpException while m_bInitializing is set,
         /// which shuts the library and the event thread down again before the exception leaves.
         /// </summary>
         private void InitClass([In] string DllName, [In] string InitString)
         {
-            m_bInitialzing = true;
+            m_bInitializing = true;
             m_AccessMutex = new Mutex();
             // One entry per PROFIBUS address 0..126.
             m_DpDataList = new MDpData[127];
@@ -23,13 +23,13 @@ namespace ProfDpClass
             m_EventThread.Start();
             m_WindowCreatedEvent.WaitOne();
 
-            AquireMutex();
+            AcquireMutex();
             sbyte* dllName = stackalloc sbyte[260];
             sbyte* initString = stackalloc sbyte[260];
             uint udword = MainModul.DPInit(ManagedString2LPCSTR(DllName, dllName, 260), ManagedString2LPCSTR(InitString, initString, 260));
             ThrowMProfDpException((int)udword);
             m_pMProfDp = this;
-            m_bInitialzing = false;
+            m_bInitializing = false;
             ReleaseMutex();
         }
 

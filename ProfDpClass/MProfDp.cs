@@ -24,13 +24,13 @@ namespace ProfDpClass
         {
             add
             {
-                AquireMutex();
+                AcquireMutex();
                 m_MDPEventDP = (DDPEventDP)Delegate.Combine(m_MDPEventDP, value);
                 ReleaseMutex();
             }
             remove
             {
-                AquireMutex();
+                AcquireMutex();
                 m_MDPEventDP = (DDPEventDP)Delegate.Remove(m_MDPEventDP, value);
                 ReleaseMutex();
             }
@@ -380,13 +380,13 @@ namespace ProfDpClass
         {
             add
             {
-                AquireMutex();
+                AcquireMutex();
                 m_MDPEventDPCycle = (DDPEventDPCycle)Delegate.Combine(m_MDPEventDPCycle, value);
                 ReleaseMutex();
             }
             remove
             {
-                AquireMutex();
+                AcquireMutex();
                 m_MDPEventDPCycle = (DDPEventDPCycle)Delegate.Remove(m_MDPEventDPCycle, value);
                 ReleaseMutex();
             }
@@ -396,13 +396,13 @@ namespace ProfDpClass
         {
             add
             {
-                AquireMutex();
+                AcquireMutex();
                 m_MDPEventDPE = (DDPEventDPE)Delegate.Combine(m_MDPEventDPE, value);
                 ReleaseMutex();
             }
             remove
             {
-                AquireMutex();
+                AcquireMutex();
                 m_MDPEventDPE = (DDPEventDPE)Delegate.Remove(m_MDPEventDPE, value);
                 ReleaseMutex();
             }
@@ -459,7 +459,7 @@ namespace ProfDpClass
             }
         }
 
-        private bool m_bInitialzing;
+        private bool m_bInitializing;
         private bool m_bTerminating;
         private MDpData[] m_DpDataList;
         private Mutex m_AccessMutex;
@@ -471,9 +471,9 @@ namespace ProfDpClass
         private DDPEventDPCycle m_MDPEventDPCycle;
         private DDPEventDPE m_MDPEventDPE;
 
-        public MProfDp([In] string DllName, [In] string InitSting)
+        public MProfDp([In] string DllName, [In] string InitString)
         {
-            InitClass(DllName, InitSting);
+            InitClass(DllName, InitString);
         }
 
         private void DestroyClass()
@@ -488,7 +488,7 @@ namespace ProfDpClass
             m_bTerminating = true;
 
             // DPExit runs under the mutex so no other call into the library overlaps it.
-            AquireMutex();
+            AcquireMutex();
             MainModul.DPExit();
             ReleaseMutex();
 
@@ -511,7 +511,7 @@ namespace ProfDpClass
         }
 
 
-        private void AquireMutex()
+        private void AcquireMutex()
         {
             // Waits at most one second for the access mutex, then throws MDP_CALLED_TWICE (2).
             // Mutex is re-entrant for the owning thread, so every successful wait must be matched
@@ -535,7 +535,7 @@ namespace ProfDpClass
             if ((ErrorCode & 0xFFFF) != 0)
             {
                 ReleaseMutex();
-                if (m_bInitialzing)
+                if (m_bInitializing)
                 {
                     ExitClass();
                 }
@@ -577,7 +577,7 @@ namespace ProfDpClass
             // Nothing is dispatched once ExitClass has started.
             if (!m_bTerminating)
             {
-                AquireMutex();
+                AcquireMutex();
                 dDPEventDP = m_MDPEventDP;
                 ReleaseMutex();
                 if (dDPEventDP != null)
@@ -592,7 +592,7 @@ namespace ProfDpClass
             DDPEventDPCycle dDPEventDPCycle = null;
             if (!m_bTerminating)
             {
-                AquireMutex();
+                AcquireMutex();
                 dDPEventDPCycle = m_MDPEventDPCycle;
                 ReleaseMutex();
                 if (dDPEventDPCycle != null)
@@ -607,7 +607,7 @@ namespace ProfDpClass
             DDPEventDPE dDPEventDPE = null;
             if (!m_bTerminating)
             {
-                AquireMutex();
+                AcquireMutex();
                 dDPEventDPE = m_MDPEventDPE;
                 ReleaseMutex();
                 if (dDPEventDPE != null)
@@ -705,7 +705,7 @@ namespace ProfDpClass
 
         public unsafe void MDPIdentifySlave([In] byte SlvAddr, [In] [MarshalAs(UnmanagedType.U1)] bool NoRetry, out short ID)
         {
-            AquireMutex();
+            AcquireMutex();
             // NoRetry is passed to the library as 1 or 0.
             uint udword = MainModul.DPIdentifySlave(SlvAddr, 0, NoRetry ? 1 : 0);
 
@@ -729,7 +729,7 @@ namespace ProfDpClass
 
         public void MDPChangeAddress([In] byte OldAddr, [In] byte NewAddr, out short ID)
         {
-            AquireMutex();
+            AcquireMutex();
             uint udword = MainModul.DPChangeAddress(OldAddr, NewAddr);
             if ((udword & 0xFFFF) == 0)
             {
@@ -745,7 +745,7 @@ namespace ProfDpClass
 
         public unsafe void MDPGetCfg([In] byte SlvAddr, out short ID)
         {
-            AquireMutex();
+            AcquireMutex();
             uint udword = MainModul.DPGetCfg(SlvAddr, 0, 0);
             if ((udword & 0xFFFF) == 0)
             {
@@ -760,7 +760,7 @@ namespace ProfDpClass
         }
         public void MDPCloseSlave([In] byte SlvAddr, out short ID)
         {
-            AquireMutex();
+            AcquireMutex();
             // Addresses beyond the cached table are rejected as MDP_ILL_ADDRESS (10) before the
             // library is called.
             if (SlvAddr >= m_DpDataList.Length)
@@ -785,7 +785,7 @@ namespace ProfDpClass
 
         public void MDPEDestroyConnection([In] int CRef)
         {
-            AquireMutex();
+            AcquireMutex();
             uint udword = MainModul.DPEDestroyConnection((uint)CRef);
             // Unlike request calls, this one is complete on return, so a zero status is success
             // and there is no ID.
@@ -811,7 +811,7 @@ namespace ProfDpClass
 
         public void MDPSetFDLReceiveTimeout([In] int Timeout)
         {
-            AquireMutex();
+            AcquireMutex();
             // For this call, a zero return means failure and is reported as MDP_GENERIC_ERROR.
             if (MainModul.DPSetFDLReceiveTimeout((uint)Timeout) == 0)
             {
@@ -822,7 +822,7 @@ namespace ProfDpClass
 
         public unsafe void MDPCheckConvFeature([In] byte Feature)
         {
-            AquireMutex();
+            AcquireMutex();
             // A zero return is reported as MDP_GENERIC_ERROR.
             if (MainModul.WhichConvFeature(Feature, 0) == 0)
             {
@@ -833,7 +833,7 @@ namespace ProfDpClass
 
         public unsafe void MDPEnableDPEvent([In] [MarshalAs(UnmanagedType.U1)] bool Enable)
         {
-            AquireMutex();
+            AcquireMutex();
             // Bit 0 is the DP event, bit 1 the cycle event, and bit 2 the DPE event; -2, -3 and -5
             // clear one bit each. The whole mask is passed on every call, so each registration
             // replaces the previous one with the combined set. The mask is updated before the
@@ -849,7 +849,7 @@ namespace ProfDpClass
 
         public unsafe void MDPEnableDPCycleEvent([In] [MarshalAs(UnmanagedType.U1)] bool Enable)
         {
-            AquireMutex();
+            AcquireMutex();
             // Same combined-mask update as MDPEnableDPEvent, using bit 1.
             m_EnabledMsgEvents = (Enable ? (m_EnabledMsgEvents | 2) : (m_EnabledMsgEvents & -3));
             int num = (int)MainModul.DPSetUserMsg(m_hWndMessage.ToPointer(), 0u, 1025u, (uint)m_EnabledMsgEvents);
@@ -862,7 +862,7 @@ namespace ProfDpClass
 
         public unsafe void MDPEnableDPEEvent([In] [MarshalAs(UnmanagedType.U1)] bool Enable)
         {
-            AquireMutex();
+            AcquireMutex();
             // Same combined-mask update as MDPEnableDPEvent, using bit 2.
             m_EnabledMsgEvents = (Enable ? (m_EnabledMsgEvents | 4) : (m_EnabledMsgEvents & -5));
             int num = (int)MainModul.DPSetUserMsg(m_hWndMessage.ToPointer(), 0u, 1025u, (uint)m_EnabledMsgEvents);
