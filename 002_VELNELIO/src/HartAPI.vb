@@ -293,7 +293,6 @@ Public Class HartAPI
             Dim send_byte(15) As Byte
             Dim ans() As Byte
             Dim buf(3) As Byte
-            Dim int As Integer
             ans = send_command(&HE, send_byte, 0)
             If Not IsNothing(ans) Then
                 If 0 < ans.Length Then
@@ -301,8 +300,7 @@ Public Class HartAPI
                     ' unique ID.
                     Array.Copy(ans, 0, buf, 1, 3)
                     Array.Reverse(buf)
-                    int = BitConverter.ToUInt32(buf, 0)
-                    Return int
+                    Return BitConverter.ToUInt32(buf, 0)
                 End If
             Else
                 Return 0
@@ -322,11 +320,9 @@ Public Class HartAPI
 
     Public Property DeviceId() As Integer
         Get
-            Dim id As Integer
             ' Cached from command 0; setting it with command 200 updates it, so later frames
             ' reach the device at its new address.
-            id = unique_addr
-            Return id
+            Return unique_addr
         End Get
         Set(ByVal value As Integer)
             Dim st(3) As Byte
@@ -338,7 +334,7 @@ Public Class HartAPI
         End Set
     End Property
 
-    Property Stroke(Optional ByVal LUnit As HartAPI.Length_Unit = &H31) As Int32
+    Property Stroke(Optional ByVal LUnit As HartAPI.Length_Unit = Length_Unit.MILL_UNIT) As Int32
         Set(ByVal value As Int32)
             Dim buf(3) As Byte
             buf(0) = LUnit
@@ -359,15 +355,13 @@ Public Class HartAPI
             Dim buf(0) As Byte
             Dim ans() As Byte
             Dim buf2(4) As Byte
-            Dim value As Integer
 
             ans = send_command(154, buf, 1)
             If Not IsNothing(ans) Then
                 If 0 < ans.Length Then
                     ' Data byte 0 is the unit; bytes 1 to 4 are the big-endian value.
                     Array.Reverse(ans, 1, 4)
-                    value = BitConverter.ToInt32(ans, 1)
-                    Return value
+                    Return BitConverter.ToInt32(ans, 1)
                 End If
             Else
                 Return 0
@@ -379,15 +373,13 @@ Public Class HartAPI
     Public Function SetGYZero() As Integer
         Dim buf(3) As Byte
         Dim ans_read() As Byte
-        Dim value As Integer
         ans_read = send_command(&HB3, buf, 0)
         If Not IsNothing(ans_read) Then
             If 0 < ans_read.Length Then
                 ' Reversing the whole reply reads its last four data bytes as a big-endian
                 ' integer.
                 Array.Reverse(ans_read)
-                value = BitConverter.ToInt32(ans_read, 0)
-                Return value
+                Return BitConverter.ToInt32(ans_read, 0)
             End If
         Else
             Return 0
@@ -397,13 +389,11 @@ Public Class HartAPI
     Public Function SetGYFull() As Integer
         Dim buf(3) As Byte
         Dim ans_read() As Byte
-        Dim value As Integer
         ans_read = send_command(&HB5, buf, 0)
         If Not IsNothing(ans_read) Then
             If 0 < ans_read.Length Then
                 Array.Reverse(ans_read)
-                value = BitConverter.ToInt32(ans_read, 0)
-                Return value
+                Return BitConverter.ToInt32(ans_read, 0)
             End If
         Else
             Return 0
@@ -424,14 +414,12 @@ Public Class HartAPI
         Get
             Dim buf1(0) As Byte
             Dim buf(4) As Byte
-            Dim value As Integer
             buf1(0) = ch
             buf = send_command(&HAE, buf1, 1)
             If Not IsNothing(buf) Then
                 If 0 < buf.Length Then
                     Array.Reverse(buf, 1, 4)
-                    value = BitConverter.ToInt32(buf, 1)
-                    Return value
+                    Return BitConverter.ToInt32(buf, 1)
                 End If
             Else
                 Return 0
@@ -453,14 +441,12 @@ Public Class HartAPI
         Get
             Dim buf1(0) As Byte
             Dim buf(4) As Byte
-            Dim value As Integer
             buf1(0) = ch
             buf = send_command(&HB0, buf1, 1)
             If Not IsNothing(buf) Then
                 If 0 < buf.Length Then
                     Array.Reverse(buf, 1, 4)
-                    value = BitConverter.ToInt32(buf, 1)
-                    Return value
+                    Return BitConverter.ToInt32(buf, 1)
                 End If
             Else
                 Return 0
@@ -472,13 +458,11 @@ Public Class HartAPI
         Get
             Dim buf(0) As Byte
             Dim ans_read(3) As Byte
-            Dim value As Integer
             ans_read = send_command(&HB2, buf, 0)
             If Not IsNothing(ans_read) Then
                 If 0 < ans_read.Length Then
                     Array.Reverse(ans_read, 0, 4)
-                    value = BitConverter.ToInt32(ans_read, 0)
-                    Return value
+                    Return BitConverter.ToInt32(ans_read, 0)
                 End If
             Else
                 Return 0
@@ -495,14 +479,12 @@ Public Class HartAPI
     Property FullGY() As Integer
         Get
             Dim buf(0) As Byte
-            Dim ans As Integer
             Dim ans_read(3) As Byte
             ans_read = send_command(&HB4, buf, 0)
             If Not IsNothing(ans_read) Then
                 If 0 < ans_read.Length Then
                     Array.Reverse(ans_read, 0, 4)
-                    ans = BitConverter.ToInt32(ans_read, 0)
-                    Return ans
+                    Return BitConverter.ToInt32(ans_read, 0)
                 End If
             Else
                 Return 0
