@@ -60,7 +60,7 @@ case "${1:-test}" in
   GYConfig)
     display
     line 40 $sensor
-    cd 003_GYConfig/src/bin/Debug/net48 && LD_PRELOAD=$shim mono GYConfig.exe ;;
+    cd GYConfig/bin/Debug/net48 && LD_PRELOAD=$shim mono GYConfig.exe ;;
   LiSPHOST)
     display
     case "${2:-frmHome}" in
