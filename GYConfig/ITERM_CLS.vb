@@ -6,8 +6,7 @@ Public Class ITERM_CLS
 
         ' The list includes this process, so 0 means no other copy runs.
         If (UBound(p) = 0) Then
-            Dim frmMain As New LiSPHOST.frmUserView
-            Application.Run(frmMain)
+            Application.Run(New LiSPHOST.frmUserView)
         End If
     End Sub
 
