@@ -33,7 +33,7 @@ Public Class EIP_API
     Private eeipc As EnIPClient
     Private LastReadNetworkStatus As EnIPNetworkStatus
     Private RemoteDevice As EnIPRemoteDevice
-    Private SeachDevice As New List(Of EnIPRemoteDevice)
+    Private FoundDevices As New List(Of EnIPRemoteDevice)
     Private Config As EnIPAttribut
     Private Input As EnIPAttribut
     Private Output As EnIPAttribut
@@ -57,7 +57,7 @@ Public Class EIP_API
     End Property
     Function ScanDevice(Optional ByVal TimeOutMs As UInteger = 1000) As String()
         ' Discovery runs only on the first call, while eeipc is Nothing. Later calls just wait and
-        ' return what has arrived so far. SeachDevice is never cleared, so results build up across
+        ' return what has arrived so far. FoundDevices is never cleared, so results build up across
         ' calls.
         If (IsNothing(eeipc)) Then
             Dim adapters As System.Net.NetworkInformation.NetworkInterface() = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
@@ -88,10 +88,10 @@ Public Class EIP_API
         System.Threading.Thread.Sleep(TimeOutMs)
         Dim i As Integer
         ' With no devices found, this is a zero-length array, not Nothing.
-        SyncLock SeachDevice
-            Dim Result(SeachDevice.Count - 1) As String
-            For i = 0 To SeachDevice.Count - 1
-                Result(i) = SeachDevice(i).IPAdd.ToString
+        SyncLock FoundDevices
+            Dim Result(FoundDevices.Count - 1) As String
+            For i = 0 To FoundDevices.Count - 1
+                Result(i) = FoundDevices(i).IPAdd.ToString
             Next
             Return Result
         End SyncLock
@@ -102,8 +102,8 @@ Public Class EIP_API
         ' other vendors are dropped.
         device.autoConnect = False
         If device.VendorId = VID Then
-            SyncLock SeachDevice
-                SeachDevice.Add(device)
+            SyncLock FoundDevices
+                FoundDevices.Add(device)
             End SyncLock
         End If
     End Sub
@@ -129,9 +129,9 @@ Public Class EIP_API
         Dim Result As Boolean = True
         Dim cn As Short = 0
         Dim i As Integer
-        For i = 0 To SeachDevice.Count - 1
-            If IPAddress = SeachDevice(i).IPAdd.ToString Then
-                RemoteDevice = SeachDevice(i)
+        For i = 0 To FoundDevices.Count - 1
+            If IPAddress = FoundDevices(i).IPAdd.ToString Then
+                RemoteDevice = FoundDevices(i)
             End If
         Next
         Return RemoteDevice.Connect()
