@@ -62,7 +62,6 @@ Public Class EIP_API
         If (IsNothing(eeipc)) Then
             Dim adapters As System.Net.NetworkInformation.NetworkInterface() = System.Net.NetworkInformation.NetworkInterface.GetAllNetworkInterfaces()
             Dim myAdapter As System.Net.NetworkInformation.NetworkInterface
-            Dim IPAddr As New List(Of String)
             For Each myAdapter In adapters
                 ' Only adapters that are up, can send, support multicast and are not loopback are
                 ' used. Only IPv4 addresses on them are used.
@@ -71,7 +70,6 @@ Public Class EIP_API
                     Dim properties As System.Net.NetworkInformation.IPInterfaceProperties = myAdapter.GetIPProperties()
                     For Each uniAddr As System.Net.NetworkInformation.UnicastIPAddressInformation In properties.UnicastAddresses
                         If uniAddr.Address.AddressFamily = Net.Sockets.AddressFamily.InterNetwork Then
-                            IPAddr.Add(uniAddr.Address.ToString)
                             ' A client is created for each IPv4 address, each with its own
                             ' DeviceArrival handler, and each broadcasts its own discovery
                             ' request.
@@ -126,8 +124,6 @@ Public Class EIP_API
     ''' throws.
     ''' </summary>
     Function Open(ByVal IPAddress As String) As Boolean
-        Dim Result As Boolean = True
-        Dim cn As Short = 0
         Dim i As Integer
         For i = 0 To FoundDevices.Count - 1
             If IPAddress = FoundDevices(i).IPAdd.ToString Then
@@ -148,11 +144,10 @@ Public Class EIP_API
         Dim iResLength As Integer
         Dim iOffset As Integer
         Dim res As Byte()
-        Dim StateRes As EnIPNetworkStatus
 
         ' Any exception from this call or from the copy below is not caught here. It reaches the
         ' calling property, which sets CommError.
-        StateRes = RemoteDevice.SendUCMM_RR_Packet(EnIPPath.GetPath(ClassID, InstanceId, AttributeId, False), CIPServiceCodes.Get_Attribute_Single, Nothing, iOffset, iResLength, res)
+        RemoteDevice.SendUCMM_RR_Packet(EnIPPath.GetPath(ClassID, InstanceId, AttributeId, False), CIPServiceCodes.Get_Attribute_Single, Nothing, iOffset, iResLength, res)
         ' The payload runs from iOffset up to iResLength. For example, iResLength 8 with iOffset 4
         ' gives a 4-byte array.
         Dim byData(iResLength - iOffset - 1) As Byte
