@@ -60,10 +60,6 @@ Public Class AB937J_Lib
         COMM_LOOPBACK
     End Enum
 
-    ''' <summary>
-    ''' The properties pass raw numbers equal to these values, such as &amp;H0/&amp;H1 for UCNF and
-    ''' &amp;H2/&amp;H3 for FCNF. Changing a value here does not change them.
-    ''' </summary>
     Enum Command As Integer
         UCNF_READ = &H0
         UCNF_WRITE = &H1
@@ -134,10 +130,10 @@ Public Class AB937J_Lib
         Try
             SerialPort.Open()
             SerialPort.Write("A")
-            EPING = SendPacket(&HFF, &H1, &H34, &H56)
+            EPING = SendPacket(Command.PING, &H1, &H34, &H56)
             If EPING = True Then
                 EPING = ReceivePacket(Frame)
-                EPING = EPING And Frame.ID = &HFF
+                EPING = EPING And Frame.ID = Command.PING
             End If
         Catch ex As Exception
         Finally
@@ -146,14 +142,12 @@ Public Class AB937J_Lib
     End Function
 
     Function PING() As Boolean
-        Dim Dummy As Integer
-        Dummy = &H56
-        PING = Param_RW(&HFF, &H1, &H34, Dummy)
+        PING = Param_RW(Command.PING, &H1, &H34, &H56)
         IsCommSuccess = PING
     End Function
     Function SAVE(ByVal channel As Byte, ByVal Mode As Byte) As Boolean
         ' Mode travels in the index byte, and the data word is always 0.
-        SAVE = Param_RW(&H4, channel, Mode, CLng(0))
+        SAVE = Param_RW(Command.STORE, channel, Mode, CLng(0))
         IsCommSuccess = SAVE
     End Function
 
@@ -162,7 +156,7 @@ Public Class AB937J_Lib
             sample = 0
             ' CByte throws for an index outside 0 to 255 before Param_RW runs, so that error
             ' reaches the caller.
-            IsCommSuccess = Param_RW(&H6, channel, CByte(&H0 + index), sample)
+            IsCommSuccess = Param_RW(Command.STATUS_READ, channel, CByte(&H0 + index), sample)
         End Get
     End Property
     ReadOnly Property DigitalOut(ByVal channel As Byte) As Integer
@@ -190,10 +184,10 @@ Public Class AB937J_Lib
         Get
             SerialNo = 0
             ' The serial number uses the FCNF commands with channel 0 and index 0.
-            IsCommSuccess = Param_RW(&H2, &H0, &H0, SerialNo)
+            IsCommSuccess = Param_RW(Command.FCNF_READ, &H0, &H0, SerialNo)
         End Get
         Set(ByVal Value As Integer)
-            IsCommSuccess = Param_RW(&H3, &H0, &H0, Value)
+            IsCommSuccess = Param_RW(Command.FCNF_WRITE, &H0, &H0, Value)
         End Set
     End Property
 
@@ -201,12 +195,12 @@ Public Class AB937J_Lib
         Get
             ' Returned unchanged if the read fails.
             UZeroGY = &H4E48FA
-            IsCommSuccess = Param_RW(&H0, channel, &HB, UZeroGY)
+            IsCommSuccess = Param_RW(Command.UCNF_READ, channel, &HB, UZeroGY)
         End Get
         Set(ByVal Value As Integer)
             ' Values below 1 are not sent and count as a failed exchange.
             If (Value >= &H1) Then
-                IsCommSuccess = Param_RW(&H1, channel, &HB, Value)
+                IsCommSuccess = Param_RW(Command.UCNF_WRITE, channel, &HB, Value)
             Else
                 IsCommSuccess = False
             End If
@@ -216,58 +210,58 @@ Public Class AB937J_Lib
     Property UFullGY(ByVal channel As Byte) As Integer
         Get
             UFullGY = &H1270AE6
-            IsCommSuccess = Param_RW(&H0, channel, &HC, UFullGY)
+            IsCommSuccess = Param_RW(Command.UCNF_READ, channel, &HC, UFullGY)
         End Get
         Set(ByVal Value As Integer)
-            IsCommSuccess = Param_RW(&H1, channel, &HC, Value)
+            IsCommSuccess = Param_RW(Command.UCNF_WRITE, channel, &HC, Value)
         End Set
     End Property
     Property UZeroOut(ByVal channel As Byte) As Integer
         Get
             UZeroOut = 0
-            IsCommSuccess = Param_RW(&H0, channel, &H5, UZeroOut)
+            IsCommSuccess = Param_RW(Command.UCNF_READ, channel, &H5, UZeroOut)
         End Get
         Set(ByVal Value As Integer)
-            IsCommSuccess = Param_RW(&H1, channel, &H5, Value)
+            IsCommSuccess = Param_RW(Command.UCNF_WRITE, channel, &H5, Value)
         End Set
     End Property
     Property UFullOut(ByVal channel As Byte) As Integer
         Get
             UFullOut = 0
-            IsCommSuccess = Param_RW(&H0, channel, &H6, UFullOut)
+            IsCommSuccess = Param_RW(Command.UCNF_READ, channel, &H6, UFullOut)
         End Get
         Set(ByVal Value As Integer)
-            IsCommSuccess = Param_RW(&H1, channel, &H6, Value)
+            IsCommSuccess = Param_RW(Command.UCNF_WRITE, channel, &H6, Value)
         End Set
     End Property
     Property STD_DO_REG(ByVal channel As Byte) As Integer
         Get
             STD_DO_REG = 0
-            IsCommSuccess = Param_RW(&H0, channel, &H7, STD_DO_REG)
+            IsCommSuccess = Param_RW(Command.UCNF_READ, channel, &H7, STD_DO_REG)
         End Get
         Set(ByVal Value As Integer)
-            IsCommSuccess = Param_RW(&H1, channel, &H7, Value)
+            IsCommSuccess = Param_RW(Command.UCNF_WRITE, channel, &H7, Value)
         End Set
     End Property
 
     Property USerialNo(ByVal channel As Byte) As Integer
         Get
             USerialNo = 0
-            IsCommSuccess = Param_RW(&H0, channel, &HE, USerialNo)
+            IsCommSuccess = Param_RW(Command.UCNF_READ, channel, &HE, USerialNo)
         End Get
         Set(ByVal Value As Integer)
-            IsCommSuccess = Param_RW(&H1, channel, &HE, Value)
+            IsCommSuccess = Param_RW(Command.UCNF_WRITE, channel, &HE, Value)
         End Set
     End Property
 
     Property FZeroGY(ByVal channel As Byte) As Integer
         Get
             FZeroGY = &H4E48FA
-            IsCommSuccess = Param_RW(&H2, channel, &H4, FZeroGY)
+            IsCommSuccess = Param_RW(Command.FCNF_READ, channel, &H4, FZeroGY)
         End Get
         Set(ByVal Value As Integer)
             If (Value >= &H1) Then
-                IsCommSuccess = Param_RW(&H3, channel, &H4, Value)
+                IsCommSuccess = Param_RW(Command.FCNF_WRITE, channel, &H4, Value)
             Else
                 IsCommSuccess = False
             End If
@@ -277,40 +271,40 @@ Public Class AB937J_Lib
     Property FFullGY(ByVal channel As Byte) As Integer
         Get
             FFullGY = &H1270AE6
-            IsCommSuccess = Param_RW(&H2, channel, &H5, FFullGY)
+            IsCommSuccess = Param_RW(Command.FCNF_READ, channel, &H5, FFullGY)
         End Get
         Set(ByVal Value As Integer)
-            IsCommSuccess = Param_RW(&H3, channel, &H5, Value)
+            IsCommSuccess = Param_RW(Command.FCNF_WRITE, channel, &H5, Value)
         End Set
     End Property
     Property FZeroOut(ByVal channel As Byte) As Integer
         Get
             FZeroOut = 0
-            IsCommSuccess = Param_RW(&H2, channel, &H2, FZeroOut)
+            IsCommSuccess = Param_RW(Command.FCNF_READ, channel, &H2, FZeroOut)
         End Get
         Set(ByVal Value As Integer)
-            IsCommSuccess = Param_RW(&H3, channel, &H2, Value)
+            IsCommSuccess = Param_RW(Command.FCNF_WRITE, channel, &H2, Value)
         End Set
     End Property
     Property FFullOut(ByVal channel As Byte) As Integer
         Get
             FFullOut = 0
-            IsCommSuccess = Param_RW(&H2, channel, &H3, FFullOut)
+            IsCommSuccess = Param_RW(Command.FCNF_READ, channel, &H3, FFullOut)
         End Get
         Set(ByVal Value As Integer)
-            IsCommSuccess = Param_RW(&H3, channel, &H3, Value)
+            IsCommSuccess = Param_RW(Command.FCNF_WRITE, channel, &H3, Value)
         End Set
     End Property
     Property Mask(ByVal channel As Byte) As Integer
         Get
             Mask = 0
-            IsCommSuccess = Param_RW(&H2, channel, &H13, Mask)
+            IsCommSuccess = Param_RW(Command.FCNF_READ, channel, &H13, Mask)
             ' The device holds the mask doubled. Integer assignment of "/" rounds to even, so a
             ' raw 7 reads as 4 and a raw 5 as 2.
             Mask /= 2
         End Get
         Set(ByVal Value As Integer)
-            IsCommSuccess = Param_RW(&H3, channel, &H13, Value * 2)
+            IsCommSuccess = Param_RW(Command.FCNF_WRITE, channel, &H13, Value * 2)
         End Set
     End Property
 
