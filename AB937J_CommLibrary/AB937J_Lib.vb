@@ -94,7 +94,7 @@ Public Class AB937J_Lib
         Dim Checksum As Byte
         Dim ID As Byte
         Dim Adr As Byte
-        Dim Dummy As Byte
+        Dim Channel As Byte
         Dim Data As Integer
     End Structure
 
@@ -358,7 +358,7 @@ Public Class AB937J_Lib
         Frame.Adr = index
         ' Value must fit an Integer; a larger Long throws here, and Param_RW catches that.
         Frame.Data = Value
-        Frame.Dummy = channel
+        Frame.Channel = channel
         ' Must be zero before summing, or the previous checksum byte would be counted too.
         Frame.Checksum = 0
         Frame.Checksum = Checksum(Frame)
@@ -401,7 +401,7 @@ Public Class AB937J_Lib
     End Function
 
     ''' <summary>
-    ''' The sum covers every frame byte, so callers zero Checksum first. Example: ID &amp;HFF, Dummy
+    ''' The sum covers every frame byte, so callers zero Checksum first. Example: ID &amp;HFF, Channel
     ''' 1, Adr &amp;H34, Data &amp;H56 sum to 394 (&amp;H18A), and the low byte &amp;H8A is the
     ''' checksum.
     ''' </summary>
