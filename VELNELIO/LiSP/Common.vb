@@ -1099,16 +1099,16 @@ Public Class Common
                 ' it. Quad_Freq spans bits 5-6, Resolution bits 8-10, SSIBitSel bits 15-16 and
                 ' Exa_Parity bits 17-18. The rest are single bits, so bits 0 to 19 are all in use.
                 ' Example: &H320 gives Quad_Freq 1 and Resolution 3.
-                .DD_Code = (_Reply) And &H1
-                .ENC_Enable = (_Reply \ &H2) And &H1
-                .SSI_Enable = (_Reply \ &H4) And &H1
+                .DD_Code = (_Reply) And DD_Code_MASK
+                .ENC_Enable = (_Reply \ ENC_Enable_MASK) And &H1
+                .SSI_Enable = (_Reply \ SSI_Enable_MASK) And &H1
 
-                .DD_Polarity = (_Reply \ &H8) And &H1
-                .SSI_Sync = (_Reply \ &H10) And &H1
-                .Quad_Freq = (_Reply \ &H20) And &H3
+                .DD_Polarity = (_Reply \ DD_Polarity_MASK) And &H1
+                .SSI_Sync = (_Reply \ SSI_Sync_MASK) And &H1
+                .Quad_Freq = (_Reply \ Quad_Freq_MASK) And &H3
 
-                .DD_Func = (_Reply \ &H80) And &H1
-                .Resolution = (_Reply \ &H100) And &H7
+                .DD_Func = (_Reply \ DD_Func_MASK) And &H1
+                .Resolution = (_Reply \ Resolution_MASK) And &H7
 
                 .Alarm = (_Reply \ Alarm_MASK) And &H1
                 .Low_Freq = (_Reply \ Low_Freq_MASK) And &H1
@@ -1132,17 +1132,17 @@ Public Class Common
                 ' so the products do not overflow a Byte. The order of the terms has no effect on
                 ' the result.
                 _Reply += .DD_Code
-                _Reply += .ENC_Enable * &H2
-                _Reply += .SSI_Enable * &H4
+                _Reply += .ENC_Enable * ENC_Enable_MASK
+                _Reply += .SSI_Enable * SSI_Enable_MASK
 
 
-                _Reply += .DD_Polarity * &H8
-                _Reply += .SSI_Sync * &H10
-                _Reply += .Quad_Freq * &H20
+                _Reply += .DD_Polarity * DD_Polarity_MASK
+                _Reply += .SSI_Sync * SSI_Sync_MASK
+                _Reply += .Quad_Freq * Quad_Freq_MASK
 
 
-                _Reply += .DD_Func * &H80
-                _Reply += .Resolution * &H100
+                _Reply += .DD_Func * DD_Func_MASK
+                _Reply += .Resolution * Resolution_MASK
 
                 _Reply += .Exa_Parity * ExaPolity_MASK
 
@@ -1173,16 +1173,16 @@ Public Class Common
 
             With _Std_DO_Config
                 ' Same layout as the factory decoder. &H320 gives Quad_Freq 1 and Resolution 3.
-                .DD_Code = (_Reply) And &H1
-                .ENC_Enable = (_Reply \ &H2) And &H1
-                .SSI_Enable = (_Reply \ &H4) And &H1
+                .DD_Code = (_Reply) And DD_Code_MASK
+                .ENC_Enable = (_Reply \ ENC_Enable_MASK) And &H1
+                .SSI_Enable = (_Reply \ SSI_Enable_MASK) And &H1
 
-                .DD_Polarity = (_Reply \ &H8) And &H1
-                .SSI_Sync = (_Reply \ &H10) And &H1
-                .Quad_Freq = (_Reply \ &H20) And &H3
+                .DD_Polarity = (_Reply \ DD_Polarity_MASK) And &H1
+                .SSI_Sync = (_Reply \ SSI_Sync_MASK) And &H1
+                .Quad_Freq = (_Reply \ Quad_Freq_MASK) And &H3
 
-                .DD_Func = (_Reply \ &H80) And &H1
-                .Resolution = (_Reply \ &H100) And &H7
+                .DD_Func = (_Reply \ DD_Func_MASK) And &H1
+                .Resolution = (_Reply \ Resolution_MASK) And &H7
                 .Exa_Parity = (_Reply \ ExaPolity_MASK) And &H3
                 .Alarm = (_Reply \ Alarm_MASK) And &H1
                 .Low_Freq = (_Reply \ Low_Freq_MASK) And &H1
@@ -1203,17 +1203,17 @@ Public Class Common
                 ' Same rule as the factory encoder: each field must fit its width, or it spills
                 ' into the next field's bits.
                 _Reply += .DD_Code
-                _Reply += .ENC_Enable * &H2
-                _Reply += .SSI_Enable * &H4
+                _Reply += .ENC_Enable * ENC_Enable_MASK
+                _Reply += .SSI_Enable * SSI_Enable_MASK
 
 
-                _Reply += .DD_Polarity * &H8
-                _Reply += .SSI_Sync * &H10
-                _Reply += .Quad_Freq * &H20
+                _Reply += .DD_Polarity * DD_Polarity_MASK
+                _Reply += .SSI_Sync * SSI_Sync_MASK
+                _Reply += .Quad_Freq * Quad_Freq_MASK
 
 
-                _Reply += .DD_Func * &H80
-                _Reply += .Resolution * &H100
+                _Reply += .DD_Func * DD_Func_MASK
+                _Reply += .Resolution * Resolution_MASK
                 _Reply += .Exa_Parity * ExaPolity_MASK
 
                 _Reply += .Alarm * Alarm_MASK
