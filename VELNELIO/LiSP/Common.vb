@@ -517,7 +517,7 @@ Public Class Common
                 Dim reply As Integer = 0
                 If husb.Param_RW(Command.FCNF_READ, 13 + index, reply, 1000) Then
                     If reply < 0 Then reply = 0
-                    If reply > 11 Then reply = 11
+                    If reply > OutputFunctionList.MultiMagnet Then reply = OutputFunctionList.MultiMagnet
                     Return reply
                 Else
                     Return 0
@@ -525,7 +525,7 @@ Public Class Common
             End Get
             Set(ByVal Value As Integer)
                 If Value < 0 Then Exit Property
-                If Value > 11 Then Exit Property
+                If Value > OutputFunctionList.MultiMagnet Then Exit Property
                 husb.Param_RW(Command.FCNF_WRITE, 13 + index, Value, 1000)
             End Set
         End Property
@@ -934,10 +934,10 @@ Public Class Common
             Dim _reply As Integer = Common.FactoryConfig.OutSpec(usb)
             Dim _OutSpec As Str_OutSpec
             With _OutSpec
-                .Analog = (_reply And &H1) <> 0
-                .Digital = (_reply And &H2) <> 0
-                .Profibus = (_reply And &H4) <> 0
-                .UART = (_reply And &H8) <> 0
+                .Analog = (_reply And OutputMode.Analog) <> 0
+                .Digital = (_reply And OutputMode.Digital) <> 0
+                .Profibus = (_reply And OutputMode.Profibus) <> 0
+                .UART = (_reply And OutputMode.Uart) <> 0
             End With
             Return _OutSpec
         End Get
@@ -948,10 +948,10 @@ Public Class Common
                 ' CInt(True) is -1 in Visual Basic, with every bit set, so the And keeps only the
                 ' flag's own bit. Digital = True gives -1 And &H2 = 2. Each term owns a distinct
                 ' bit, so adding them equals Or-ing them. Analog and UART set give 1 + 8 = 9.
-                _Value += (CInt(.Analog) And &H1)
-                _Value += (CInt(.Digital) And &H2)
-                _Value += (CInt(.Profibus) And &H4)
-                _Value += (CInt(.UART) And &H8)
+                _Value += (CInt(.Analog) And OutputMode.Analog)
+                _Value += (CInt(.Digital) And OutputMode.Digital)
+                _Value += (CInt(.Profibus) And OutputMode.Profibus)
+                _Value += (CInt(.UART) And OutputMode.Uart)
             End With
             Common.FactoryConfig.OutSpec(usb) = _Value
         End Set
