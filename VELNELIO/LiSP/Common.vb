@@ -861,13 +861,13 @@ Public Class Common
     ''' This is the lowest bit of a two-bit field covering bits 17-18. It is used as both the shift
     ''' divisor and the multiplier.
     ''' </summary>
-    Private Const ExaPolity_MASK As Integer = &H20000
+    Private Const ExaParity_MASK As Integer = &H20000
     Private Const ErrorBit_MASK As Integer = &H80000
 
     ''' <summary>
     ''' Values 0 to 2 fit the two-bit Exa_Parity field at bit 17.
     ''' </summary>
-    Public Enum Exa_Polity
+    Public Enum Exa_Parity
         Non = 0
         odd_number = 1
         even_number = 2
@@ -1116,7 +1116,7 @@ Public Class Common
                 .InitAbsOut = (_Reply \ InitAbsOut_MASK) And &H1
                 .SSIBitSel = (_Reply \ SSIBitSel_MASK) And &H3
 
-                .Exa_Parity = (_Reply \ ExaPolity_MASK) And &H3
+                .Exa_Parity = (_Reply \ ExaParity_MASK) And &H3
                 .Error_Bit = (_Reply \ ErrorBit_MASK) And &H1
 
             End With
@@ -1144,7 +1144,7 @@ Public Class Common
                 _Reply += .DD_Func * DD_Func_MASK
                 _Reply += .Resolution * Resolution_MASK
 
-                _Reply += .Exa_Parity * ExaPolity_MASK
+                _Reply += .Exa_Parity * ExaParity_MASK
 
 
                 _Reply += .Alarm * Alarm_MASK
@@ -1183,7 +1183,7 @@ Public Class Common
 
                 .DD_Func = (_Reply \ DD_Func_MASK) And &H1
                 .Resolution = (_Reply \ Resolution_MASK) And &H7
-                .Exa_Parity = (_Reply \ ExaPolity_MASK) And &H3
+                .Exa_Parity = (_Reply \ ExaParity_MASK) And &H3
                 .Alarm = (_Reply \ Alarm_MASK) And &H1
                 .Low_Freq = (_Reply \ Low_Freq_MASK) And &H1
                 .ToggleAlarm = (_Reply \ ToggleAlarm_MASK) And &H1
@@ -1214,7 +1214,7 @@ Public Class Common
 
                 _Reply += .DD_Func * DD_Func_MASK
                 _Reply += .Resolution * Resolution_MASK
-                _Reply += .Exa_Parity * ExaPolity_MASK
+                _Reply += .Exa_Parity * ExaParity_MASK
 
                 _Reply += .Alarm * Alarm_MASK
                 _Reply += .Low_Freq * Low_Freq_MASK : _Reply += .ToggleAlarm * ToggleAlarm_MASK : _Reply += .InitAbsOut * InitAbsOut_MASK : _Reply += .SSIBitSel * SSIBitSel_MASK
@@ -1246,7 +1246,7 @@ Public Class Common
         Dim B_Wire As Boolean
         Dim NetX_Enable As Boolean
         Dim A_Enable As Boolean
-        Dim B_Enalbe As Boolean
+        Dim B_Enable As Boolean
         Dim PresetReq As Boolean
         Dim Ccw As Boolean
         Dim Checksum As Boolean
@@ -1300,7 +1300,7 @@ Public Class Common
                 _SysStatusXVRBit.B_Wire = CBool(reply And &H2)
                 _SysStatusXVRBit.NetX_Enable = CBool(reply And &H4)
                 _SysStatusXVRBit.A_Enable = CBool(reply And &H8)
-                _SysStatusXVRBit.B_Enalbe = CBool(reply And &H10)
+                _SysStatusXVRBit.B_Enable = CBool(reply And &H10)
                 _SysStatusXVRBit.PresetReq = CBool(reply And &H20)
                 _SysStatusXVRBit.Ccw = CBool(reply And &H40)
                 _SysStatusXVRBit.Checksum = CBool(reply And &H80)
