@@ -573,7 +573,7 @@ Partial Public Class frmHome
     Private Sub frmHome_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         If GYcfg.IsOpen() Then
             GYcfg.RESET()
-            GYcfg.Disponse()
+            GYcfg.Dispose()
         End If
     End Sub
 

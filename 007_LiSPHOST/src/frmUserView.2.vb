@@ -389,13 +389,13 @@ Partial Public Class frmUserView
     Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         If GYcfg.IsOpen() Then
             GYcfg.RESET()
-            GYcfg.Disponse()
+            GYcfg.Dispose()
 
         End If
     End Sub
 
     ''' <summary>
-    ''' A failing RESET is swallowed so that Disponse in Finally still runs.
+    ''' A failing RESET is swallowed so that Dispose in Finally still runs.
     ''' </summary>
     Private Sub frmHome_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Try
@@ -407,7 +407,7 @@ Partial Public Class frmUserView
 
         Finally
             'アプリケーション終了時、TCPクライアントを終了する。
-            GYcfg.Disponse()
+            GYcfg.Dispose()
 
         End Try
     End Sub

@@ -35,7 +35,7 @@ Namespace LiSP
                 Catch ex As Exception
                     'ポートが開けない場合は次へ
                 Finally
-                    Disponse()
+                    Dispose()
                 End Try
             Next
             Return Nothing
@@ -43,10 +43,10 @@ Namespace LiSP
 
         ''' <summary>
         ''' Opens the port named by Serial and tells whether a sensor answers on it. The port stays
-        ''' open either way until Disponse.
+        ''' open either way until Dispose.
         ''' </summary>
         Public Function OpenGY(ByVal Serial As String, ByVal Cable As CommHardware) As Boolean
-            Disponse()
+            Dispose()
             Hardware = Cable
             Port = New SerialPort(Serial, 38400, Parity.None, 8, StopBits.One)
             Port.Open()
@@ -57,7 +57,7 @@ Namespace LiSP
             Return Port IsNot Nothing AndAlso Port.IsOpen
         End Function
 
-        Public Sub Disponse()
+        Public Sub Dispose()
             If Port IsNot Nothing Then
                 Port.Dispose()
                 Port = Nothing

@@ -49,7 +49,7 @@ Public Class HomeTests
         For a As Integer = 0 To 17 : Link.Param_RW(Command.UCNF_WRITE, a, User(a), 1000) : Next
         Link.SAVE(0)
         Link.SAVE(1)
-        Link.Disponse()
+        Link.Dispose()
         Assert.Equal(0, Unexpected)
     End Sub
 
@@ -360,7 +360,7 @@ Public Class HomeTests
     ''' <summary>A lost link shows Disconnect; when the sensor answers again all is read anew.</summary>
     <Fact>
     Public Sub LostLinkShowsDisconnectAndReconnectReadsAll()
-        GYcfg.Disponse()
+        GYcfg.Dispose()
         Pump(1500)
         Assert.Equal("Disconnect", Member("stbpConnection").Text)
         Assert.False(Home.IsConnect)

@@ -24,7 +24,7 @@ Public Class UsbTests
         Dim Func As Integer = Common.FactoryConfig.OutputFunction(GYcfg, 0)
         GYcfg.LOAD()
         Assert.Equal(Common.OutputFunctionList.MultiMagnet, CType(Func, Common.OutputFunctionList))
-        GYcfg.Disponse()
+        GYcfg.Dispose()
     End Sub
 
     ''' <summary>A reply with a wrong checksum, and no reply at all, both fail and leave the data as it was.</summary>
@@ -52,7 +52,7 @@ Public Class UsbTests
                 Answer.Join()
             End Using
             Assert.Equal(7, Data)
-            GYcfg.Disponse()
+            GYcfg.Dispose()
         End Using
     End Sub
 
