@@ -72,7 +72,7 @@ case "${1:-test}" in
       frmHART) line 50 stubs/HartStandIn/bin/Debug/net48/HartStandIn.exe ;;
       frmUserView_AB937J) line 52 stubs/AB937JStandIn/bin/Debug/net48/AB937JStandIn.exe ;;
     esac
-    cd 007_LiSPHOST/src/bin/Debug/net48 && LD_PRELOAD=$shim mono LiSPHOST.exe "${@:2}" ;;
+    cd LiSPHOST/bin/Debug/net48 && LD_PRELOAD=$shim mono LiSPHOST.exe "${@:2}" ;;
   ProfDpExample) mono ProfDpExample/bin/Debug/net48/ProfDpExample.exe ;;
   *) echo "usage: bash run.sh [test | GYConfig | LiSPHOST [window [args]] | ProfDpExample]" >&2; exit 2 ;;
 esac
