@@ -1,5 +1,4 @@
 Option Explicit On
-Imports LiSP
 Partial Public Class frmHome
 
 

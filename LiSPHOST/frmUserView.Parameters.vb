@@ -1,5 +1,4 @@
 Imports VELNELIO
-Imports README.Header
 Imports System.Runtime.InteropServices
 Imports System.IO
 Imports System.Text

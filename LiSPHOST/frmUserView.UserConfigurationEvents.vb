@@ -5,9 +5,6 @@ Imports CrystalDecisions.CrystalReports.Engine
 Imports CrystalDecisions.Shared
 Imports VELNELIO.LiSP.Common
 Imports VELNELIO.LiSP
-Imports VELNELIO.LiSP.EtherNetIP_Client
-Imports VELNELIO.LiSP.HARTModem
-Imports VELNELIO.LiSP.PHY
 Imports VELNELIO.LiSP.USB
 
 Partial Public Class frmUserView
