@@ -156,7 +156,7 @@ Public Class frmCANOpen
 
     Private Sub btnSendFactory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendFactory.Click
         ' Restore
-        GYcfgC.FactorySetting(SlaveAddress) = CLng(&H64777370)
+        GYcfgC.FactorySetting(SlaveAddress) = VELNELIO.CANopenAPI.FACTOR_PASSWD
         'Serial
         GYcfgC.SerialNo(SlaveAddress) = CInt(nudSerial.Value)
         ' MaskWidth
@@ -331,14 +331,14 @@ Public Class frmCANOpen
     End Function
     Public Sub SetGYZero()
         ' Restore
-        GYcfgC.FactorySetting(SlaveAddress) = CLng(&H64777370)
+        GYcfgC.FactorySetting(SlaveAddress) = VELNELIO.CANopenAPI.FACTOR_PASSWD
 
         GYcfgC.ZeroGY(SlaveAddress) = GYcfgC.RawGY(SlaveAddress)
 
     End Sub
     Public Sub SetGYFull()
         ' Restore
-        GYcfgC.FactorySetting(SlaveAddress) = CLng(&H64777370)
+        GYcfgC.FactorySetting(SlaveAddress) = VELNELIO.CANopenAPI.FACTOR_PASSWD
 
         GYcfgC.FullGY(SlaveAddress) = GYcfgC.RawGY(SlaveAddress)
 
@@ -381,7 +381,7 @@ Public Class frmCANOpen
 
     Public Sub Save()
         'Restore
-        GYcfgC.FactorySetting(SlaveAddress) = CLng(&H64777370)
+        GYcfgC.FactorySetting(SlaveAddress) = VELNELIO.CANopenAPI.FACTOR_PASSWD
         GYcfgC.Save(SlaveAddress, VELNELIO.CANopenAPI.SaveAction.All)
         System.Threading.Thread.Sleep(100)
     End Sub
@@ -421,7 +421,7 @@ Public Class frmCANOpen
 
     Private Sub btnRestore_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRestore.Click
         Try
-            GYcfgC.FactorySetting(SlaveAddress) = CLng(&H64777370)
+            GYcfgC.FactorySetting(SlaveAddress) = VELNELIO.CANopenAPI.FACTOR_PASSWD
             ' The user fields are re-read from the sensor after the restore. Any exception is
             ' swallowed, leaving the fields partly updated.
             GYcfgC.RestoreParameters(SlaveAddress)
@@ -464,16 +464,16 @@ Public Class frmCANOpen
     End Sub
 
     Private Sub DAC_ZERO_check_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        GYcfgC.FactorySetting(SlaveAddress) = CLng(&H64777370)
+        GYcfgC.FactorySetting(SlaveAddress) = VELNELIO.CANopenAPI.FACTOR_PASSWD
         GYcfgC.DAC_ZERO(SlaveAddress) = CInt(65536)
     End Sub
     Private Sub DAC_FULL_check_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        GYcfgC.FactorySetting(SlaveAddress) = CLng(&H64777370)
+        GYcfgC.FactorySetting(SlaveAddress) = VELNELIO.CANopenAPI.FACTOR_PASSWD
         GYcfgC.DAC_FULL(SlaveAddress) = CInt(65536)
     End Sub
 
     Private Sub DAC_Out_MAG_POS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
-        GYcfgC.FactorySetting(SlaveAddress) = CLng(&H64777370)
+        GYcfgC.FactorySetting(SlaveAddress) = VELNELIO.CANopenAPI.FACTOR_PASSWD
         GYcfgC.DAC_ZERO(SlaveAddress) = CInt(&H20000)
 
     End Sub

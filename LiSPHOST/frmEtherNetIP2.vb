@@ -192,9 +192,9 @@ Public Class frmEtherNetIP2
 
 
     Private Sub btnSendFactory_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSendFactory.Click
-        ' Factory writes sit between a first write of 1685549936 and a final write of -1724203518,
+        ' Factory writes sit between a first write of WRITE_PASSWD and a final write of SAVE_PASSWD,
         ' the same pair used by SetGYZero and SetGYFull. Keep new factory fields inside that pair.
-        GYcfg.FactorySetting = 1685549936
+        GYcfg.FactorySetting = EIP_API.WRITE_PASSWD
 
         GYcfg.SerialNo = Convert.ToInt32(nudSerial.Value)
         GYcfg.Mask = Convert.ToInt32(nudDefaultMask.Value * 2)
@@ -213,7 +213,7 @@ Public Class frmEtherNetIP2
         GYcfg.TC(1) = nudTC1.Value
         GYcfg.TC(2) = nudTC2.Value
         GYcfg.TC(3) = nudTC3.Value
-        GYcfg.FactorySetting = -1724203518
+        GYcfg.FactorySetting = EIP_API.SAVE_PASSWD
         ' Blocks the UI thread for 100 ms after the final write.
         Threading.Thread.Sleep(100)
 
@@ -281,9 +281,9 @@ Public Class frmEtherNetIP2
         Dim i, j As Integer
         Dim rows As DataRow
 
-        ' Rows are written between LinTableCommand 1685549936 and 0. The write count follows the
+        ' Rows are written between LinTableCommand WRITE_PASSWD and 0. The write count follows the
         ' grid's row count, so 200 rows write indices 0 to 399.
-        GYcfg.LinTableCommand = 1685549936
+        GYcfg.LinTableCommand = EIP_API.WRITE_PASSWD
         For i = 0 To DataSet1.Tables(0).Rows.Count - 1
             rows = DataSet1.Tables(0).Rows(i)
             For j = 0 To 2 - 1
@@ -296,7 +296,7 @@ Public Class frmEtherNetIP2
 
     Private Sub btnSaveLinTable_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSaveLinTable.Click
 
-        GYcfg.LinTableCommand = -1724203518
+        GYcfg.LinTableCommand = EIP_API.SAVE_PASSWD
         System.Threading.Thread.Sleep(100)
     End Sub
 
@@ -337,15 +337,15 @@ Public Class frmEtherNetIP2
     End Sub
 
     Public Sub SetGYZero()
-        GYcfg.FactorySetting = 1685549936
+        GYcfg.FactorySetting = EIP_API.WRITE_PASSWD
         GYcfg.ZeroGY = GYcfg.RawGYValue()
-        GYcfg.FactorySetting = -1724203518
+        GYcfg.FactorySetting = EIP_API.SAVE_PASSWD
     End Sub
 
     Public Sub SetGYFull()
-        GYcfg.FactorySetting = 1685549936
+        GYcfg.FactorySetting = EIP_API.WRITE_PASSWD
         GYcfg.FullGY = GYcfg.RawGYValue()
-        GYcfg.FactorySetting = -1724203518
+        GYcfg.FactorySetting = EIP_API.SAVE_PASSWD
     End Sub
 
     ''' <summary>
@@ -369,7 +369,7 @@ Public Class frmEtherNetIP2
     ''' </summary>
     Public Sub Save()
         ' Writes only the final value of the factory pair.
-        GYcfg.FactorySetting = -1724203518
+        GYcfg.FactorySetting = EIP_API.SAVE_PASSWD
         Threading.Thread.Sleep(100)
     End Sub
 
@@ -393,7 +393,7 @@ Public Class frmEtherNetIP2
 
     Public Function Save_LinTable() As Boolean
         GYcfg.CommError = False
-        GYcfg.LinTableCommand = -1724203518
+        GYcfg.LinTableCommand = EIP_API.SAVE_PASSWD
         System.Threading.Thread.Sleep(100)
         Return Not GYcfg.CommError
     End Function

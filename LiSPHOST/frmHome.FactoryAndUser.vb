@@ -212,7 +212,7 @@ Partial Public Class frmHome
 
         ' This reverses the packing in UserUpdate. Low_Freq 1 maps to indices 0 to 3, and any
         ' other value adds 4. For example, Low_Freq 0 with Quad_Freq 2 selects index 6.
-        If Dval2.Low_Freq = 1 Then
+        If Dval2.Low_Freq = eLowFreq.LowFreq Then
             cmbUQuadFreq.SelectedIndex = Dval2.Quad_Freq
         Else
             cmbUQuadFreq.SelectedIndex = Dval2.Quad_Freq + 4

@@ -268,9 +268,9 @@ Partial Public Class frmHome
 
                 Try
 
-                    ' PRODUCT 5 uses the CrystalReportS1 layout. Every other product uses
+                    ' The GYDCS1 uses the CrystalReportS1 layout. Every other product uses
                     ' CrystalReport1.
-                    If GYcfg.PRODUCT = 5 Then
+                    If GYcfg.PRODUCT = ProductType.GYDCS1 Then
 
                         CR2.SetDataSource(dtSet)
 
@@ -679,7 +679,7 @@ Partial Public Class frmHome
         cmbLogicPolarity.SelectedIndex = DDF.DD_Polarity
         cmbSync.SelectedIndex = DDF.SSI_Sync
         cmbssibit.SelectedIndex = DDF.SSIBitSel
-        If DDF.Low_Freq = 1 Then
+        If DDF.Low_Freq = eLowFreq.LowFreq Then
             cmbQuadFreq.SelectedIndex = DDF.Quad_Freq Mod 4
         Else
             cmbQuadFreq.SelectedIndex = DDF.Quad_Freq + 4

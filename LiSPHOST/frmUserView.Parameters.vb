@@ -136,7 +136,7 @@ Partial Public Class frmUserView
         cmbUSync.SelectedIndex = CInt(DO_reg.SSI_Sync)
         InitAbs.Checked = CBool(DO_reg.InitAbsOut)
         cmbssibit.SelectedIndex = CInt(DO_reg.SSIBitSel)
-        If DO_reg.Low_Freq = 1 Then
+        If DO_reg.Low_Freq = LiSP.eLowFreq.LowFreq Then
             ' This undoes the mapping in UserUpdate. With Low_Freq=1, Quad_Freq 2 or 3 gives index
             ' 0 or 1. Otherwise Quad_Freq 0 or 1 gives index 2 or 3.
             cmbUQuadFreq.SelectedIndex = (DO_reg.Quad_Freq + 2) Mod 4
@@ -146,7 +146,7 @@ Partial Public Class frmUserView
 
         ' On firmware above 399 this value is replaced by AlarmPolarity from the general register.
         ' UserUpdate writes the same checkbox to both fields.
-        chkUserAlarmPol.Checked = (DO_reg.Alarm = 1)
+        chkUserAlarmPol.Checked = (DO_reg.Alarm = LiSP.eAlarmPolarity.Reverse)
 
         Dim GControl As General_Reg
         GControl = User_General_Reg_Config(GYcfg)
