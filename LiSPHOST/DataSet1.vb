@@ -1,7 +1,7 @@
 ''' <summary>
 ''' The data of frmHome's report (mnuReport): one row each of the factory settings (DataTableF), the
 ''' user settings (DataTableU) and the parts of the model code (Model), with the columns
-''' mnuReport_Click_1 fills; Table1 is the list of sampling rates (ID, Sampling).
+''' mnuReport_Click fills; Table1 is the list of sampling rates (ID, Sampling).
 ''' </summary>
 Public Class DataSet1
     Inherits System.Data.DataSet

@@ -5,7 +5,7 @@ Imports VELNELIO.LiSP.Common
 Partial Public Class frmHome
     Inherits System.Windows.Forms.Form
 
-    Private Sub mnuReport_Click_1(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuReport.Click
+    Private Sub mnuReport_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuReport.Click
         Dim g1 As DataRow
         Dim g2 As DataRow
         Dim gm As DataRow

@@ -66,7 +66,7 @@ Partial Public Class frmUserView
 
     End Sub
 
-    Private Sub frmMain_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmUserView_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         Dim assem As System.Reflection.Assembly = System.Reflection.Assembly.GetExecutingAssembly
         Dim assemName As System.Reflection.AssemblyName = assem.GetName
         Dim theVersion As System.Version = assemName.Version
@@ -386,7 +386,7 @@ Partial Public Class frmUserView
     ''' <summary>
     ''' Closing resets and disposes the device. The Disposed handler disposes again.
     ''' </summary>
-    Private Sub frmMain_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
+    Private Sub frmUserView_Closing(ByVal sender As Object, ByVal e As System.ComponentModel.CancelEventArgs) Handles Me.Closing
         If GYcfg.IsOpen() Then
             GYcfg.RESET()
             GYcfg.Dispose()
@@ -397,7 +397,7 @@ Partial Public Class frmUserView
     ''' <summary>
     ''' A failing RESET is swallowed so that Dispose in Finally still runs.
     ''' </summary>
-    Private Sub frmHome_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
+    Private Sub frmUserView_Disposed(ByVal sender As Object, ByVal e As System.EventArgs) Handles Me.Disposed
         Try
             If GYcfg.IsOpen() Then
                 GYcfg.RESET()
@@ -503,8 +503,8 @@ Partial Public Class frmUserView
 #Region "View"
 
     ''' <summary>
-    ''' Values 0, 1 and 2 map to MenuItem3, 4 and 5. frmMain_Load uses the same mapping to restore
-    ''' the check mark.
+    ''' Values 0, 1 and 2 map to MenuItem3, 4 and 5. frmUserView_Load uses the same mapping to
+    ''' restore the check mark.
     ''' </summary>
     Private Sub MenuItem3_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MenuItem3.Click
         MenuItem3.Checked = True

@@ -164,9 +164,9 @@ Partial Public Class frmUserView
         tmSync.Enabled = True
     End Sub
     ''' <summary>
-    ''' This handles ValueChanged despite the name, so every arrow step writes ZeroGY right away.
+    ''' Every arrow step writes ZeroGY right away.
     ''' </summary>
-    Private Sub nudZeroGY_Validated(sender As System.Object, e As System.EventArgs) Handles nudUZeroGY.ValueChanged
+    Private Sub nudUZeroGY_ValueChanged(sender As System.Object, e As System.EventArgs) Handles nudUZeroGY.ValueChanged
         If startup Then
             tmSync.Enabled = False
             UpdateParam = True
@@ -175,7 +175,7 @@ Partial Public Class frmUserView
             tmSync.Enabled = True
         End If
     End Sub
-    Private Sub nudFullGY_Validated(sender As System.Object, e As System.EventArgs) Handles nudUFullGY.ValueChanged
+    Private Sub nudUFullGY_ValueChanged(sender As System.Object, e As System.EventArgs) Handles nudUFullGY.ValueChanged
         If startup Then
             tmSync.Enabled = False
             UpdateParam = True
@@ -312,7 +312,7 @@ Partial Public Class frmUserView
 
     End Sub
 
-    Private Sub chkR01_SelectedIndexChanged(ByVal sender As Object, ByVal e As EventArgs) _
+    Private Sub chkUZeroR1check_CheckedChanged(ByVal sender As Object, ByVal e As EventArgs) _
     Handles chkUZeroR1check.CheckedChanged
         ' R1, R2 and R5 act as one choice, so at most one stays checked. Unchecking the others
         ' raises their CheckedChanged, which runs UpdateDigital again.
@@ -329,7 +329,7 @@ Partial Public Class frmUserView
         End If
     End Sub
 
-    Private Sub chkR02_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles chkUZeroR2check.CheckedChanged
+    Private Sub chkUZeroR2check_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkUZeroR2check.CheckedChanged
         If chkUZeroR2check.Checked = True Then
             chkUZeroR1check.Checked = False
             chkUZeroR5check.Checked = False
@@ -343,7 +343,7 @@ Partial Public Class frmUserView
         End If
     End Sub
 
-    Private Sub chkR05_SelectedIndexChanged(sender As System.Object, e As System.EventArgs) Handles chkUZeroR5check.CheckedChanged
+    Private Sub chkUZeroR5check_CheckedChanged(sender As System.Object, e As System.EventArgs) Handles chkUZeroR5check.CheckedChanged
         If chkUZeroR5check.Checked = True Then
             chkUZeroR1check.Checked = False
             chkUZeroR2check.Checked = False

@@ -40,7 +40,7 @@ Public Class frmUserView_AB937J
         VerifyControls.Clear()
     End Sub
 
-    Private Sub frmMain_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
+    Private Sub frmUserView_AB937J_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
         InitVerifyControls()
         gpbMonitor1.Enabled = False
 
