@@ -312,15 +312,14 @@ Partial Public Class frmUserView
         Dim AOFull As Long()
         Dim AOZero As Long()
         Dim DigOut As Long
-        Dim SysError As Byte
+        Dim Resolution As Byte
         Dim last_state As VELNELIO.LiSP.Common.SysErrorBit
 
         ' Indexed by the user resolution setting, so the index must be 0 to 7. With resolution 2
         ' and DigOut 1234, the display is 1234 * 20 / 1000 = 24.680.
         Dim DOAlertBand As Integer() = New Integer() {100, 50, 20, 10, 6, 5, 2, 1} 'ごとの表示仕様による掛け算。
-        Dim aSFU As VELNELIO.LiSP.Common.Std_DO_Config = VELNELIO.LiSP.Common.User_Standard_DO_Config(GYcfg)
-        ' SysError holds the user resolution index here and selects the DOAlertBand multiplier.
-        SysError = aSFU.Resolution
+        ' The user resolution index selects the DOAlertBand multiplier.
+        Resolution = VELNELIO.LiSP.Common.User_Standard_DO_Config(GYcfg).Resolution
 
         ReDim AnOut(1)
         ReDim AOZero(1)
@@ -363,7 +362,7 @@ Partial Public Class frmUserView
             ElseIf chkUZeroR5check.Checked Then
                 lblDigital.Text = Format(DigOut / 2000.0, "0.0000") '書式指定して文字列に変換
             Else
-                lblDigital.Text = Format(((DigOut * DOAlertBand(SysError)) / 1000), "0.000") '書式指定して文字列に変換
+                lblDigital.Text = Format(((DigOut * DOAlertBand(Resolution)) / 1000), "0.000") '書式指定して文字列に変換
             End If
         End If
 

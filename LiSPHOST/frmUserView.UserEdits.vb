@@ -533,18 +533,18 @@ Partial Public Class frmUserView
         nudZeroOut.Value = FactoryConfig.ZeroOut(GYcfg)
         nudFullOut.Value = FactoryConfig.FullOut(GYcfg)
 
-        Dim ver As Long = GYcfg.Product
+        Dim Product As Long = GYcfg.Product
         ' ForceEnableAllFunction skips every product-based lockout below.
         If Not My.Settings.ForceEnableAllFunction Then
             ' Products 0 and 3 lose the offset buttons, and the full offset 1 is reset to 0.
-            If ver = 0 Or ver = 3 Then
+            If Product = 0 Or Product = 3 Then
                 'SL0 or SL3
                 btnOffsetFromFull1.Enabled = False
                 btnOffsetFromFull2.Enabled = False
                 btnOffsetFromZero1.Enabled = False
                 btnOffsetFromZero2.Enabled = False
                 nudFullOffset1.Value = 0
-                If ver = 3 Or ver = 5 Then
+                If Product = 3 Or Product = 5 Then
                     'SL3
                     gpbAnalog2.Enabled = False
                     chkUserAlarmPol.Enabled = False
