@@ -63,12 +63,8 @@ Public Class AnalogCal
         numUAnalogFull.Value = numFAnalogFull.Value
     End Sub
     Private Function DACOUT(ByVal Gain As Single) As Single
-        Dim DACOutValue As Single
-
         'Change 2020/04/10
-        DACOutValue = 5 * Gain / 65536
-
-        Return DACOutValue
+        Return 5 * Gain / 65536
     End Function
     Private Sub AnalogOUT(ByVal full As Single, ByVal zero As Single)
         ' Index 0 gives volts; any other index, including -1 before a choice, gives mA. A DAC
@@ -95,7 +91,6 @@ Public Class AnalogCal
         '注释：
         '全实程u电流 小 全冲程f电流
         '零实程u电流 大 零冲程f电流
-        Dim Daup As Decimal
         Dim a2 As Single
         Dim a As Single
         Dim c1 As Single
@@ -108,10 +103,9 @@ Public Class AnalogCal
         Dim w1q As Single
         Dim w2q As Single
 
-        Daup = UafullGY - UaZeroGY
         ' Decimal division, so a full stroke of 0 throws DivideByZeroException before any field is
         ' written.
-        a = Daup / numFStrokeFull.Value
+        a = (UafullGY - UaZeroGY) / numFStrokeFull.Value
         w2 = a * numUStrokeZero.Value + UaZeroGY - a * numFStrokeZero.Value
         ' The inner terms cancel to numUStrokeFull + numUStrokeZero, so w1 - w2 = a *
         ' numUStrokeFull; a user full stroke of 0 makes c infinite and the Decimal assignments

@@ -121,7 +121,6 @@ Partial Public Class frmUserView
         Dim General As VELNELIO.LiSP.Common.General_Reg = VELNELIO.LiSP.Common.Factory_General_Reg_Config(GYcfg)
 
 
-        Dim User As String = SystemInformation.UserName
         Dim FolderName As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\VELNELIO"
 
 
@@ -509,7 +508,7 @@ Partial Public Class frmUserView
         MenuItem3.Checked = True
         MenuItem4.Checked = False
         MenuItem5.Checked = False
-        My.Settings.language = CInt(0)
+        My.Settings.language = 0
         My.Settings.Save()
         MsgBox(My.Resources.msgLanguageChange)
     End Sub
@@ -518,7 +517,7 @@ Partial Public Class frmUserView
         MenuItem3.Checked = False
         MenuItem4.Checked = True
         MenuItem5.Checked = False
-        My.Settings.language = CInt(1)
+        My.Settings.language = 1
         My.Settings.Save()
         MsgBox(My.Resources.msgLanguageChange)
 
@@ -527,7 +526,7 @@ Partial Public Class frmUserView
         MenuItem3.Checked = False
         MenuItem4.Checked = False
         MenuItem5.Checked = True
-        My.Settings.language = CInt(2)
+        My.Settings.language = 2
         My.Settings.Save()
         MsgBox(My.Resources.msgLanguageChange)
 

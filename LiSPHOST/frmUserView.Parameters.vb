@@ -247,11 +247,6 @@ Partial Public Class frmUserView
         Dim it As String
         Dim data() As String
 
-        Dim nCount As Int16
-        nCount = 0
-
-        nCount = VerifyControls.Capacity
-
         ' The file is ASCII, as the save routines write it. Non-ASCII characters in keys or values
         ' come back as '?', so they do not match or restore.
         Dim new_sr As New System.IO.StreamReader(FileName, System.Text.Encoding.ASCII)
@@ -293,7 +288,6 @@ Partial Public Class frmUserView
     ''' </summary>
     Friend Sub SaveFile_Fac(Optional ByVal FileName As String = "")
 
-        Dim UserName As String = SystemInformation.UserName
         Dim path1 As String = Environment.GetFolderPath(Environment.SpecialFolder.MyDocuments) & "\VELNELIO"
         Dim filename1 As String = txtSerialNo.Text & "_Factory.gy"
 

@@ -14,7 +14,6 @@ Partial Public Class frmUserView
 
     'Este evento ajusta la velocidad 2 en el instrumento
     Private Sub nudVelocity2_Validated(ByVal sender As Object, ByVal e As System.EventArgs) Handles nudVelocity2.Validated
-        Dim Vel As Integer
         Dim f As Decimal
         ' Only instruments reporting VERSION above 19 receive the value; on older ones the edit is
         ' silently ignored.
@@ -23,8 +22,7 @@ Partial Public Class frmUserView
             ' The second speed is stored as ten times FS divided by the entered value, so FS 100
             ' and entry 50 give 100*10/50 = 20. CInt rounds halves to even, so 2.5 becomes 2. An
             ' entry of 0 throws a DivideByZeroException on the Decimal division.
-            Vel = CInt(Me.FS * 10 / f)                 'el segundo valor es 10 veces la primera velocidad
-            UserConfig.Velocity(GYcfg, 1) = Vel
+            UserConfig.Velocity(GYcfg, 1) = CInt(Me.FS * 10 / f)                 'el segundo valor es 10 veces la primera velocidad
         End If
     End Sub
 
