@@ -613,7 +613,7 @@ Partial Public Class frmHome
 
     End Sub
 
-    Private Sub chkzeroUreolution()
+    Private Sub chkzeroUresolution()
         ' When any zero-resolution option is on, resolution is locked at index 7 and the combo is
         ' disabled.
         If zeroUresolution = True Or zeroU2resolution = True Or zeroU5resolution = True Then
@@ -626,7 +626,7 @@ Partial Public Class frmHome
         End If
         zeroUreso()
     End Sub
-    Private Sub chkzeroFreolution()
+    Private Sub chkzeroFresolution()
         If zeroFresolution = True Or zeroF2resolution = True Or zeroF5resolution = True Then
             cmbResolution.Text = "disable"
             cmbResolution.Enabled = False
@@ -757,9 +757,9 @@ Partial Public Class frmHome
 
     End Function
     Friend Sub tab_SaveFile(Optional ByVal FileName As String = "")
-        Dim FieldName As String
-        Dim zerol As String
-        Dim zeroc As String
+        Dim Base As String
+        Dim Index As String
+        Dim Comp As String
         Dim i As Integer
 
 
@@ -769,14 +769,14 @@ Partial Public Class frmHome
         'NEW SYSTEM
         For i = 99 To 0 Step -1
 
-            zerol = CStr(i)
-            zeroc = CStr(lin_tab_COMP(i))
-            FieldName = CStr(lin_tab_BASE(i))
+            Index = CStr(i)
+            Comp = CStr(lin_tab_COMP(i))
+            Base = CStr(lin_tab_BASE(i))
 
-            If zerol IsNot Nothing And FieldName IsNot Nothing And zeroc IsNot Nothing Then
-                sw.Write(zerol & ",")
-                sw.Write(FieldName & ",")
-                sw.WriteLine(zeroc)
+            If Index IsNot Nothing And Base IsNot Nothing And Comp IsNot Nothing Then
+                sw.Write(Index & ",")
+                sw.Write(Base & ",")
+                sw.WriteLine(Comp)
             End If
         Next
         sw.Close()
@@ -830,7 +830,7 @@ Partial Public Class frmHome
 
     Private Sub UGYfile_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UGYfile.Click
         Dim Filename As String
-        Dim Datapath As String
+        Dim FieldName As String
         Dim FieldValue As String
         Dim sDate As String = CDate(Today.ToString)
         Dim deskdata As String = Environment.GetFolderPath(Environment.SpecialFolder.Desktop)
@@ -862,11 +862,11 @@ Partial Public Class frmHome
                     'NEW SYSTEM
                     For Each ctrl As Control In UVerifyControls
 
-                        Datapath = RemovePrefix(ctrl)
+                        FieldName = RemovePrefix(ctrl)
                         FieldValue = ExtractValue(ctrl)
 
-                        If Datapath IsNot Nothing And FieldValue IsNot Nothing Then
-                            sw.Write(Datapath & ",")
+                        If FieldName IsNot Nothing And FieldValue IsNot Nothing Then
+                            sw.Write(FieldName & ",")
                             sw.WriteLine(FieldValue)
                         End If
                     Next

@@ -312,15 +312,15 @@ Partial Public Class frmHome
 
     End Sub
     Private Sub mnuCommFactoryUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim filename As String
+        Dim tempPath As String
         Dim D As Boolean
-        filename = Environ("TEMP") & "\"
+        tempPath = Environ("TEMP") & "\"
         ' This is skipped while UpdateParam is set. The download step clears that flag in its
         ' Finally block.
         If UpdateParam Then Exit Sub
         ' A snapshot of the form is taken before writing, so it can be compared with what the
         ' device returns.
-        SaveFile(filename & "LastSendFile.gy")
+        SaveFile(tempPath & "LastSendFile.gy")
         D = False
         ' The sync timer is paused during the transfer and resumed at the end.
         tmSync.Enabled = False
@@ -340,11 +340,11 @@ Partial Public Class frmHome
         ' sent file, because the download overwrites the form controls that FileDiff compares
         ' against.
         mnuCommFactoryDownload_Click(sender, e)
-        SaveFile(filename & "LastReceiveFile.gy")
-        LoadFile(filename & "LastSendFile.gy")
+        SaveFile(tempPath & "LastReceiveFile.gy")
+        LoadFile(tempPath & "LastSendFile.gy")
         ' The parameters are committed with SAVE(1) only when the read-back file matches the sent
         ' file exactly.
-        If FileDiff(filename & "LastSendFile.gy", filename & "LastReceiveFile.gy") Then
+        If FileDiff(tempPath & "LastSendFile.gy", tempPath & "LastReceiveFile.gy") Then
             GYcfg.SAVE(1)
             System.Threading.Thread.Sleep(100)
             If GUI Then stbMain.Text = msgCommComplete.Text
@@ -371,12 +371,12 @@ Partial Public Class frmHome
 
     End Sub
     Private Sub mnuCommUserUpdate_Click(ByVal sender As Object, ByVal e As System.EventArgs)
-        Dim Filename As String
+        Dim tempPath As String
         Dim D As Boolean = False
         If UpdateParam Then Exit Sub
-        Filename = Environ("TEMP") & "\"
+        tempPath = Environ("TEMP") & "\"
         ' This follows the same send, read back and compare steps as the factory update.
-        SaveFile(Filename & "LastSendFile.gy")
+        SaveFile(tempPath & "LastSendFile.gy")
         tmSync.Enabled = False
         Try
             D = UserUpdate()
@@ -392,9 +392,9 @@ Partial Public Class frmHome
             Exit Sub
         End If
         mnuCommUserDownload_Click(sender, e)
-        SaveFile(Filename & "LastReceiveFile.gy")
-        LoadFile(Filename & "LastSendFile.gy")
-        If FileDiff(Filename & "LastSendFile.gy", Filename & "LastReceiveFile.gy") Then
+        SaveFile(tempPath & "LastReceiveFile.gy")
+        LoadFile(tempPath & "LastSendFile.gy")
+        If FileDiff(tempPath & "LastSendFile.gy", tempPath & "LastReceiveFile.gy") Then
             ' On a match, the user parameters are committed and the zero monitor runs. A mismatch
             ' is shown in a message box rather than the status bar.
             GYcfg.SAVE(0) ' User Parameter

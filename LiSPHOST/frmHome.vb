@@ -443,8 +443,8 @@ Partial Public Class frmHome
         End If
 
         ' A checked zero-check range locks the resolution at index 7.
-        chkzeroFreolution()
-        chkzeroUreolution()
+        chkzeroFresolution()
+        chkzeroUresolution()
     End Sub
 
     ''' <summary>
@@ -508,7 +508,7 @@ Partial Public Class frmHome
     End Sub
 
     ''' <summary>
-    ''' Takes the user zero-check boxes into the flags the next chkzeroUreolution applies.
+    ''' Takes the user zero-check boxes into the flags the next chkzeroUresolution applies.
     ''' </summary>
     Private Sub zeroUreso()
         zeroUresolution = chkUZeroR1check.Checked
@@ -517,7 +517,7 @@ Partial Public Class frmHome
     End Sub
 
     ''' <summary>
-    ''' Takes the factory zero-check boxes into the flags the next chkzeroFreolution applies.
+    ''' Takes the factory zero-check boxes into the flags the next chkzeroFresolution applies.
     ''' </summary>
     Private Sub zeroFreso()
         zeroFresolution = chkZeroR1check.Checked

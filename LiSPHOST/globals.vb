@@ -18,7 +18,7 @@ Module globals
     Public AutoLang As Boolean = True
     Public RecordFilePath As String = Application.ExecutablePath
     Public PbSimComPort As Integer = 4
-    Public SampingList As New Hashtable
+    Public SamplingList As New Hashtable
 
     Public Sub LoadConfig()
 
