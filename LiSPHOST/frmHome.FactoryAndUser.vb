@@ -473,12 +473,9 @@ Partial Public Class frmHome
     ''' <remarks></remarks>
     Public Function GetOutputFunction() As Integer
 
-        Dim D_func As Integer
-        D_func = Factory_Standard_DO_Config(GYcfg).DD_Func
-
         ' DD_Func selects which of the two output function slots to return, so it is expected to
         ' be 0 or 1.
-        Return FactoryConfig.OutputFunction(GYcfg, D_func)
+        Return FactoryConfig.OutputFunction(GYcfg, Factory_Standard_DO_Config(GYcfg).DD_Func)
 
     End Function
     ''' <summary>
@@ -707,7 +704,7 @@ Partial Public Class frmHome
         Dim sDate As String = CDate(Today.ToString)
         Dim datapath As String
 
-        serial = Me.txtSerialNo.Text.ToString
+        serial = Me.txtSerialNo.Text
         ' The date text follows the current culture, and only "/" is replaced to make it usable in
         ' a file name.
         sDate = sDate.Replace("/", "_")

@@ -129,7 +129,7 @@ Module globals
 
     Public Function UserCeiling(ByVal Orig As Single) As Single
         ' This rounds to four decimals, half to even, so 1.23456 becomes 1.2346.
-        Return CSng(Math.Round(CDbl(Orig), 4))
+        Return CSng(Math.Round(Orig, 4))
     End Function
 
     Public Function FileDiff(ByVal OrigFile As String, ByVal CopyFile As String) As Boolean
