@@ -26,18 +26,14 @@ Public Class frmCANOpen
 
     Private Sub btnStart_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnStart.Click
 
-        Dim qBusOpen As Boolean = False
-
 
         ' The button caption doubles as the open/closed state. The texts "Open" and "Close" must
         ' match the ones set below.
         If btnStart.Text = "Open" Then
             'Bus Open()
 
-            qBusOpen = GYcfgC.Open(SlaveAddress, cmbCANbitrate.SelectedIndex)
-
             ' Bus Open Success
-            If qBusOpen = True Then
+            If GYcfgC.Open(SlaveAddress, cmbCANbitrate.SelectedIndex) = True Then
 
                 lblConnection.Text = "接続中"
                 lblConnection.BackColor = Color.Lime
@@ -102,11 +98,9 @@ Public Class frmCANOpen
 
         Dim RestoreFlag As Integer
         RestoreFlag = GYcfgC.GeneralFlag(SlaveAddress)
-        Dim DAC_FULL As Integer
-        DAC_FULL = GYcfgC.DAC_FULL(SlaveAddress)
         ' A DAC_FULL of 0 or less disables both analog fields. Nothing in this form enables them
         ' again.
-        If DAC_FULL > 0 Then
+        If GYcfgC.DAC_FULL(SlaveAddress) > 0 Then
 
             nudDAC_FULL.Value = GYcfgC.DAC_FULL(SlaveAddress)
             nudDAC_ZERO.Value = GYcfgC.DAC_ZERO(SlaveAddress)
@@ -133,7 +127,7 @@ Public Class frmCANOpen
 
         ' Temperature
 
-        lblTemperature.Text = CInt(GYcfgC.Temperature(SlaveAddress))
+        lblTemperature.Text = GYcfgC.Temperature(SlaveAddress)
     End Sub
 
     Private Sub nudFullGY_ValueChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles nudFullGY.ValueChanged, nudZeroGY.ValueChanged
@@ -146,11 +140,11 @@ Public Class frmCANOpen
     Private Sub btnZeroSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnZeroSet.Click
         ' This only captures the current raw value into the field. Nothing reaches the sensor
         ' until btnSendFactory is clicked. SetGYZero and SetGYFull write directly instead.
-        nudZeroGY.Value = CLng(GYcfgC.RawGY(SlaveAddress))
+        nudZeroGY.Value = GYcfgC.RawGY(SlaveAddress)
     End Sub
 
     Private Sub btnFullSet_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnFullSet.Click
-        nudFullGY.Value = CLng(GYcfgC.RawGY(SlaveAddress))
+        nudFullGY.Value = GYcfgC.RawGY(SlaveAddress)
     End Sub
 
 
@@ -344,7 +338,7 @@ Public Class frmCANOpen
 
     End Sub
     Public Function GetDigitalOut() As Integer
-        GetDigitalOut = CInt(GYcfgC.PositionValue(SlaveAddress))
+        GetDigitalOut = GYcfgC.PositionValue(SlaveAddress)
     End Function
 
     Public Function IncaZero(ByVal Inc As Integer) As Boolean
@@ -389,7 +383,7 @@ Public Class frmCANOpen
     Private Sub UserPrasave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles UserPrasave.Click
         Try
             ' nudNode limits the node ID to 1..127.
-            GYcfgC.Node(SlaveAddress) = CByte(CDec(nudNode.Value))
+            GYcfgC.Node(SlaveAddress) = CByte(nudNode.Value)
             GYcfgC.Bitrate(SlaveAddress) = CByte(cmbUserBitrate.SelectedIndex)   'CANopen bitrate
             If OPparameter.SelectedIndex = 0 Then
                 GYcfgC.OperatingParameter(SlaveAddress) = 0
@@ -426,15 +420,15 @@ Public Class frmCANOpen
             ' swallowed, leaving the fields partly updated.
             GYcfgC.RestoreParameters(SlaveAddress)
 
-            nudNode.Value = CDec(CInt(GYcfgC.Node(SlaveAddress)))
-            cmbUserBitrate.SelectedIndex = CInt(GYcfgC.Bitrate(SlaveAddress))
+            nudNode.Value = GYcfgC.Node(SlaveAddress)
+            cmbUserBitrate.SelectedIndex = GYcfgC.Bitrate(SlaveAddress)
             If 0 = GYcfgC.OperatingParameter(SlaveAddress) Then
                 OPparameter.SelectedIndex = 0
             ElseIf 8 = GYcfgC.OperatingParameter(SlaveAddress) Then
                 OPparameter.SelectedIndex = 1
             End If
 
-            nudPreset.Value = CDec(GYcfgC.Offset(SlaveAddress))
+            nudPreset.Value = GYcfgC.Offset(SlaveAddress)
         Catch ex As Exception
 
         End Try
@@ -465,16 +459,16 @@ Public Class frmCANOpen
 
     Private Sub DAC_ZERO_check_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         GYcfgC.FactorySetting(SlaveAddress) = VELNELIO.CANopenAPI.FACTOR_PASSWD
-        GYcfgC.DAC_ZERO(SlaveAddress) = CInt(65536)
+        GYcfgC.DAC_ZERO(SlaveAddress) = 65536
     End Sub
     Private Sub DAC_FULL_check_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         GYcfgC.FactorySetting(SlaveAddress) = VELNELIO.CANopenAPI.FACTOR_PASSWD
-        GYcfgC.DAC_FULL(SlaveAddress) = CInt(65536)
+        GYcfgC.DAC_FULL(SlaveAddress) = 65536
     End Sub
 
     Private Sub DAC_Out_MAG_POS_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
         GYcfgC.FactorySetting(SlaveAddress) = VELNELIO.CANopenAPI.FACTOR_PASSWD
-        GYcfgC.DAC_ZERO(SlaveAddress) = CInt(&H20000)
+        GYcfgC.DAC_ZERO(SlaveAddress) = &H20000
 
     End Sub
 

@@ -75,7 +75,7 @@ Public Class frmEtherNetIP2
     Private Function ReadSDO() As Boolean
         Dim bTimeout As Boolean
         GYcfg.CommError = False
-        nudSerial.Value = Convert.ToDecimal(GYcfg.SerialNo)
+        nudSerial.Value = GYcfg.SerialNo
         bTimeout = GYcfg.CommError
         ' Mask is halved here and doubled in btnSendFactory_Click; the two must change together or
         ' the value drifts on each read and send. Example: device 30 shows 15.
@@ -83,16 +83,16 @@ Public Class frmEtherNetIP2
         bTimeout = GYcfg.CommError
 
 
-        nudZeroGY.Value = Convert.ToDecimal(GYcfg.ZeroGY)
+        nudZeroGY.Value = GYcfg.ZeroGY
         bTimeout = GYcfg.CommError
-        nudFullGY.Value = Convert.ToDecimal(GYcfg.FullGY)
+        nudFullGY.Value = GYcfg.FullGY
         bTimeout = GYcfg.CommError
         ' SelectedIndex must match the list: sampling has 5 items, data format 4, polarity 2.
-        cmbSampling.SelectedIndex = Convert.ToInt32(GYcfg.Sampling)
+        cmbSampling.SelectedIndex = GYcfg.Sampling
         bTimeout = GYcfg.CommError
-        nudFullOut.Value = Convert.ToDecimal(GYcfg.Span)
+        nudFullOut.Value = GYcfg.Span
         bTimeout = GYcfg.CommError
-        nudZeroOut.Value = Convert.ToDecimal(GYcfg.OutputOffset)
+        nudZeroOut.Value = GYcfg.OutputOffset
         bTimeout = GYcfg.CommError
 
         chkEnableLinearity.Checked = IIf(GYcfg.EnableLinearity = 1, True, False)
@@ -102,13 +102,13 @@ Public Class frmEtherNetIP2
         chkDiffMeasurement.Checked = IIf(GYcfg.DiffMeasurement = 1, True, False)
         bTimeout = GYcfg.CommError
 
-        nudTC3.Value = Convert.ToDecimal(GYcfg.TC(3))
+        nudTC3.Value = GYcfg.TC(3)
         bTimeout = GYcfg.CommError
-        nudTC2.Value = Convert.ToDecimal(GYcfg.TC(2))
+        nudTC2.Value = GYcfg.TC(2)
         bTimeout = GYcfg.CommError
-        nudTC1.Value = Convert.ToDecimal(GYcfg.TC(1))
+        nudTC1.Value = GYcfg.TC(1)
         bTimeout = GYcfg.CommError
-        nudTC0.Value = Convert.ToDecimal(GYcfg.TC(0))
+        nudTC0.Value = GYcfg.TC(0)
         bTimeout = GYcfg.CommError
         Dim Value() As Byte
         Dim cnt As Integer
@@ -123,10 +123,10 @@ Public Class frmEtherNetIP2
         Next
 
         cmbDataFormat.SelectedIndex = GYcfg.Format
-        nudResolution.Value = Convert.ToDecimal(GYcfg.Resolution)
+        nudResolution.Value = GYcfg.Resolution
         cmbPolarity.SelectedIndex = GYcfg.Polarity
-        nudMagnetNum.Value = Convert.ToDecimal(GYcfg.MagnetNum)
-        nudvTf.Value = Convert.ToDecimal(GYcfg.vTf)
+        nudMagnetNum.Value = GYcfg.MagnetNum
+        nudvTf.Value = GYcfg.vTf
         bTimeout = GYcfg.CommError
         Return Not bTimeout
     End Function
@@ -232,7 +232,6 @@ Public Class frmEtherNetIP2
 
     Private Sub btnSearchSlave_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnSearchSlave.Click
         Dim Ipaddr() As String
-        Dim ListItem1 As New ListViewItem
         Dim i As Integer
 
         ListView1.Items.Clear()
@@ -384,11 +383,7 @@ Public Class frmEtherNetIP2
     ''' <param name="Index">目的のインデックス</param>
     ''' <returns>オフセット値</returns>
     Public Function GetTable(ByVal Index As Integer) As Integer
-        Dim Value As Integer
-
-        Value = GYcfg.LinTable(Index)
-
-        Return Value
+        Return GYcfg.LinTable(Index)
     End Function
 
     Public Function Save_LinTable() As Boolean
