@@ -133,11 +133,11 @@ Public Class frmHART
         pgbComm.Visible = True
         ' Undoes the display packing: 123567 / 1000 truncates to serial 123.
         Dim serial As Integer = Convert.ToInt32(Decimal.Truncate(nudSerial.Value / 1000))
-        Dim poten As Integer = nudSerial.Value Mod 1000000
+        Dim dev As Integer = nudSerial.Value Mod 1000000
         pgbComm.Value = 1
         GYcfg.SerialNo = serial
         pgbComm.Value = 2
-        GYcfg.DeviceId = poten
+        GYcfg.DeviceId = dev
         pgbComm.Value = 3
         GYcfg.ZeroGY = nudZeroGY.Value
         pgbComm.Value = 4
@@ -242,9 +242,8 @@ Public Class frmHART
     End Sub
 
     Public Function GetDigitalOut() As Integer
-        ' Assigning the Single PV to an Integer rounds to the nearest integer, ties to even.
-        Dim Position As Integer = GYcfg.PV
-        Return Position
+        ' Returning the Single PV as an Integer rounds to the nearest integer, ties to even.
+        Return GYcfg.PV
     End Function
 
     Public Function IncaZero(ByVal Inc As Integer) As Boolean

@@ -76,12 +76,12 @@ Public Class frmUserView_AB937J
 
             If chkHasConnection.Checked Then
 
-                Dim ulMOLLO(1) As Byte
+                Dim ResolutionIndex(1) As Byte
                 ' Bits 8 to 10 of STD_DO_REG select an entry of UIMIN_Rev, and the And 7 keeps the
                 ' index inside the eight entries. For example, &H520 \ &H100 = 5 and 5 And 7 = 5,
                 ' so the multiplier is 5.
-                ulMOLLO(0) = (AB937J_Lib1.STD_DO_REG(0) \ Resolution_MASK) And 7
-                ulMOLLO(1) = (AB937J_Lib1.STD_DO_REG(1) \ Resolution_MASK) And 7
+                ResolutionIndex(0) = (AB937J_Lib1.STD_DO_REG(0) \ Resolution_MASK) And 7
+                ResolutionIndex(1) = (AB937J_Lib1.STD_DO_REG(1) \ Resolution_MASK) And 7
 
                 Dim lWork As Int32
                 Dim UIMIN_Rev(7) As Int32
@@ -109,8 +109,8 @@ Public Class frmUserView_AB937J
 
                 ' The label text is converted back to a number, scaled and shown with three
                 ' decimals. For example, 2000 * 12 / 1000 gives "24.000".
-                lblDigital1.Text = Format(lblSensorBin1.Text * UIMIN_Rev(ulMOLLO(0)) / 1000, "0.000")
-                lblDigital2.Text = Format(lblSensorBin2.Text * UIMIN_Rev(ulMOLLO(1)) / 1000, "0.000")
+                lblDigital1.Text = Format(lblSensorBin1.Text * UIMIN_Rev(ResolutionIndex(0)) / 1000, "0.000")
+                lblDigital2.Text = Format(lblSensorBin2.Text * UIMIN_Rev(ResolutionIndex(1)) / 1000, "0.000")
 
 
                 ' A failed read leaves the value at 0, which shows no error flags and the normal
