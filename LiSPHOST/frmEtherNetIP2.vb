@@ -42,7 +42,7 @@ Public Class frmEtherNetIP2
                 pnlMonitor.Enabled = True
                 ' Settings are loaded before the timer starts, so the first tick sees filled
                 ' controls. A failed read closes the connection again.
-                If Not ReadSDO() Then
+                If Not ReadSettings() Then
                     btnStart.PerformClick()
                     Exit Sub
                 End If
@@ -72,7 +72,7 @@ Public Class frmEtherNetIP2
         End If
     End Sub
 
-    Private Function ReadSDO() As Boolean
+    Private Function ReadSettings() As Boolean
         Dim bTimeout As Boolean
         GYcfg.CommError = False
         nudSerial.Value = GYcfg.SerialNo
