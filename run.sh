@@ -23,12 +23,18 @@ build() {
 
 # A socat pty pair: the program's end /dev/ttyUSB$1, the device's /dev/standin$(($1+1)) (a name
 # Mono's port list leaves out, as it lists only the program's end of real hardware),
-# then the stand-in device program $2 (with arguments) on the device's end.
+# then the stand-in device program $2 (with arguments) on the device's end, waiting until it says
+# it is ready, as a real device is powered up before the program starts.
 line() {
   local n=$1; shift
   socat pty,raw,echo=0,link=/dev/ttyUSB$n pty,raw,echo=0,link=/dev/standin$((n+1)) & pids+=($!)
   for _ in $(seq 50); do [ -e /dev/standin$((n+1)) ] && break; sleep 0.1; done
-  if [ $# -gt 0 ]; then mono "$top/$1" /dev/standin$((n+1)) "${@:2}" & pids+=($!); fi
+  if [ $# -gt 0 ]; then
+    local out; out=$(mktemp)
+    mono "$top/$1" /dev/standin$((n+1)) "${@:2}" > "$out" & pids+=($!)
+    for _ in $(seq 100); do grep -q ready "$out" && break; sleep 0.1; done
+    rm -f "$out"
+  fi
 }
 
 # Windows need a display: without one, an Xvfb of its own on the first free number.
